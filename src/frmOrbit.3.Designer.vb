@@ -1,0 +1,49 @@
+Partial Class frmOrbit
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ChangeColor As System.Windows.Forms.Button
+    Friend WithEvents previewColor As System.Windows.Forms.PictureBox
+    Public WithEvents lblDescription As System.Windows.Forms.Label
+    Public WithEvents fraDatabase As System.Windows.Forms.GroupBox
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Public WithEvents cmbType_Sat As System.Windows.Forms.ComboBox
+    Public WithEvents lstSatellites As System.Windows.Forms.ListBox
+    Public WithEvents txtNORAD As System.Windows.Forms.TextBox
+    Public WithEvents cmdUpdateNORAD As System.Windows.Forms.Button
+    Public WithEvents zlbl_1 As System.Windows.Forms.Label
+    Public WithEvents etat_connex As System.Windows.Forms.Label
+    Public WithEvents zlbl_3 As System.Windows.Forms.Label
+    Public WithEvents zlbl_2 As System.Windows.Forms.Label
+    Friend WithEvents ColorBox As System.Windows.Forms.ColorDialog
+    Friend WithEvents tabOrbit As System.Windows.Forms.TabControl
+    Friend WithEvents tabOrbit_Orbit As System.Windows.Forms.TabPage
+    Friend WithEvents tabOrbit_Environment As System.Windows.Forms.TabPage
+    Friend WithEvents zgrp_3 As System.Windows.Forms.GroupBox
+    Friend WithEvents zgrp_2 As System.Windows.Forms.GroupBox
+    Friend WithEvents zgrp_1 As System.Windows.Forms.GroupBox
+    Friend WithEvents env_txt_flux_1 As System.Windows.Forms.TextBox
+    Friend WithEvents env_txt_flux_0 As System.Windows.Forms.TextBox
+    Friend WithEvents zlbl_11 As System.Windows.Forms.Label
+    Friend WithEvents zlbl_10 As System.Windows.Forms.Label
+    Friend WithEvents zlbl_9 As System.Windows.Forms.Label
+    Friend WithEvents env_list_months_alb As System.Windows.Forms.ComboBox
+    Friend WithEvents env_cmd_sin As System.Windows.Forms.Button
+    Friend WithEvents env_txt_albedo As System.Windows.Forms.TextBox
+    Friend WithEvents zlbl_12 As System.Windows.Forms.Label
+    Friend WithEvents env_list_months_ir As System.Windows.Forms.ComboBox
+    Friend WithEvents env_txt_var As System.Windows.Forms.TextBox
+    Friend WithEvents env_txt_ir As System.Windows.Forms.TextBox
+    Friend WithEvents env_cmd_isoterre As System.Windows.Forms.Button
+    Friend WithEvents env_graph As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents zlbl_13 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents cmdOpen As System.Windows.Forms.Button
+    Public WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents dlgOrbitOpen As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents dlgOrbitSave As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents cmdOk As System.Windows.Forms.Button
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents orbit_lblmsg As System.Windows.Forms.Label
+    Private Property cmdFwd As Object
+End Class

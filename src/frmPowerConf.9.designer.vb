@@ -1,0 +1,52 @@
+Partial Class frmPowerConf
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents bat_txt_2_2 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_1_2 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_0_2 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_och_1 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_och_2 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_och_4 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_och_3 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_och_0 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_0_4 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_1_4 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_2_4 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_0_3 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_1_3 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_2_3 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_0_0 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_1_0 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_2_0 As System.Windows.Forms.TextBox
+    Public WithEvents zpict_1 As System.Windows.Forms.Panel
+    Public WithEvents zlbl_62 As System.Windows.Forms.Label
+    Public WithEvents zlbl_56 As System.Windows.Forms.Label
+    Public WithEvents zlbl_59 As System.Windows.Forms.Label
+    Public WithEvents zlbl_61 As System.Windows.Forms.Label
+    Public WithEvents zlbl_60 As System.Windows.Forms.Label
+    Public WithEvents zlbl_57 As System.Windows.Forms.Label
+    Public WithEvents zpict_4 As System.Windows.Forms.Panel
+    Public WithEvents bat_ch_opt_temp As System.Windows.Forms.RadioButton
+    Public WithEvents bat_ch_opt_courant As System.Windows.Forms.RadioButton
+    Public WithEvents bat_onglet_batterie_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents bat_frm_decharge As System.Windows.Forms.GroupBox
+    Public WithEvents bat_txt_d100_5 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d100_1 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d100_2 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d100_4 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d100_3 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d100_0 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d2_0 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d1_0 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d0_0 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d2_3 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d1_3 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d0_3 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d2_4 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d1_4 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d0_4 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d0_2 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d1_2 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d2_2 As System.Windows.Forms.TextBox
+    Public WithEvents bat_txt_d0_1 As System.Windows.Forms.TextBox
+End Class
