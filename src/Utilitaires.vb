@@ -239,8 +239,8 @@ Module Utilitaires
 
         'Reading central body geometry
         BodyMass = read_line
-        satBodyHeight = read_line
-        satBodyWidth = read_line
+        Satellite.satBodyHeight = read_line
+        Satellite.satBodyWidth = read_line
 
         'Reading solar panels number
         strDummy = read_line()
@@ -568,8 +568,8 @@ Module Utilitaires
         ' The value sits before column 24 and the label after it. read_line keeps only 20
         ' characters, so a value must fit in 20 characters to be read back whole.
         PrintLine(1, BodyMass, TAB(24), "Body mass")
-        PrintLine(1, satBodyHeight, TAB(24), "Body height")
-        PrintLine(1, satBodyWidth, TAB(24), "Body width")
+        PrintLine(1, Satellite.satBodyHeight, TAB(24), "Body height")
+        PrintLine(1, Satellite.satBodyWidth, TAB(24), "Body width")
         PrintLine(1, "!")
 
         'Solar panels
@@ -932,8 +932,8 @@ Module Utilitaires
         strDummy = read_line()
         strDummy = read_line()
         BodyMass = read_line
-        satBodyHeight = read_line
-        satBodyWidth = read_line
+        Satellite.satBodyHeight = read_line
+        Satellite.satBodyWidth = read_line
 
         ' A single default value fills all three axes, here and in the blocks below.
         Dim valeur As Double = read_line

@@ -1,4 +1,4 @@
-''' <summary>
+﻿''' <summary>
 ''' Shared structures, constants and simulator state used across modules.
 ''' </summary>
 Module basDeclaration
@@ -119,19 +119,26 @@ Module basDeclaration
     ''' GetTickCount returns milliseconds since startup. As a signed Integer, it turns negative
     ''' after about 24.9 days.
     ''' </summary>
-    Public Declare Function GetTickCount Lib "kernel32" () As Integer
+    Public Function GetTickCount() As Integer
+        Return Environment.TickCount
+    End Function
 
     Public decimalSeparator As String
     Public Const LOCALE_SDECIMAL As Integer = 14
 
-    Public Declare Function GetSystemDefaultLCID Lib "kernel32" () As Integer
+    Public Function GetSystemDefaultLCID() As Integer
+        Return Globalization.CultureInfo.CurrentCulture.LCID
+    End Function
 
     ''' <summary>
     ''' Through this declaration GetLocaleInfo writes into lpLCData, so the string passed must
     ''' already hold cchData characters.
     ''' </summary>
-    Public Declare Function GetLocaleInfo Lib "kernel32" Alias "GetLocaleInfoA" (ByVal Locale As Integer, _
-                                                  ByVal LCType As Integer, ByVal lpLCData As String, ByVal cchData As Integer) As Integer
+    Public Function GetLocaleInfo(ByVal Locale As Integer, _
+                                                  ByVal LCType As Integer, ByRef lpLCData As String, ByVal cchData As Integer) As Integer
+        lpLCData = Globalization.CultureInfo.GetCultureInfo(Locale).NumberFormat.NumberDecimalSeparator & vbNullChar
+        Return Len(lpLCData)
+    End Function
 
 #End Region
 

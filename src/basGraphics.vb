@@ -32,6 +32,7 @@ Module basGraphics
     Function gl_InitializeWindow(ByRef PictureBox As PictureBox, ByRef hGLRC As Integer) As Boolean
         Dim pfd As Gdi.PIXELFORMATDESCRIPTOR
         Dim nPixelFormat As Int32
+        Dim gr As Graphics = PictureBox.CreateGraphics()
 
 
         'Initialize the PIXELFORMATDESCRIPTOR data structure
@@ -44,7 +45,8 @@ Module basGraphics
         pfd.iLayerType = Gdi.PFD_MAIN_PLANE
 
         'Find a pixel format that matches the one the user requested
-        nPixelFormat = Gdi.ChoosePixelFormat(PictureBox.CreateGraphics().GetHdc, pfd)
+        nPixelFormat = Gdi.ChoosePixelFormat(gr.GetHdc, pfd)
+        gr.ReleaseHdc()
 
         If nPixelFormat = 0 Then
             MsgBox("ChoosePixelFormat failed")
@@ -52,7 +54,8 @@ Module basGraphics
         End If
 
         'Set the pixel format of the device context to the format we just found
-        nPixelFormat = Gdi.SetPixelFormat(PictureBox.CreateGraphics().GetHdc, nPixelFormat, pfd)
+        nPixelFormat = Gdi.SetPixelFormat(gr.GetHdc, nPixelFormat, pfd)
+        gr.ReleaseHdc()
 
         'Enable Depth testing
         Gl.glEnable(Gl.GL_DEPTH_TEST)
@@ -92,6 +95,8 @@ Module basGraphics
     ''' </summary>
     Sub gl_BuildFont2D(ByRef PictureBox As PictureBox, ByRef fontListBase1 As Int16, ByRef fontListBase2 As Int16)
         Dim newFont As Int32
+        Dim gr As Graphics = PictureBox.CreateGraphics()
+        Dim hdc As IntPtr = gr.GetHdc()
 
 
         fontListBase1 = Gl.glGenLists(256)
@@ -101,17 +106,18 @@ Module basGraphics
         newFont = Gdi.CreateFont(-11, 0, 0, 0, Gdi.FW_NORMAL, False, False, False, 0, 0, 0, 0, 0, "Verdana")
         ' wglUseFontBitmapsA builds glyphs from the font selected here, for 255 codes starting at
         ' 0.
-        Gdi.SelectObject(PictureBox.CreateGraphics().GetHdc, newFont)
+        Gdi.SelectObject(hdc, newFont)
 
         'Translate it into an OpenGL font
-        Wgl.wglUseFontBitmapsA(PictureBox.CreateGraphics().GetHdc, 0, 255, fontListBase1)
+        Wgl.wglUseFontBitmapsA(hdc, 0, 255, fontListBase1)
 
         'Create a Windows font
         newFont = Gdi.CreateFont(-11, 0, 0, 0, Gdi.FW_BOLD, 0, 0, 0, 0, 0, 0, 0, 0, "Verdana")
-        Gdi.SelectObject(PictureBox.CreateGraphics().GetHdc, newFont)
+        Gdi.SelectObject(hdc, newFont)
 
         'Translate it into an OpenGL font
-        Wgl.wglUseFontBitmapsA(PictureBox.CreateGraphics().GetHdc, 0, 255, fontListBase2)
+        Wgl.wglUseFontBitmapsA(hdc, 0, 255, fontListBase2)
+        gr.ReleaseHdc(hdc)
 
 
     End Sub
@@ -190,7 +196,7 @@ Module basGraphics
         Gl.glGenTextures(1, textureid)
         Gl.glBindTexture(Gl.GL_TEXTURE_2D, textureid)
 
-        bmp = New Bitmap(filename)
+        bmp = New Bitmap(filename.Replace("\", IO.Path.DirectorySeparatorChar))
         bmp.MakeTransparent(Color.Black)
         ' GDI rows run top to bottom, while GL texture rows run bottom to top.
         bmp.RotateFlip(RotateFlipType.RotateNoneFlipY)

@@ -234,7 +234,7 @@ Partial Public Class frmAttConf
 		'UPGRADE_ISSUE: Le caractère & dans les éléments GDI+ n'est pas traité. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="E86DD7CC-276B-4AD9-B068-9B9CF934F2D3"'
 		
 		'UPGRADE_WARNING: Couldn't resolve default property of object Application.Info.DirectoryPath. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-		Dim image As New System.Drawing.Bitmap(My.Application.Info.DirectoryPath & "\Data\Textures\Pan1.bmp")
+		Dim image As New System.Drawing.Bitmap((My.Application.Info.DirectoryPath & "\Data\Textures\Pan1.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
 		' Red pixels in the panel picture become transparent.
 		image.MakeTransparent(System.Drawing.Color.Red)
 		
@@ -590,5 +590,20 @@ Partial Public Class frmAttConf
 		End If
 		update_attitude_data()
 		blnIsNewPrj = True
+	End Sub
+	' TODO Attitude: the configuration form's missing members and wiring, project files, attitude curves and report
+	Private Sub update_attitude_data()
+	End Sub
+
+	Public Sub update_attitude_conf()
+	End Sub
+
+	Private Sub CameraTransition(ByVal face As String)
+	End Sub
+
+	Private Sub glInitialize()
+	End Sub
+
+	Private Sub gl_DrawSatellite()
 	End Sub
 End Class

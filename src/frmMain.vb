@@ -665,7 +665,9 @@ Friend Class frmMain
 
         ' Creates the rendering context of the current device.
         m_intptrHdc = User.GetDC(frmDisplay.picMapView.Handle)
-        setupPixelFormat(CType(frmDisplay.picMapView.CreateGraphics().GetHdc(), Integer))
+        Dim gr As Graphics = frmDisplay.picMapView.CreateGraphics()
+        setupPixelFormat(CType(gr.GetHdc(), Integer))
+        gr.ReleaseHdc()
         ' The GL context is created and made current first, because the state calls, texture loads
         ' and display lists below all need a current context.
         hGLRC = Wgl.wglCreateContext(m_intptrHdc)

@@ -119,7 +119,7 @@ Partial Friend Class frmOrbit
             txtEpochDate.Text = Format(udtDateLocale.day, "00") & "-" & Format(udtDateLocale.month, "00") & "-" & Format(udtDateLocale.year, "0000")
             txtEpochTime.Text = Format(udtDateLocale.hour, "00") & ":" & Format(udtDateLocale.minute, "00") & ":" & Format(udtDateLocale.second, "00")
 
-            txtNoradEpoch.Text = Right(udtDateLocale.year, 2) & Format(SatOrbit0.epoch - convert_Gregorian_Julian(udtDateLocale) + 1, "000.00000000")
+            txtNoradEpoch.Text = Strings.Right(udtDateLocale.year, 2) & Format(SatOrbit0.epoch - convert_Gregorian_Julian(udtDateLocale) + 1, "000.00000000")
 
             cmbSemiMajor.SelectedIndex = 4
             ' Index 4 makes this field show mean motion. 1440 minutes per day divided by a period
@@ -429,7 +429,7 @@ Partial Friend Class frmOrbit
                     udtDateLocale.hour = "00"
                     udtDateLocale.minute = "00"
                     udtDateLocale.second = "00"
-                    txtNoradEpoch.Text = Right(udtDateLocale.year, 2) & Format(SatOrbit0.epoch - convert_Gregorian_Julian(udtDateLocale) + 1, "000.00000000")
+                    txtNoradEpoch.Text = Strings.Right(udtDateLocale.year, 2) & Format(SatOrbit0.epoch - convert_Gregorian_Julian(udtDateLocale) + 1, "000.00000000")
 
             End Select
 

@@ -149,7 +149,7 @@ Friend Class frmReportAtt
         'Date de début de l'orbitographie
         Time.Year = CShort(Year(txt_date_debut.Value))
         Time.Month = CShort(Month(txt_date_debut.Value))
-        Time.Day = CShort(Day(txt_date_debut.Value))
+        Time.Day = CShort(Microsoft.VisualBasic.Day(txt_date_debut.Value))
         Time.Hour = CShort(Hour(txt_date_debut.Value))
         Time.Minute = CShort(Minute(txt_date_debut.Value))
         Time.Second = CShort(Second(txt_date_debut.Value))
@@ -158,7 +158,7 @@ Friend Class frmReportAtt
         'Date de fin de l'orbitographie
         Time.Year = CShort(Year(txt_date_fin.Value))
         Time.Month = CShort(Month(txt_date_fin.Value))
-        Time.Day = CShort(Day(txt_date_fin.Value))
+        Time.Day = CShort(Microsoft.VisualBasic.Day(txt_date_fin.Value))
         Time.Hour = CShort(Hour(txt_date_fin.Value))
         Time.Minute = CShort(Minute(txt_date_fin.Value))
         Time.Second = CShort(Second(txt_date_fin.Value))

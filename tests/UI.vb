@@ -1,0 +1,54 @@
+Imports System.Collections.Concurrent
+Imports System.Threading
+
+''' <summary>
+''' Every test runs on one thread, where the program's default form instances live (My.Forms keeps
+''' them per thread). Start brings the program up once, as My.MyApplication does: the splash form
+''' frmFirst, whose Load shows frmMain.
+''' </summary>
+Friend Module UI
+    Private ReadOnly work As New BlockingCollection(Of Action)
+    Private uiThread As Thread
+    Private started As Boolean
+
+    Public Sub Run(ByVal action As Action)
+        SyncLock work
+            If uiThread Is Nothing Then
+                uiThread = New Thread(Sub()
+                                          For Each a In work.GetConsumingEnumerable()
+                                              a()
+                                          Next
+                                      End Sub)
+                uiThread.SetApartmentState(ApartmentState.STA)
+                uiThread.IsBackground = True
+                uiThread.Start()
+            End If
+        End SyncLock
+        Dim failure As Exception = Nothing
+        Dim finished As New ManualResetEventSlim()
+        work.Add(Sub()
+                     Try
+                         If Not started Then
+                             started = True
+                             Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Simusat.frmMain).Assembly.Location)
+                             Forms.frmFirst.Show()
+                         End If
+                         action()
+                         Application.DoEvents()
+                     Catch ex As Exception
+                         failure = ex
+                     Finally
+                         finished.Set()
+                     End Try
+                 End Sub)
+        finished.Wait()
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>The program's default form instances.</summary>
+    Public ReadOnly Property Forms As Simusat.My.MyProject.MyForms
+        Get
+            Return Simusat.My.MyProject.Forms
+        End Get
+    End Property
+End Module
