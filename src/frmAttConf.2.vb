@@ -22,7 +22,7 @@ Partial Public Class frmAttConf
 	Public WithEvents mass_txtBodyWidth As System.Windows.Forms.TextBox
 	Public WithEvents mass_txtBodyHeigth As System.Windows.Forms.TextBox
 	
-	Private Sub mass_cmdRemovePanel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub mass_cmdRemovePanel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mass_cmdRemovePanel.Click
 		
 		'---REMOVE A SELECTED PANEL
 		Dim i As Short
@@ -73,7 +73,7 @@ Partial Public Class frmAttConf
 	End Sub
 	
 	
-	Private Sub mass_cmdModify_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub mass_cmdModify_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mass_cmdModify.Click
 		
 		'---MODIFY A SELECTED PANEL
 		Dim sp As Object
@@ -124,7 +124,7 @@ Partial Public Class frmAttConf
 		
 	End Sub
 	
-	Private Sub mass_lstPanels_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub mass_lstPanels_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mass_lstPanels.SelectedIndexChanged
 		
 		'---DISPLAY PANEL CHARACTERISTICS WHEN SELECTING A PANEL IN THE LIST
 		Dim sp As CSolarPanel
@@ -291,7 +291,7 @@ Partial Public Class frmAttConf
 		
 	End Sub
 	
-	Private Sub mass_txtBodyHeigth_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub mass_txtBodyHeigth_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mass_txtBodyHeigth.Leave
 		'---SATELLITE BODY HEIGHT VALUE CHECKING
 		Dim bh As Double
 		
@@ -326,7 +326,7 @@ Partial Public Class frmAttConf
 		blnIsNewPrj = True
 	End Sub
 	
-	Private Sub mass_txtBodyWidth_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub mass_txtBodyWidth_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mass_txtBodyWidth.Leave
 		'--SATELLITE BODY WIDTH VALUE CHECKING
 		
 		Dim bw As Double
@@ -362,7 +362,7 @@ Partial Public Class frmAttConf
 		blnIsNewPrj = True
 	End Sub
 	
-	Private Sub mass_txtPanelLength_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub mass_txtPanelLength_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mass_txtPanelLength.Leave
 		'---SOLAR PANEL LENGTH VALUE CHECKING
 		Dim length As Double
 		
@@ -382,7 +382,7 @@ Partial Public Class frmAttConf
 		End If
 	End Sub
 	
-	Private Sub mass_txtPanelWidth_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub mass_txtPanelWidth_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mass_txtPanelWidth.Leave
 		'---SOLAR PANEL WIDTH VALUE CHECKING
 		
 		Dim width As Double
@@ -405,7 +405,7 @@ Partial Public Class frmAttConf
 	''' Switching type resets face to "+ X", and for Type3 also direction to "+ Z" and position to
 	''' "Upper". Any earlier selection is lost.
 	''' </summary>
-	Private Sub mass_optPanelType_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub mass_optPanelType_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mass_optPanelType_0.CheckedChanged, mass_optPanelType_1.CheckedChanged, mass_optPanelType_2.CheckedChanged
 		
 		'---ADAPT THE FORM (PANEL FACE SELECTION BOXES) ACCORDING TO THE PANEL TYPE
 		If mass_optPanelType_0.Checked = True Then
@@ -491,7 +491,7 @@ Partial Public Class frmAttConf
 		End If
 	End Sub
 	
-	Private Sub mass_txtGx_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub mass_txtGx_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mass_txtGx.Leave
 		
 		'---satellite CG abcissa coordinate value checking
 		Dim cgx As Double
@@ -517,7 +517,7 @@ Partial Public Class frmAttConf
 		blnIsNewPrj = True
 	End Sub
 	'UPGRADE_WARNING: Gestionnaire d'événements mass_txtGy.Leave a changé pour s'exécuter lors du clic sur un objet connexe. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
-	Private Sub mass_txtGy_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub mass_txtGy_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mass_txtGy.Leave
 		
 		'---satellite CG ordinate coordinate value checking
 		Dim cgy As Double
@@ -542,7 +542,7 @@ Partial Public Class frmAttConf
 		blnIsNewPrj = True
 	End Sub
 	'UPGRADE_WARNING: Gestionnaire d'événements mass_txtGz.Leave a changé pour s'exécuter lors du clic sur un objet connexe. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
-	Private Sub mass_txtGz_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub mass_txtGz_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mass_txtGz.Leave
 		
 		'---satellite cg heigth coordinate coordinate value checking
 		Dim cgz As Double
@@ -567,7 +567,7 @@ Partial Public Class frmAttConf
 		blnIsNewPrj = True
 	End Sub
 	
-	Private Sub mass_txtIxx_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub mass_txtIxx_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mass_txtIxx.Leave
 		
 		'---satellite body inertia Ixx value checking
 		Dim ixx As Double

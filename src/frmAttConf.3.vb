@@ -6,7 +6,7 @@ Partial Public Class frmAttConf
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub mass_txtIxy_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mass_txtIxy_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mass_txtIxy.Leave
         Dim val As Double
         ' An empty or non-numeric entry fails IsNumeric and takes the message branch, so CDbl only
         ' sees text that IsNumeric accepted.
@@ -33,7 +33,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub mass_txtBodyMass_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mass_txtBodyMass_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mass_txtBodyMass.Leave
         Dim val As Double
         If IsNumeric(mass_txtBodyMass.Text) Then
             val = CDbl(mass_txtBodyMass.Text)
@@ -50,7 +50,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub mass_txtIxz_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mass_txtIxz_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mass_txtIxz.Leave
         Dim val As Double
         If IsNumeric(mass_txtIxz.Text) Then
             val = CDbl(mass_txtIxz.Text)
@@ -67,7 +67,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub mass_txtIyy_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mass_txtIyy_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mass_txtIyy.Leave
         Dim val As Double
         If IsNumeric(mass_txtIyy.Text) Then
             val = CDbl(mass_txtIyy.Text)
@@ -83,7 +83,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub mass_txtIyz_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mass_txtIyz_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mass_txtIyz.Leave
         Dim val As Double
         If IsNumeric(mass_txtIyz.Text) Then
             val = CDbl(mass_txtIyz.Text)
@@ -100,7 +100,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub mass_txtIzz_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mass_txtIzz_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mass_txtIzz.Leave
         Dim val As Double
         If IsNumeric(mass_txtIzz.Text) Then
             val = CDbl(mass_txtIzz.Text)
@@ -116,7 +116,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub mass_txtPanelMass_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mass_txtPanelMass_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mass_txtPanelMass.Leave
         Dim val As Double
         If IsNumeric(mass_txtPanelMass.Text) Then
             val = CDbl(mass_txtPanelMass.Text)
@@ -128,7 +128,7 @@ Partial Public Class frmAttConf
         End If
     End Sub
 
-    Private Sub mass_txtBoomDist_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mass_txtBoomDist_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mass_txtBoomDist.Leave
         Dim val_dist As Double
         Dim MyForce As String
         If IsNumeric(mass_txtBoomDist.Text) Then
@@ -165,7 +165,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub mass_txtBoomMass_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mass_txtBoomMass_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mass_txtBoomMass.Leave
         Dim val As Double
         If IsNumeric(mass_txtBoomMass.Text) Then
             val = CDbl(mass_txtBoomMass.Text)
@@ -182,7 +182,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub mass_cmbBoomFace_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mass_cmbBoomFace_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mass_cmbBoomFace.SelectedIndexChanged
         Dim val As Double
         val = CDbl(mass_txtBoomDist.Text)
         Dim MyForce = mass_cmbBoomFace.Text
@@ -207,7 +207,7 @@ Partial Public Class frmAttConf
     ''' The coefficient arrays hold one slot per face, indexed 0 to 5. The handlers appear in the
     ''' order 0, 3, 1, 4, 2, 5, but each one writes only its own index.
     ''' </summary>
-    Private Sub prop_txtCN_0_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCN_0_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCN_0.Leave
         Dim val As Double
         If IsNumeric(prop_txtCN_0.Text) Then
             val = CDbl(prop_txtCN_0.Text)
@@ -226,7 +226,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCN_3_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCN_3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCN_3.Leave
         Dim val As Double
         If IsNumeric(prop_txtCN_3.Text) Then
             val = CDbl(prop_txtCN_3.Text)
@@ -240,7 +240,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCN_1_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCN_1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCN_1.Leave
         Dim val As Double
         If IsNumeric(prop_txtCN_1.Text) Then
             val = CDbl(prop_txtCN_1.Text)
@@ -254,7 +254,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCN_4_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCN_4_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCN_4.Leave
         Dim val As Double
         If IsNumeric(prop_txtCN_4.Text) Then
             val = CDbl(prop_txtCN_4.Text)
@@ -268,7 +268,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCN_2_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCN_2_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCN_2.Leave
         Dim val As Double
         If IsNumeric(prop_txtCN_2.Text) Then
             val = CDbl(prop_txtCN_2.Text)
@@ -282,7 +282,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCN_5_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCN_5_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCN_5.Leave
         Dim val As Double
         If IsNumeric(prop_txtCN_5.Text) Then
             val = CDbl(prop_txtCN_5.Text)
@@ -300,7 +300,7 @@ Partial Public Class frmAttConf
     ''' This follows the same pattern as the normal coefficients, storing into Ct_aero at the box's
     ''' own index.
     ''' </summary>
-    Private Sub prop_txtCT_0_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCT_0_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCT_0.Leave
         Dim val_CT As Double
         If IsNumeric(prop_txtCT_0.Text) Then
             val_CT = CDbl(prop_txtCT_0.Text)
@@ -314,7 +314,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCT_3_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCT_3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCT_3.Leave
         Dim val_CT As Double
         If IsNumeric(prop_txtCT_3.Text) Then
             val_CT = CDbl(prop_txtCT_3.Text)
@@ -328,7 +328,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCT_1_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCT_1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCT_1.Leave
         Dim val_CT As Double
         If IsNumeric(prop_txtCT_1.Text) Then
             val_CT = CDbl(prop_txtCT_1.Text)
@@ -342,7 +342,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCT_4_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCT_4_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCT_4.Leave
         Dim val_CT As Double
         If IsNumeric(prop_txtCT_4.Text) Then
             val_CT = CDbl(prop_txtCT_4.Text)
@@ -356,7 +356,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCT_2_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCT_2_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCT_2.Leave
         Dim val_CT As Double
         If IsNumeric(prop_txtCT_2.Text) Then
             val_CT = CDbl(prop_txtCT_2.Text)
@@ -370,7 +370,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCT_5_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCT_5_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCT_5.Leave
         Dim val_CT As Double
         If IsNumeric(prop_txtCT_5.Text) Then
             val_CT = CDbl(prop_txtCT_5.Text)
@@ -387,7 +387,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' This follows the same pattern, storing into Cr_solar at the box's own index, held to 0 to 1.
     ''' </summary>
-    Private Sub prop_txtCR_0_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCR_0_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCR_0.Leave
         Dim val As Double
         If IsNumeric(prop_txtCR_0.Text) Then
             val = CDbl(prop_txtCR_0.Text)
@@ -401,7 +401,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCR_3_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCR_3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCR_3.Leave
         Dim val As Double
         If IsNumeric(prop_txtCR_3.Text) Then
             val = CDbl(prop_txtCR_3.Text)
@@ -415,7 +415,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCR_1_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCR_1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCR_1.Leave
         Dim val As Double
         If IsNumeric(prop_txtCR_1.Text) Then
             val = CDbl(prop_txtCR_1.Text)
@@ -429,7 +429,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCR_4_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCR_4_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCR_4.Leave
         Dim val As Double
         If IsNumeric(prop_txtCR_4.Text) Then
             val = CDbl(prop_txtCR_4.Text)
@@ -443,7 +443,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCR_2_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCR_2_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCR_2.Leave
         Dim val As Double
         If IsNumeric(prop_txtCR_2.Text) Then
             val = CDbl(prop_txtCR_2.Text)
@@ -457,7 +457,7 @@ Partial Public Class frmAttConf
         blnIsNewPrj = True
     End Sub
 
-    Private Sub prop_txtCR_5_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCR_5_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCR_5.Leave
         Dim val As Double
         If IsNumeric(prop_txtCR_5.Text) Then
             val = CDbl(prop_txtCR_5.Text)

@@ -8,7 +8,7 @@ Partial Public Class frmAttConf
     ''' decimals and stored in Cd_solar(0). Anything else is refused: the stored value is put back
     ''' in the field and focus returns to it.
     ''' </summary>
-    Private Sub prop_txtCD_0_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCD_0_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCD_0.Leave
 
         Dim val As Double
 
@@ -40,7 +40,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same checks as prop_txtCD_0_Leave, for Cd_solar(3).
     ''' </summary>
-    Private Sub prop_txtCD_3_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCD_3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCD_3.Leave
 
         Dim val As Double
 
@@ -66,7 +66,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same checks as prop_txtCD_0_Leave, for Cd_solar(1).
     ''' </summary>
-    Private Sub prop_txtCD_1_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCD_1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCD_1.Leave
 
         Dim val As Double
 
@@ -92,7 +92,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same checks as prop_txtCD_0_Leave, for Cd_solar(4).
     ''' </summary>
-    Private Sub prop_txtCD_4_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCD_4_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCD_4.Leave
 
         Dim val As Double
 
@@ -118,7 +118,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same checks as prop_txtCD_0_Leave, for Cd_solar(2).
     ''' </summary>
-    Private Sub prop_txtCD_2_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCD_2_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCD_2.Leave
 
         Dim val As Double
 
@@ -144,7 +144,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same checks as prop_txtCD_0_Leave, for Cd_solar(5).
     ''' </summary>
-    Private Sub prop_txtCD_5_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtCD_5_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtCD_5.Leave
 
         Dim val As Double
 
@@ -171,7 +171,7 @@ Partial Public Class frmAttConf
     ''' Same pattern for the passive dipole X component, held between dipsat_passive_min and
     ''' dipsat_passive_max.
     ''' </summary>
-    Private Sub prop_txtMG_X_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtMG_X_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtMG_X.Leave
 
         Dim val As Double
 
@@ -197,7 +197,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for the passive dipole Y component.
     ''' </summary>
-    Private Sub prop_txtMG_Y_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtMG_Y_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtMG_Y.Leave
 
         Dim val As Double
 
@@ -223,7 +223,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for the passive dipole Z component.
     ''' </summary>
-    Private Sub prop_txtMG_Z_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub prop_txtMG_Z_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles prop_txtMG_Z.Leave
 
         Dim val As Double
 
@@ -251,7 +251,7 @@ Partial Public Class frmAttConf
     ''' gest_lstEvents stay in time order. Nothing is done while simloop is set, when there are no
     ''' events, or when no row is selected.
     ''' </summary>
-    Private Sub act_cmdModify_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_cmdModify_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_cmdModify.Click
 
         If simloop Then
             MsgBox("You cannot modify an event while the simulation is running")
@@ -324,7 +324,7 @@ Partial Public Class frmAttConf
     ''' update_attitude_data runs on both paths, so after refused input it runs with the old value
     ''' still in place.
     ''' </summary>
-    Private Sub act_txtMX_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtMX_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtMX.Leave
 
         Dim val As Double
 
@@ -351,7 +351,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for DampersMass(1).
     ''' </summary>
-    Private Sub act_txtMY_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtMY_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtMY.Leave
 
         Dim val As Double
 
@@ -378,7 +378,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for DampersMass(2).
     ''' </summary>
-    Private Sub act_txtMZ_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtMZ_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtMZ.Leave
 
         Dim val As Double
 
@@ -406,7 +406,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for DampersDist(0), held between DampersDist_min and DampersDist_max.
     ''' </summary>
-    Private Sub act_txtDX_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtDX_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtDX.Leave
 
         Dim val As Double
 
@@ -433,7 +433,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for DampersDist(1).
     ''' </summary>
-    Private Sub act_txtDY_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtDY_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtDY.Leave
 
         Dim val As Double
 
@@ -460,7 +460,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for DampersDist(2).
     ''' </summary>
-    Private Sub act_txtDZ_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtDZ_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtDZ.Leave
 
         Dim val As Double
 
@@ -487,7 +487,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for c(0), held between c_min and c_max.
     ''' </summary>
-    Private Sub act_txtCX_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtCX_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtCX.Leave
 
         Dim val As Double
 
@@ -514,7 +514,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for c(1).
     ''' </summary>
-    Private Sub act_txtCY_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtCY_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtCY.Leave
 
         Dim val As Double
 
@@ -541,7 +541,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for c(2).
     ''' </summary>
-    Private Sub act_txtCZ_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtCZ_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtCZ.Leave
 
         Dim val As Double
 
@@ -568,7 +568,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for kd(0), held between kd_min and kd_max.
     ''' </summary>
-    Private Sub act_txtKX_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtKX_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtKX.Leave
 
         Dim val As Double
 
@@ -595,7 +595,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for kd(1).
     ''' </summary>
-    Private Sub act_txtKY_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtKY_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtKY.Leave
 
         Dim val As Double
 
@@ -622,7 +622,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same pattern for kd(2).
     ''' </summary>
-    Private Sub act_txtKZ_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtKZ_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtKZ.Leave
 
         Dim val As Double
 
@@ -651,7 +651,7 @@ Partial Public Class frmAttConf
     ''' dipsat_active_max. Unlike the passive fields, this handler leaves blnIsNewPrj as it is.
     ''' act_cmdModify_Click stores these active values into an event.
     ''' </summary>
-    Private Sub act_txtMG_X_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtMG_X_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtMG_X.Leave
 
         Dim val As Double
 
@@ -677,7 +677,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same as act_txtMG_X_Leave, for the active dipole Y component.
     ''' </summary>
-    Private Sub act_txtMG_Y_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtMG_Y_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtMG_Y.Leave
 
         Dim val As Double
 
@@ -703,7 +703,7 @@ Partial Public Class frmAttConf
     ''' <summary>
     ''' Same as act_txtMG_X_Leave, for the active dipole Z component.
     ''' </summary>
-    Private Sub act_txtMG_Z_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub act_txtMG_Z_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles act_txtMG_Z.Leave
 
         Dim val As Double
 

@@ -100,7 +100,7 @@ Partial Public Class frmAttConf
     '         Events management
     ' ------------------------------------
 
-    Private Sub gest_cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub gest_cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gest_cmdAdd.Click
         ' This function adds an event at a given time
         ' to the list of events
 
@@ -180,7 +180,7 @@ Partial Public Class frmAttConf
         gest_lstEvents.SelectedIndex = gest_lstEvents.Items.Count - 1
     End Sub
 
-    Private Sub gest_cmdRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub gest_cmdRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gest_cmdRemove.Click
         ' This function removes an event in the list of events
 
         Dim index As Short
@@ -210,7 +210,7 @@ Partial Public Class frmAttConf
 
     End Sub
 
-    Private Sub gest_cmdModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub gest_cmdModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gest_cmdModify.Click
         ' This function modifies the currently selected event
 
         Dim i As Integer
@@ -277,7 +277,7 @@ Partial Public Class frmAttConf
 
     End Sub
 
-    Private Sub gest_lstEvents_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub gest_lstEvents_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles gest_lstEvents.SelectedIndexChanged
         ' This function loads the data of the selected event
 
         ' Local variables
@@ -313,7 +313,7 @@ Partial Public Class frmAttConf
     End Sub
 
 
-    Private Sub gest_cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub gest_cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gest_cmdSave.Click
         Dim filename As String
         Dim index As Integer
 
@@ -394,7 +394,7 @@ filesave_Error:
 
     End Sub
 
-    Private Sub gest_cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub gest_cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gest_cmdOpen.Click
 
         Dim filename As String
         Dim index As Integer
@@ -475,7 +475,7 @@ filesave_Error:
 
     End Sub
 
-    Private Sub gest_txtTime_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub gest_txtTime_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles gest_txtTime.Leave
         Dim value As Long
 
         If IsNumeric(gest_txtTime.Text) Then
@@ -495,7 +495,7 @@ filesave_Error:
 
     End Sub
 
-    Private Sub cmd_quit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmd_quit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_quit.Click
         ' Hide rather than Close, for the same reason as frmAttConf_closed_Click.
         Me.Hide()
     End Sub
