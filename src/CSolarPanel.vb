@@ -59,6 +59,10 @@ Friend Class CSolarPanel
                     dipsat_normal.X = 0
                     dipsat_normal.Y = -1
                     dipsat_normal.Z = 0
+                Case "+ Z"
+                    dipsat_normal.Z = 1
+                Case "- Z"
+                    dipsat_normal.Z = -1
             End Select
         Else
             Select Case PanelDir
@@ -141,6 +145,10 @@ Friend Class CSolarPanel
                     dipsat_normal.X = 0
                     dipsat_normal.Y = -1
                     dipsat_normal.Z = 0
+                Case "+ Z"
+                    dipsat_normal.Z = 1
+                Case "- Z"
+                    dipsat_normal.Z = -1
             End Select
         Else
             Select Case PanelDir

@@ -177,11 +177,10 @@ Module Utilitaires
         ' Lines starting with "!" are comments and return "". Assigning that "" to a numeric field
         ' raises a conversion error, so a mismatched skip count fails at the next numeric read.
         If Left(aa, 1) <> "!" Then
-            ' Only the first 20 characters are kept, because save writes each value and then pads
+            ' Only the first 23 characters are kept, because save writes each value and then pads
             ' to column 24 before the label. For example, "0.35" followed by padding and "Body
-            ' mass" comes back as "0.35" plus trailing spaces. A value longer than 20 characters
-            ' is cut short.
-            Return Left(aa, 20)
+            ' mass" comes back as "0.35" plus trailing spaces.
+            Return Left(aa, 23)
 
         Else
             Return ""
@@ -191,7 +190,7 @@ Module Utilitaires
     End Function
 
     ''' <summary>
-    ''' Same as read_line, but without the 20-character cut, so text past column 20 is kept.
+    ''' Same as read_line, but without the 23-character cut, so text past column 23 is kept.
     ''' </summary>
     Public Function read_whole_line() As String
 
@@ -311,11 +310,13 @@ Module Utilitaires
         BodyInertia(0, 0) = read_line
         BodyInertia(1, 1) = read_line
         BodyInertia(2, 2) = read_line
-        ' Only the upper off-diagonal terms are read. The entries (1,0), (2,0) and (2,1) keep
-        ' whatever values they held before.
+        ' Only the upper off-diagonal terms are stored; the lower ones take the same values.
         BodyInertia(0, 1) = read_line
         BodyInertia(0, 2) = read_line
         BodyInertia(1, 2) = read_line
+        BodyInertia(1, 0) = BodyInertia(0, 1)
+        BodyInertia(2, 0) = BodyInertia(0, 2)
+        BodyInertia(2, 1) = BodyInertia(1, 2)
 
         'Gravity gradient
         strDummy = read_line()
@@ -565,8 +566,8 @@ Module Utilitaires
         PrintLine(1, "!")
         PrintLine(1, "! Central body geometry")
         PrintLine(1, "! ---------------------")
-        ' The value sits before column 24 and the label after it. read_line keeps only 20
-        ' characters, so a value must fit in 20 characters to be read back whole.
+        ' The value sits before column 24 and the label after it; read_line keeps the first 23
+        ' characters.
         PrintLine(1, BodyMass, TAB(24), "Body mass")
         PrintLine(1, Satellite.satBodyHeight, TAB(24), "Body height")
         PrintLine(1, Satellite.satBodyWidth, TAB(24), "Body width")

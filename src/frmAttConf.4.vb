@@ -313,7 +313,11 @@ Partial Public Class frmAttConf
         ' Row EventOrder - 1 and item EventOrder are the same slot, so the two lists stay aligned.
         ' The moved event is then selected again.
         gest_lstEvents.Items.Insert(EventOrder - 1, tmpEvent.EventName)
-        EventsList.Add(tmpEvent, , EventOrder)
+        If EventOrder > EventsList.Count Then
+            EventsList.Add(tmpEvent)
+        Else
+            EventsList.Add(tmpEvent, , EventOrder)
+        End If
         gest_lstEvents.SelectedIndex = EventOrder - 1
         EventsNumber = CShort(EventsList.Count)
 

@@ -428,6 +428,7 @@ filesave_Error:
 
             ' Clear the events list
             EventsList.Clear()
+            gest_lstEvents.Items.Clear()
 
             For index = 1 To EventsNumber
 

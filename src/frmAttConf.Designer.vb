@@ -391,7 +391,7 @@ Partial Class frmAttConf
         Me.mass_cmbBoomFace.BackColor = System.Drawing.SystemColors.Window
         Me.mass_cmbBoomFace.Cursor = System.Windows.Forms.Cursors.Default
         Me.mass_cmbBoomFace.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.mass_cmbBoomFace.Enabled = False
+        Me.mass_cmbBoomFace.Items.AddRange(New Object() {"+ X", "- X", "+ Y", "- Y", "+ Z", "- Z"})
         Me.mass_cmbBoomFace.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.mass_cmbBoomFace.ForeColor = System.Drawing.SystemColors.WindowText
         Me.mass_cmbBoomFace.Location = New System.Drawing.Point(392, 28)

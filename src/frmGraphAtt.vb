@@ -17,7 +17,7 @@ Partial Public Class frmGraphAtt
 
         txt_date_debut.Value = CDate(Format(a_date.day, " 00/") & Format(a_date.month, "00/") & Format(a_date.year, "0000 ") & Format(a_date.hour, "00:") & Format(a_date.minute, "00:") & Format(a_date.second, "00 "))
         ' By default the end time is one hour after the orbit epoch.
-        txt_date_fin.Value = CDate(Format(a_date.day, " 00/") & Format(a_date.month, "00/") & Format(a_date.year, "0000 ") & Format(a_date.hour + 1, "00:") & Format(a_date.minute, "00:") & Format(a_date.second, "00 "))
+        txt_date_fin.Value = txt_date_debut.Value.AddHours(1)
 
         cmbGeneral.Items.Add("xxxx")
         cmbGeneral.SelectedIndex = 0

@@ -441,6 +441,10 @@ Friend Class frmMain
         vect_face(3).X = -1.0#
         vect_face(4).Y = -1.0#
         vect_face(5).Z = -1.0#
+        ' The attitude form shows the defaults just loaded, and the synthesis (which places the
+        ' dampers along vect_face) is computed from them.
+        frmAttConf.update_attitude_conf()
+        frmAttConf.update_attitude_data_for_frmMain()
 
         For i = 0 To 5
             yi0(i) = 0.0#
@@ -977,18 +981,15 @@ Friend Class frmMain
         Dim i As Integer = 1
         Dim eventelem As CEvent = New CEvent
         cmdStop.Focus()
-        ' With events, each one is loaded in turn and runs until the time since start reaches its
-        ' EventTime (in days). After the last event, the clock keeps running with that
-        ' configuration.
+        ' With events, the clock runs until the time since start reaches the next event's
+        ' EventTime (in seconds), then that event is loaded. After the last event, the clock keeps
+        ' running with that configuration.
         If EventsNumber > 0 Then
             While (simloop)
                 While (simloop) And (i <= EventsNumber)
                     ' EventsList is read from index 1 to EventsNumber inclusive.
                     eventelem = CType(EventsList.Item(i), CEvent)
-                    eventelem.loadEvent()
-                    frmAttConf.update_attitude_conf()
-                    frmAttConf.update_attitude_data_for_frmMain()
-                    While (simloop) And (dblSimulationTime - dblSimulationStart) < eventelem.EventTime
+                    While (simloop) And (dblSimulationTime - dblSimulationStart) * secday < eventelem.EventTime
                         TickNow = GetTickCount
                         ticks = TickNow - TickLast
                         dblSimulationTime = dblSimulationTime + dblTimeStep * ticks / 1000
@@ -998,6 +999,11 @@ Friend Class frmMain
                         ' simloop; without it the loop would never end.
                         System.Windows.Forms.Application.DoEvents()
                     End While
+                    If simloop Then
+                        eventelem.loadEvent()
+                        frmAttConf.update_attitude_conf()
+                        frmAttConf.update_attitude_data_for_frmMain()
+                    End If
                     i = i + 1
                 End While
                 TickNow = GetTickCount
