@@ -98,9 +98,7 @@ Partial Public Class frmAttConf
 		' limit the text, so a panel changes only through Modify.
 		sp.PanelLength = mass_txtPanelLength.Text
 		sp.PanelWidth = mass_txtPanelWidth.Text
-		' Mass is stored as a whole number. CInt rounds half to even, so 2.5 becomes 2 and 3.5
-		' becomes 4.
-		sp.PanelMass = CInt(mass_txtPanelMass.Text)
+		sp.PanelMass = CSng(mass_txtPanelMass.Text)
 		sp.PanelFace = mass_cmbFace.Text
 		sp.PanelDir = mass_cmbDirection.Text
 		sp.PanelHpos = mass_cmbPosition.Text

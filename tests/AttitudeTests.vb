@@ -60,6 +60,7 @@ Public Class AttitudeTests
                    Enter(f.mass_txtBodyMass, "55")
                    Enter(f.mass_txtIxy, "0.25")
                    AddPanel(f.mass_optPanelType_1, "- Y", "1.5", "0.5", "2.5")
+                   Dim stepBefore = dblTimeStep
                    dblTimeStep = 5 / 86400
                    save_att_and_pwr_conf(file)
 
@@ -71,6 +72,7 @@ Public Class AttitudeTests
                    load_att_and_pwr_conf(file)
                    f.update_attitude_conf()
                    Assert.Equal(5 / 86400, dblTimeStep, 15)
+                   dblTimeStep = stepBefore
                    Assert.Equal("55.000", f.mass_txtBodyMass.Text)
                    Assert.Equal(0.25, BodyInertia(1, 0))
                    Assert.Equal({"1_Type2 [- Y]"}, f.mass_lstPanels.Items.Cast(Of String))
@@ -168,6 +170,7 @@ Public Class AttitudeTests
                    f.gest_lstEvents.SelectedIndex = 0
                    Raise(f.gest_cmdRemove, "OnClick")
                    f.gest_txtName.Text = Path.Combine(dir, "events.scn")
+                   File.Delete(f.gest_txtName.Text)
                    ClickAccepting(f.gest_cmdSave)
                    f.dlgScenarioOpen.FileName = f.gest_txtName.Text
                    ClickAccepting(f.gest_cmdOpen)
@@ -175,6 +178,7 @@ Public Class AttitudeTests
                    Assert.Equal(1, f.gest_lstEvents.Items.Count)
                    Assert.Equal(1, EventsList.Count)
                    Assert.Equal({120.0, 3.0}, {CType(EventsList(1), CEvent).EventTime, CType(EventsList(1), CEvent).EventJR(0)})
+                   EventsList.Clear() : f.gest_lstEvents.Items.Clear() : EventsNumber = 0
                End Sub)
     End Sub
 
@@ -189,6 +193,7 @@ Public Class AttitudeTests
                    Raise(f.gest_cmdAdd, "OnClick")
                    Enter(f.act_txtIRX, "1")
                    Forms.frmMain.cmdStop_test(Nothing, EventArgs.Empty)
+                   Dim stepBefore = dblTimeStep
                    dblTimeStep = 60 / 86400
 
                    ' One simulated minute a second; the run is paused once past 75 s.
@@ -206,6 +211,9 @@ Public Class AttitudeTests
                    Assert.All(early, Sub(x) Assert.Equal(1.0, x))
                    Assert.Equal(5.0, JR(0))
                    Assert.Equal("5.000", f.act_txtIRX.Text)
+                   EventsList.Clear() : f.gest_lstEvents.Items.Clear() : EventsNumber = 0
+                   dblTimeStep = stepBefore
+                   Forms.frmMain.cmdStop_test(Nothing, EventArgs.Empty)
                End Sub)
     End Sub
 End Class
