@@ -128,6 +128,10 @@ Public Class AttitudeTests
                    Raise(f.mass_cmdAddPanel, "OnClick")
                    Assert.Equal({"1_Type2 [+ Z]", "2_Type3 [- X : - Z]"}, f.mass_lstPanels.Items.Cast(Of String))
                    Assert.Equal(2, PanelsNumber)
+                   ' With the body axes inertial, a panel on the top face looks along +Z.
+                   Satellite.primaryAxis = ""
+                   Assert.Equal(0.0!, CType(SolarPanels(1), CSolarPanel).EarthIncidence(dblSimulationTime))
+                   Satellite.primaryAxis = "-z"
 
                    f.mass_lstPanels.SelectedIndex = 0
                    Enter(f.mass_txtPanelMass, "2.5")
@@ -214,6 +218,59 @@ Public Class AttitudeTests
                    EventsList.Clear() : f.gest_lstEvents.Items.Clear() : EventsNumber = 0
                    dblTimeStep = stepBefore
                    Forms.frmMain.cmdStop_test(Nothing, EventArgs.Empty)
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub TorqueCurvesAndReportAreComputedAndSaved()
+        UI.Run(Sub()
+                   NewProject()
+                   ' An epoch at 23:30: the default period of the curves ends the next day.
+                   Dim epochBefore = SatOrbit0.epoch
+                   SatOrbit0.epoch = 2457754.5 + 23.5 / 24
+                   Dim g = Forms.frmGraphAtt
+                   g.Show()
+                   Assert.Equal(g.txt_date_debut.Value.AddHours(1), g.txt_date_fin.Value)
+                   g.txt_date_fin.Value = g.txt_date_debut.Value.AddMinutes(10)
+                   g.updwTimeStep.SelectedIndex = 5
+                   g.cmbTorqueData.SelectedIndex = 3
+                   g.cmbTorqueAxis.SelectedIndex = 3
+                   Raise(g.cmdAdd, "OnClick")
+                   g.cmbTorqueData.SelectedIndex = 4
+                   g.cmbTorqueAxis.SelectedIndex = 0
+                   Raise(g.cmdAdd, "OnClick")
+                   Raise(g.cmdDraw, "OnClick")
+                   Assert.Equal({"T_Gravity gradient Total (N.m)", "T_Total X (N.m)"}, g.Graph.Series.Select(Function(x) x.Name))
+                   Assert.All(g.Graph.Series, Sub(x) Assert.Equal(11, x.Points.Count))
+                   Assert.NotEqual(0.0, g.Graph.Series(0).Points(0).YValues(0))
+                   Dim bmp = Path.Combine(dir, "Sans titre.bmp")
+                   File.Delete(bmp)
+                   g.dlgGraphSave.InitialDirectory = dir
+                   ClickAccepting(g.cmdSave)
+                   Assert.Equal("BM", File.ReadAllText(bmp).Substring(0, 2))
+
+                   Dim r = Forms.frmReportAtt
+                   r.Show()
+                   r.txt_date_fin.Value = r.txt_date_debut.Value.AddMinutes(10)
+                   r.updwTimeStep.SelectedIndex = 5
+                   Raise(r.cmdReport, "OnClick")
+                   Dim grid = CType(r.Controls.Find("grdReport", True)(0), DataGridView)
+                   Assert.Equal(11, grid.RowCount)
+                   Assert.Equal(Cgg.X, grid.Item(13, 10).Value)
+                   Dim csv = Path.Combine(dir, "Sans titre.csv")
+                   Dim xlsx = Path.Combine(dir, "report.xlsx")
+                   File.Delete(csv)
+                   File.Delete(xlsx)
+                   r.optText.Checked = True
+                   r.dlgReportSave.InitialDirectory = dir
+                   ClickAccepting(r.cmdSave)
+                   r.optExcel.Checked = True
+                   r.dlgReportSave.FileName = xlsx
+                   ClickAccepting(r.cmdSave)
+                   ' Header and 11 rows of date plus 20 torques, in both files.
+                   Assert.All(File.ReadAllLines(csv), Sub(l) Assert.Equal(21, l.Split(","c).Length))
+                   Assert.All(File.ReadAllLines(xlsx), Sub(l) Assert.Equal(21, l.Split(vbTab).Length))
+                   Assert.Equal({12, 12}, {File.ReadAllLines(csv).Length, File.ReadAllLines(xlsx).Length})
+                   SatOrbit0.epoch = epochBefore
                End Sub)
     End Sub
 End Class
