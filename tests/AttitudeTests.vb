@@ -197,7 +197,7 @@ Public Class AttitudeTests
                    Raise(f.gest_cmdAdd, "OnClick")
                    Enter(f.act_txtIRX, "1")
                    Forms.frmMain.cmdStop_test(Nothing, EventArgs.Empty)
-                   Dim stepBefore = dblTimeStep
+                   Dim stepBefore = dblTimeStep, orbitBefore = SatOrbit0
                    dblTimeStep = 60 / 86400
 
                    ' One simulated minute a second; the run is paused once past 75 s.
@@ -217,6 +217,7 @@ Public Class AttitudeTests
                    Assert.Equal("5.000", f.act_txtIRX.Text)
                    EventsList.Clear() : f.gest_lstEvents.Items.Clear() : EventsNumber = 0
                    dblTimeStep = stepBefore
+                   SatOrbit0 = orbitBefore
                    Forms.frmMain.cmdStop_test(Nothing, EventArgs.Empty)
                End Sub)
     End Sub
