@@ -47,7 +47,7 @@ Public Class CStar
             'initialisation par conversion des variables lues a partir de din80
             Dec = CSng(Abs(CSng(starDecd))) + CSng(starDecm) / 60 + CSng(starDecs) / 3600
             Dec = Dec * PI / 180
-            If CSng(starDecd) < 0 Then Dec = -Dec
+            If starDecd.Trim().StartsWith("-") Then Dec = -Dec
 
             ' 15° per hour, 0.25° per minute, 1/240° per second: 6 h 45 m 9 s gives 101.2875°.
             Ad = CSng(15 * CSng(starAdh) + 0.25 * CSng(starAdm) + (1 / 240) * CSng(starAds))

@@ -226,11 +226,11 @@ Module basCouples
 
         ' These lines rotate the local components into Earth-fixed axes. X and Y share the
         ' horizontal term and differ only by cos or sin of lon.
-        Bgeo.X = (((Bsum.X * Math.Cos(SatGeoPos.lat)) + (Bsum.Y * Math.Sin(SatGeoPos.lat))) * Math.Cos(lon)) _
+        Bgeo.X = (((Bsum.X * Math.Cos(SatGeoPos.lat * rad)) + (Bsum.Y * Math.Sin(SatGeoPos.lat * rad))) * Math.Cos(lon)) _
         - (Bsum.Z * Math.Sin(lon))
-        Bgeo.Y = (((Bsum.X * Math.Cos(SatGeoPos.lat)) + (Bsum.Y * Math.Sin(SatGeoPos.lat))) * Math.Sin(lon)) _
+        Bgeo.Y = (((Bsum.X * Math.Cos(SatGeoPos.lat * rad)) + (Bsum.Y * Math.Sin(SatGeoPos.lat * rad))) * Math.Sin(lon)) _
         + (Bsum.Z * Math.Cos(lon))
-        Bgeo.Z = (Bsum.X * Math.Sin(SatGeoPos.lat)) - (Bsum.Y * Math.Cos(SatGeoPos.lat))
+        Bgeo.Z = (Bsum.X * Math.Sin(SatGeoPos.lat * rad)) - (Bsum.Y * Math.Cos(SatGeoPos.lat * rad))
 
         coord_greenwich_gamma(time, Bgeo.X, Bgeo.Y, Bgeo.Z, Bsum.X, Bsum.Y, Bsum.Z)
 

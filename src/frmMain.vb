@@ -124,12 +124,13 @@ Friend Class frmMain
         simloop = False
     End Sub
     Public Sub cmdFwd_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFwd.Click
-        ' If no orbit type is selected, option 6 is forced, so the loop never runs without an
-        ' orbit type.
-        If Not (frmOrbit.optType_Orbit_0.Checked Or frmOrbit.optType_Orbit_1.Checked Or frmOrbit.optType_Orbit_2.Checked Or frmOrbit.optType_Orbit_3.Checked Or frmOrbit.optType_Orbit_4.Checked Or frmOrbit.optType_Orbit_5.Checked Or frmOrbit.optType_Orbit_6.Checked Or frmOrbit.optType_Orbit_7.Checked) Then
+        ' If no orbit was set (no name and no orbit type), option 6 is forced, so the loop never
+        ' runs without an orbit. The run then moves the orbit SatOrbit0 holds.
+        If SatOrbit0.Name Is Nothing And Not (frmOrbit.optType_Orbit_0.Checked Or frmOrbit.optType_Orbit_1.Checked Or frmOrbit.optType_Orbit_2.Checked Or frmOrbit.optType_Orbit_3.Checked Or frmOrbit.optType_Orbit_4.Checked Or frmOrbit.optType_Orbit_5.Checked Or frmOrbit.optType_Orbit_6.Checked Or frmOrbit.optType_Orbit_7.Checked) Then
             frmOrbit.optType_Orbit_6.Checked = True
             Sim_update()
         End If
+        SatOrbit.Name = SatOrbit0.Name
 
         cmdFwd.Enabled = False
         ' TickLast is reset here so that time spent paused is not counted. Otherwise the first

@@ -282,8 +282,6 @@ Partial Friend Class frmOrbit
                 txtW.ReadOnly = True
                 lblW.Enabled = False
 
-                SatOrbit0.epoch = 18500
-
                 txtA.Text = CStr(500)
                 txtE.Text = CStr(0.74096938)
                 txtRAAN.Text = CStr(100)
@@ -305,9 +303,9 @@ Partial Friend Class frmOrbit
 
             End If
 		ElseIf optMain_1.Checked Then
-			' The selected index, as text, is searched for in data_norad. The 166 characters
+			' The selected name is searched for in data_norad. The 166 characters
 			' starting at its first match are parsed as the record.
-			strSatName = lstSatellites.SelectedIndex.ToString()
+			strSatName = lstSatellites.SelectedItem
             norad_to_Orbit(Mid(data_norad, InStr(data_norad, strSatName), 166), SatOrbit0)
 
             txtName.Text = SatOrbit0.Name
@@ -316,7 +314,7 @@ Partial Friend Class frmOrbit
 		Call convert_Julian_Gregorian(SatOrbit0.epoch, last_date)
         txtEpochDate.Text = VB.Format(last_date.day, "00") & "-" & VB.Format(last_date.month, "00") & "-" & VB.Format(last_date.year, "0000")
         txtEpochTime.Text = VB.Format(last_date.hour, "00") & ":" & VB.Format(last_date.minute, "00") & ":" & VB.Format(last_date.second, "00")
-		txtNoradEpoch.Text = VB.Right(CStr(last_date.year), 2) & Format(SatOrbit0.epoch - convert_Gregorian_Julian(last_date) + 1, "000.00000000")
+		txtNoradEpoch.Text = VB.Right(CStr(last_date.year), 2) & Format(SatOrbit0.epoch - convert_Gregorian_Julian(New udtDate With {.year = last_date.year, .month = 1, .day = 1}) + 1, "000.00000000")
 		' Fixed decimal counts keep each field the same width whichever source filled SatOrbit0.
 		txtA.Text = Format(SatOrbit0.SemiMajor_Axis, "#0.000")
 		txtE.Text = Format(SatOrbit0.Eccentricity, "#0.00000")

@@ -249,6 +249,8 @@ Private Sub select_orbit_type()
 
         End With
     End If
+    SatOrbit0.Name = SatOrbit.Name
+    txtName.Text = SatOrbit0.Name
 
 
     '-----on remet à jour les valeurs des parametres
@@ -446,8 +448,7 @@ Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.Event
 
         End If
 
-        ' Text is set first, so a value that matches none of the cases below still appears in the
-        ' combo. A matching value then also sets SelectedIndex.
+        ' Setting Text selects the matching item; the list handlers then pass it to Satellite.
         cmbPrinAxis.Text = .primaryAxis
         cmbPrinOrient.Text = .primaryDir
         cmbOptAxis.Text = .secondaryAxis
@@ -458,60 +459,6 @@ Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.Event
 
     Update_OrbitWindow()
 
-    If Satellite.primaryAxis <> "" Then
-        prinAxis = Satellite.primaryAxis
-        ' These indices must follow the item order of the combo boxes: x, y, z, -x, -y, -z for the
-        ' axes, and nadir through ground speed (0 to 7) for the directions.
-        Select Case prinAxis
-            Case "x" : Me.cmbPrinAxis.SelectedIndex = 0
-            Case "y" : Me.cmbPrinAxis.SelectedIndex = 1
-            Case "z" : Me.cmbPrinAxis.SelectedIndex = 2
-            Case "-x" : Me.cmbPrinAxis.SelectedIndex = 3
-            Case "-y" : Me.cmbPrinAxis.SelectedIndex = 4
-            Case "-z" : Me.cmbPrinAxis.SelectedIndex = 5
-        End Select
-
-    End If
-
-    If Satellite.primaryDir <> "" Then
-        prinOrient = Satellite.primaryDir
-        Select Case prinOrient
-            Case "nadir" : Me.cmbPrinOrient.SelectedIndex = 0
-            Case "sun-pointing" : Me.cmbPrinOrient.SelectedIndex = 1
-            Case "moon-pointing" : Me.cmbPrinOrient.SelectedIndex = 2
-            Case "velocity" : Me.cmbPrinOrient.SelectedIndex = 3
-            Case "inertial x" : Me.cmbPrinOrient.SelectedIndex = 4
-            Case "inertial y" : Me.cmbPrinOrient.SelectedIndex = 5
-            Case "inertial z" : Me.cmbPrinOrient.SelectedIndex = 6
-            Case "ground speed" : Me.cmbPrinOrient.SelectedIndex = 7
-        End Select
-    End If
-    If Satellite.secondaryAxis <> "" Then
-        optAxis = Satellite.secondaryAxis
-        Select Case optAxis
-            Case "x" : Me.cmbOptAxis.SelectedIndex = 0
-            Case "y" : Me.cmbOptAxis.SelectedIndex = 1
-            Case "z" : Me.cmbOptAxis.SelectedIndex = 2
-            Case "-x" : Me.cmbOptAxis.SelectedIndex = 3
-            Case "-y" : Me.cmbOptAxis.SelectedIndex = 4
-            Case "-z" : Me.cmbOptAxis.SelectedIndex = 5
-        End Select
-    End If
-    If Satellite.secondaryDir <> "" Then
-        optOrient = Satellite.secondaryDir
-        Select Case optOrient
-            Case "nadir" : Me.cmbOptOrient.SelectedIndex = 0
-            Case "sun-pointing" : Me.cmbOptOrient.SelectedIndex = 1
-            Case "moon-pointing" : Me.cmbOptOrient.SelectedIndex = 2
-            Case "velocity" : Me.cmbOptOrient.SelectedIndex = 3
-            Case "inertial x" : Me.cmbOptOrient.SelectedIndex = 4
-            Case "inertial y" : Me.cmbOptOrient.SelectedIndex = 5
-            Case "inertial z" : Me.cmbOptOrient.SelectedIndex = 6
-            Case "ground speed" : Me.cmbOptOrient.SelectedIndex = 7
-
-
-        End Select
-    End If
     Exit Sub
 
 ErrorHandler:

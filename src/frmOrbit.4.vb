@@ -107,19 +107,19 @@ Partial Friend Class frmOrbit
 
         If allow_event = True Then
             strSatName = lstSatellites.SelectedItem
-            txtName.Text = SatOrbit0.Name
             ' Takes the 166 characters starting at the first match of the name. If two records
             ' share a name, the first one wins.
             strNoradElement = Mid(data_norad, InStr(data_norad, strSatName), 166)
             txtNORAD.Text = strNoradElement
             norad_to_Orbit(strNoradElement, SatOrbit0)
+            txtName.Text = SatOrbit0.Name
 
             convert_Julian_Gregorian(SatOrbit0.epoch, udtDateLocale)
 
             txtEpochDate.Text = Format(udtDateLocale.day, "00") & "-" & Format(udtDateLocale.month, "00") & "-" & Format(udtDateLocale.year, "0000")
             txtEpochTime.Text = Format(udtDateLocale.hour, "00") & ":" & Format(udtDateLocale.minute, "00") & ":" & Format(udtDateLocale.second, "00")
 
-            txtNoradEpoch.Text = Strings.Right(udtDateLocale.year, 2) & Format(SatOrbit0.epoch - convert_Gregorian_Julian(udtDateLocale) + 1, "000.00000000")
+            txtNoradEpoch.Text = Strings.Right(udtDateLocale.year, 2) & Format(SatOrbit0.epoch - convert_Gregorian_Julian(New udtDate With {.year = udtDateLocale.year, .month = 1, .day = 1}) + 1, "000.00000000")
 
             cmbSemiMajor.SelectedIndex = 4
             ' Index 4 makes this field show mean motion. 1440 minutes per day divided by a period
@@ -157,6 +157,12 @@ Partial Friend Class frmOrbit
         txtI.Text = Format(SatOrbit0.Inclination, "#0.0000")
         txtW.Text = Format(SatOrbit0.Argument_Perigee, "#0.0000")
         txtBstar.Text = Format(SatOrbit0.bstar, "#0.000000")
+        txtName.Text = SatOrbit0.Name
+        txtA.Text = Format(1440 / get_period(SatOrbit0), "#0.00000000")
+        txtE.Text = Format(SatOrbit0.Eccentricity, "#0.000000")
+        txtRAAN.Text = Format(SatOrbit0.RAAN, "#0.0000")
+        txtMu.Text = Format(SatOrbit0.Mean_Anomaly, "#0.0000")
+        cmbTime_SelectedIndexChanged(cmbTime, New System.EventArgs())
 
     End Sub
 

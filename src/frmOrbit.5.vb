@@ -281,17 +281,18 @@ Partial Friend Class frmOrbit
             If cmbChange.Text = axis(k) Then i = k
         Next
 
-        ' Rebuilding and setting cmbChange raises its own handler. With indexChange False that
-        ' handler does nothing, and the calling handler sets it back to True afterwards.
+        ' Rebuilding cmbChange and keeping its choice raise its own handler. With indexChange False
+        ' that handler does nothing, and the calling handler sets it back to True afterwards.
         indexChange = False  'permet de ne pas boucler infiniment !!
         cmbChange.Items.Clear()
         For k = valDown To UBound(axis)
             If (Not j = k) And (Not j + 3 = k) Then cmbChange.Items.Add(axis(k))
         Next
         ' The other combo keeps its current choice if it is still allowed, otherwise it falls back
-        ' to its first remaining item. If its text matched no entry, i stays 0.
+        ' to its first remaining item through its own handler, which passes it to Satellite. If
+        ' its text matched no entry, i stays 0.
         If (i <> j) And (i <> j + 3) Then cmbChange.Text = axis(i) _
-        Else cmbChange.SelectedIndex = 0
+        Else indexChange = True : cmbChange.SelectedIndex = 0
     End Sub
     Private Sub ComboBoxOrientChanges(ByRef cmbDepend As System.Windows.Forms.ComboBox, ByRef cmbChange As System.Windows.Forms.ComboBox)
         Dim i, j, valDown As Integer
@@ -311,7 +312,7 @@ Partial Friend Class frmOrbit
         Next
 
         If i <> j Then cmbChange.Text = orientation(i) _
-        Else cmbChange.SelectedIndex = 0
+        Else indexChange = True : cmbChange.SelectedIndex = 0
     End Sub
     Private Sub ChangeColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeColor.Click
         If ColorBox.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
