@@ -23,6 +23,8 @@ Module Utilitaires
         forceDotCulture.NumberFormat.NumberDecimalSeparator = "."
         ' assign the local user culture to dot-based culture
         Windows.Forms.Application.CurrentCulture = forceDotCulture
+        ' Mono's Application.CurrentCulture does not reach the thread, so it is set as well.
+        Threading.Thread.CurrentThread.CurrentCulture = forceDotCulture
         '' for other threads, assign the mycurrentthread culture individually, or globally at start
         ' (note: using System.Globalization.CultureInfo.CurrentCulture was not working either...)
     End Sub

@@ -2,8 +2,12 @@ Module basOrbitography
     ' TODO Orbit: the missing orbit mechanics module and the orbit window's jobs
     Public Const WGS84_a As Double = 6378.137
     Sub convert_Julian_Gregorian(ByVal jd As Double, ByRef d As udtDate)
+        Dim dt As Date = New Date(2000, 1, 1, 12, 0, 0).AddSeconds(Math.Round((jd - 2451545.0#) * 86400.0#))
+        d.year = dt.Year : d.month = dt.Month : d.day = dt.Day
+        d.hour = dt.Hour : d.minute = dt.Minute : d.second = dt.Second
     End Sub
     Function convert_Gregorian_Julian(ByVal d As udtDate) As Double
+        Return 2451545.0# + (DateSerial(d.year, d.month, d.day).AddHours(d.hour).AddMinutes(d.minute).AddSeconds(d.second) - New Date(2000, 1, 1, 12, 0, 0)).TotalDays
     End Function
     Sub update_CurrentDate(ByVal jd As Double)
     End Sub

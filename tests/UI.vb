@@ -10,6 +10,7 @@ Friend Module UI
     Private ReadOnly work As New BlockingCollection(Of Action)
     Private uiThread As Thread
     Private started As Boolean
+    Private uiError As Exception
 
     Public Sub Run(ByVal action As Action)
         SyncLock work
@@ -19,6 +20,7 @@ Friend Module UI
                                               a()
                                           Next
                                       End Sub)
+                AddHandler Application.ThreadException, Sub(sender, e) uiError = e.Exception
                 uiThread.SetApartmentState(ApartmentState.STA)
                 uiThread.IsBackground = True
                 uiThread.Start()
@@ -33,11 +35,13 @@ Friend Module UI
                              Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Simusat.frmMain).Assembly.Location)
                              Forms.frmFirst.Show()
                          End If
-                         action()
+                         If uiError Is Nothing Then action()
                          Application.DoEvents()
                      Catch ex As Exception
                          failure = ex
                      Finally
+                         If uiError IsNot Nothing Then failure = uiError
+                         uiError = Nothing
                          finished.Set()
                      End Try
                  End Sub)
