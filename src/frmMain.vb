@@ -348,7 +348,8 @@ Friend Class frmMain
 #Region "frmMain - Misc"
 
     Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        frmFirst.Hide()
+        ' Mono raises Shown inside Show, while frmFirst is still loading, so the hide is posted.
+        frmFirst.BeginInvoke(New MethodInvoker(AddressOf frmFirst.Hide))
     End Sub
     Private Sub frmMain_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.GotFocus
         Sim_update()

@@ -34,9 +34,10 @@ Friend Module UI
                              started = True
                              Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Simusat.frmMain).Assembly.Location)
                              Forms.frmFirst.Show()
+                             For i = 1 To 50 : Application.DoEvents() : Threading.Thread.Sleep(20) : Next
                          End If
                          If uiError Is Nothing Then action()
-                         Application.DoEvents()
+                         For i = 1 To 50 : Application.DoEvents() : Threading.Thread.Sleep(20) : Next
                      Catch ex As Exception
                          failure = ex
                      Finally
