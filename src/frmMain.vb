@@ -224,6 +224,7 @@ Friend Class frmMain
         ' frame is not drawn at a stale size.
         width = frmDisplay.picMapView.Width
         height = frmDisplay.picMapView.Height
+        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
         resizeGLWindow(width, height)
 
         Sim_update()
@@ -245,6 +246,7 @@ Friend Class frmMain
 
         width = frmDisplay.picMapView.Width
         height = frmDisplay.picMapView.Height
+        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
         resizeGLWindow(width, height)
 
         Sim_update()
@@ -262,6 +264,7 @@ Friend Class frmMain
 
         width = frmDisplay.picMapView.Width
         height = frmDisplay.picMapView.Height
+        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
         resizeGLWindow(width, height)
 
         Sim_update()
@@ -926,6 +929,7 @@ Friend Class frmMain
                 With .picMapView
                     ' The GL window is resized after the view switch, because the chosen view
                     ' decides how picMapView is drawn.
+                    Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
                     resizeGLWindow(.Width, .Height)
                 End With
 

@@ -175,6 +175,12 @@ Namespace Tao.OpenGl
         Public Shared Sub glTexParameteri(target As Integer, pname As Integer, param As Integer)
         End Sub
 
+        ' Display
+        Public Const GL_LIGHT0 As Integer = &H4000
+        Public Const GL_POSITION As Integer = &H1203
+        Public Shared Sub glLightfv(light As Integer, pname As Integer, params As Single())
+        End Sub
+
     End Class
 
     ''' <summary>GLU entry points (glu32). They do nothing.</summary>
