@@ -1,9 +1,7 @@
-Imports System.Reflection
-
 Public Class DisplayTests
     ' The user's mouse on picMapView: raises the form's (private) mouse handler.
     Private Shared Sub Mouse(ByVal handler As String, ByVal button As MouseButtons, ByVal x As Integer, ByVal y As Integer)
-        GetType(frmDisplay).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.frmDisplay, New Object() {Forms.frmDisplay.picMapView, New MouseEventArgs(button, 1, x, y, 0)})
+        GetType(frmDisplay).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms.frmDisplay, New Object() {Forms.frmDisplay.picMapView, New MouseEventArgs(button, 1, x, y, 0)})
     End Sub
 
     <Fact>
