@@ -225,6 +225,7 @@ Friend Class frmMain
         ' frame is not drawn at a stale size.
         width = frmDisplay.picMapView.Width
         height = frmDisplay.picMapView.Height
+        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
         resizeGLWindow(width, height)
 
         Sim_update()
@@ -246,6 +247,7 @@ Friend Class frmMain
 
         width = frmDisplay.picMapView.Width
         height = frmDisplay.picMapView.Height
+        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
         resizeGLWindow(width, height)
 
         Sim_update()
@@ -263,6 +265,7 @@ Friend Class frmMain
 
         width = frmDisplay.picMapView.Width
         height = frmDisplay.picMapView.Height
+        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
         resizeGLWindow(width, height)
 
         Sim_update()
@@ -349,7 +352,8 @@ Friend Class frmMain
 #Region "frmMain - Misc"
 
     Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        frmFirst.Hide()
+        ' Mono raises Shown inside Show, while frmFirst is still loading, so the hide is posted.
+        frmFirst.BeginInvoke(New MethodInvoker(AddressOf frmFirst.Hide))
     End Sub
     Private Sub frmMain_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.GotFocus
         Sim_update()
@@ -927,6 +931,7 @@ Friend Class frmMain
                 With .picMapView
                     ' The GL window is resized after the view switch, because the chosen view
                     ' decides how picMapView is drawn.
+                    Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
                     resizeGLWindow(.Width, .Height)
                 End With
 
