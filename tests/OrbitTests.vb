@@ -7,6 +7,28 @@ Imports System.Reflection
 ''' rules of the orbit module they rest on.
 ''' </summary>
 Public Class OrbitTests
+    Implements IDisposable
+    Private state As Object()
+
+    ''' <summary>The program's state as each test finds it, put back after it for the other tests.</summary>
+    Public Sub New()
+        UI.Run(Sub() state = {SatOrbit0, SatOrbit, dblSimulationStart, dblSimulationTime, SunPow, Albedo_month.Clone(), IR_month.Clone(),
+                              Satellite.primaryAxis, Satellite.primaryDir, Satellite.secondaryAxis, Satellite.secondaryDir})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub()
+                   SatOrbit0 = state(0) : SatOrbit = state(1) : dblSimulationStart = state(2) : dblSimulationTime = state(3) : SunPow = state(4)
+                   Albedo_month = state(5) : IR_month = state(6)
+                   Satellite.primaryAxis = state(7) : Satellite.primaryDir = state(8) : Satellite.secondaryAxis = state(9) : Satellite.secondaryDir = state(10)
+                   orbit_checked = New Double(7) {}
+                   ' A new orbit window, as at start
+                   Forms.frmOrbit = Nothing
+                   Forms.frmOrbit.Update_OrbitWindow()
+                   update_CurrentDate(dblSimulationTime)
+               End Sub)
+    End Sub
+
     Private Const Iss As String = "ISS (ZARYA)" & vbCrLf &
         "1 25544U 98067A   08264.51782528 -.00002182  00000-0 -11606-4 0  2927" & vbCrLf &
         "2 25544  51.6416 247.4627 0006703 130.5360 325.0288 15.72125391563537"
@@ -247,7 +269,6 @@ Public Class OrbitTests
         Assert.Equal(0, vctDot(pos, vel), 9)
 
         ' The sun-synchronous sizing of the orbit window turns the node 360 deg a year
-        Dim saved = SatOrbit0
         SatOrbit0 = New orbit With {.SemiMajor_Axis = 7178.137, .Inclination = Math.Acos(-7178.137 ^ 3.5 * 4.773624117289E-15) * deg, .epoch = 2457754.5}
         update_Orbit(2457755.5, o)
         Assert.Equal(360 / 365.25, o.RAAN, 5)
@@ -256,7 +277,6 @@ Public Class OrbitTests
         SatOrbit0.Inclination = Math.Acos(Math.Sqrt(0.2)) * deg
         update_Orbit(2457764.5, o)
         Assert.Equal(0, Math.Min(o.Argument_Perigee, 360 - o.Argument_Perigee), 9)
-        SatOrbit0 = saved
     End Sub
 
     <Fact>
