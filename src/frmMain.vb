@@ -124,12 +124,13 @@ Friend Class frmMain
         simloop = False
     End Sub
     Public Sub cmdFwd_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFwd.Click
-        ' If no orbit type is selected, option 6 is forced, so the loop never runs without an
-        ' orbit type.
-        If Not (frmOrbit.optType_Orbit_0.Checked Or frmOrbit.optType_Orbit_1.Checked Or frmOrbit.optType_Orbit_2.Checked Or frmOrbit.optType_Orbit_3.Checked Or frmOrbit.optType_Orbit_4.Checked Or frmOrbit.optType_Orbit_5.Checked Or frmOrbit.optType_Orbit_6.Checked Or frmOrbit.optType_Orbit_7.Checked) Then
+        ' If no orbit was set (no name and no orbit type), option 6 is forced, so the loop never
+        ' runs without an orbit. The run then moves the orbit SatOrbit0 holds.
+        If SatOrbit0.Name Is Nothing And Not (frmOrbit.optType_Orbit_0.Checked Or frmOrbit.optType_Orbit_1.Checked Or frmOrbit.optType_Orbit_2.Checked Or frmOrbit.optType_Orbit_3.Checked Or frmOrbit.optType_Orbit_4.Checked Or frmOrbit.optType_Orbit_5.Checked Or frmOrbit.optType_Orbit_6.Checked Or frmOrbit.optType_Orbit_7.Checked) Then
             frmOrbit.optType_Orbit_6.Checked = True
             Sim_update()
         End If
+        SatOrbit.Name = SatOrbit0.Name
 
         cmdFwd.Enabled = False
         ' TickLast is reset here so that time spent paused is not counted. Otherwise the first
@@ -224,6 +225,7 @@ Friend Class frmMain
         ' frame is not drawn at a stale size.
         width = frmDisplay.picMapView.Width
         height = frmDisplay.picMapView.Height
+        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
         resizeGLWindow(width, height)
 
         Sim_update()
@@ -245,6 +247,7 @@ Friend Class frmMain
 
         width = frmDisplay.picMapView.Width
         height = frmDisplay.picMapView.Height
+        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
         resizeGLWindow(width, height)
 
         Sim_update()
@@ -262,6 +265,7 @@ Friend Class frmMain
 
         width = frmDisplay.picMapView.Width
         height = frmDisplay.picMapView.Height
+        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
         resizeGLWindow(width, height)
 
         Sim_update()
@@ -348,7 +352,8 @@ Friend Class frmMain
 #Region "frmMain - Misc"
 
     Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        frmFirst.Hide()
+        ' Mono raises Shown inside Show, while frmFirst is still loading, so the hide is posted.
+        frmFirst.BeginInvoke(New MethodInvoker(AddressOf frmFirst.Hide))
     End Sub
     Private Sub frmMain_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.GotFocus
         Sim_update()
@@ -930,6 +935,7 @@ Friend Class frmMain
                 With .picMapView
                     ' The GL window is resized after the view switch, because the chosen view
                     ' decides how picMapView is drawn.
+                    Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
                     resizeGLWindow(.Width, .Height)
                 End With
 
