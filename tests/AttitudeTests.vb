@@ -225,6 +225,8 @@ Public Class AttitudeTests
     Public Sub TorqueCurvesAndReportAreComputedAndSaved()
         UI.Run(Sub()
                    NewProject()
+                   ' A product of inertia gives a gravity gradient torque with -z to nadir.
+                   Enter(Forms.frmAttConf.mass_txtIxz, "0.5")
                    ' An epoch at 23:30: the default period of the curves ends the next day.
                    Dim epochBefore = SatOrbit0.epoch
                    SatOrbit0.epoch = 2457754.5 + 23.5 / 24
@@ -242,7 +244,7 @@ Public Class AttitudeTests
                    Raise(g.cmdDraw, "OnClick")
                    Assert.Equal({"T_Gravity gradient Total (N.m)", "T_Total X (N.m)"}, g.Graph.Series.Select(Function(x) x.Name))
                    Assert.All(g.Graph.Series, Sub(x) Assert.Equal(11, x.Points.Count))
-                   Assert.NotEqual(0.0, g.Graph.Series(0).Points(0).YValues(0))
+                   Assert.InRange(g.Graph.Series(0).Points(0).YValues(0), 0.000000001, 0.001)
                    Dim bmp = Path.Combine(dir, "Sans titre.bmp")
                    File.Delete(bmp)
                    g.dlgGraphSave.InitialDirectory = dir
