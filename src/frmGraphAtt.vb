@@ -202,7 +202,8 @@ Partial Public Class frmGraphAtt
         Cursor = Cursors.WaitCursor
 
         julienne = julian_start
-        Do While julienne <= julian_stop
+        ' Half a step of slack: the sums of steps drift from julian_stop by rounding.
+        Do While julienne <= julian_stop + pas / 2
 
             update_Sun(julienne, SunPos)
             SatOrbit = Satellite.getOrbit(julienne)

@@ -201,7 +201,8 @@ Friend Class frmReportAtt
         ' rows; equal start and end dates give a single row.
         JD = jd_debut
         x = 0
-        Do While JD <= jd_fin
+        ' Half a step of slack: the sums of steps drift from jd_fin by rounding.
+        Do While JD <= jd_fin + pas_jour / 2
 
             ' Calcul de la position du Soleil
             update_Sun(JD, SunPos)

@@ -233,8 +233,10 @@ Public Class AttitudeTests
                    Dim g = Forms.frmGraphAtt
                    g.Show()
                    Assert.Equal(g.txt_date_debut.Value.AddHours(1), g.txt_date_fin.Value)
-                   g.txt_date_fin.Value = g.txt_date_debut.Value.AddMinutes(10)
-                   g.updwTimeStep.SelectedIndex = 5
+                   ' One hour in 600 s steps.
+                   g.txt_date_debut.Value = New Date(2017, 1, 1)
+                   g.txt_date_fin.Value = New Date(2017, 1, 1, 1, 0, 0)
+                   g.updwTimeStep.SelectedIndex = 2
                    g.cmbTorqueData.SelectedIndex = 3
                    g.cmbTorqueAxis.SelectedIndex = 3
                    Raise(g.cmdAdd, "OnClick")
@@ -243,7 +245,7 @@ Public Class AttitudeTests
                    Raise(g.cmdAdd, "OnClick")
                    Raise(g.cmdDraw, "OnClick")
                    Assert.Equal({"T_Gravity gradient Total (N.m)", "T_Total X (N.m)"}, g.Graph.Series.Select(Function(x) x.Name))
-                   Assert.All(g.Graph.Series, Sub(x) Assert.Equal(11, x.Points.Count))
+                   Assert.All(g.Graph.Series, Sub(x) Assert.Equal(7, x.Points.Count))
                    Assert.InRange(g.Graph.Series(0).Points(0).YValues(0), 0.000000001, 0.001)
                    Dim bmp = Path.Combine(dir, "Sans titre.bmp")
                    File.Delete(bmp)
@@ -253,12 +255,13 @@ Public Class AttitudeTests
 
                    Dim r = Forms.frmReportAtt
                    r.Show()
-                   r.txt_date_fin.Value = r.txt_date_debut.Value.AddMinutes(10)
-                   r.updwTimeStep.SelectedIndex = 5
+                   r.txt_date_debut.Value = New Date(2017, 1, 1)
+                   r.txt_date_fin.Value = New Date(2017, 1, 1, 1, 0, 0)
+                   r.updwTimeStep.SelectedIndex = 2
                    Raise(r.cmdReport, "OnClick")
                    Dim grid = CType(r.Controls.Find("grdReport", True)(0), DataGridView)
-                   Assert.Equal(11, grid.RowCount)
-                   Assert.Equal(Cgg.X, grid.Item(13, 10).Value)
+                   Assert.Equal(7, grid.RowCount)
+                   Assert.Equal(Cgg.X, grid.Item(13, 6).Value)
                    Dim csv = Path.Combine(dir, "Sans titre.csv")
                    Dim xlsx = Path.Combine(dir, "report.xlsx")
                    File.Delete(csv)
@@ -269,10 +272,10 @@ Public Class AttitudeTests
                    r.optExcel.Checked = True
                    r.dlgReportSave.FileName = xlsx
                    ClickAccepting(r.cmdSave)
-                   ' Header and 11 rows of date plus 20 torques, in both files.
+                   ' Header and 7 rows of date plus 20 torques, in both files.
                    Assert.All(File.ReadAllLines(csv), Sub(l) Assert.Equal(21, l.Split(","c).Length))
                    Assert.All(File.ReadAllLines(xlsx), Sub(l) Assert.Equal(21, l.Split(vbTab).Length))
-                   Assert.Equal({12, 12}, {File.ReadAllLines(csv).Length, File.ReadAllLines(xlsx).Length})
+                   Assert.Equal({8, 8}, {File.ReadAllLines(csv).Length, File.ReadAllLines(xlsx).Length})
                    SatOrbit0.epoch = epochBefore
                End Sub)
     End Sub
