@@ -86,7 +86,7 @@ Friend Class CSolarPanel
 
         'vector_cos vers pan_normal vector
 
-        EarthIncidence = CSng(Math.Acos(vctDot(EarthIncidenceVec, dipsat_normal) / vctNorme(EarthIncidenceVec) / vctNorme(dipsat_normal)))
+        EarthIncidence = CSng(Math.Acos(Math.Max(-1, Math.Min(1, vctDot(EarthIncidenceVec, dipsat_normal) / vctNorme(EarthIncidenceVec) / vctNorme(dipsat_normal)))))
         printOnConsoleIfBebugMode("EarthIncidence for EarthIncidence is:" & EarthIncidence.ToString)
     End Function
 
@@ -154,7 +154,7 @@ Friend Class CSolarPanel
                     dipsat_normal.Z = -1
             End Select
         End If
-        SunIncidence = CSng(Math.Acos(vctDot(SunIncidenceVec, dipsat_normal) / vctNorme(SunIncidenceVec) / vctNorme(dipsat_normal)))
+        SunIncidence = CSng(Math.Acos(Math.Max(-1, Math.Min(1, vctDot(SunIncidenceVec, dipsat_normal) / vctNorme(SunIncidenceVec) / vctNorme(dipsat_normal)))))
 
     End Function
 

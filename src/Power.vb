@@ -473,7 +473,7 @@ Module power
 
             ' vbody entries are unit normals, so this is the angle between the body-frame sun
             ' direction and the face normal.
-            tetaface(t) = CSng(Math.Acos(vctDot(satpossun, vbody(t)) / vctNorme(satpossun) / vctNorme(vbody(t))))
+            tetaface(t) = CSng(Math.Acos(Math.Max(-1, Math.Min(1, vctDot(satpossun, vbody(t)) / vctNorme(satpossun) / vctNorme(vbody(t))))))
             solphir(t) = CSng(flux_solaire * Math.Cos(tetaface(t)) * surf(t) * BodyAlf(t))
 
             If (blnEclipse = True) Or (Math.Cos(tetaface(t)) <= 0) Then solphir(t) = 0
@@ -487,7 +487,7 @@ Module power
             satearth.Y = u_vector_face.Y
             satearth.Z = u_vector_face.Z
 
-            earthsatantang(t) = CSng(Math.Acos(vctDot(satearth, vbody(t)) / vctNorme(satearth) / vctNorme(vbody(t))))
+            earthsatantang(t) = CSng(Math.Acos(Math.Max(-1, Math.Min(1, vctDot(satearth, vbody(t)) / vctNorme(satearth) / vctNorme(vbody(t))))))
             ' facteur_vue expects degrees. Albedo is absorbed with BodyAlf, Earth IR with BodyEps.
             albfir(t) = CSng(flux_albedo * facteur_vue(CSng(earthsatantang(t) * 180 / Math.PI)) * surf(t) * BodyAlf(t))
             irfir(t) = CSng(flux_ir * facteur_vue(CSng(earthsatantang(t) * 180 / Math.PI)) * surf(t) * BodyEps(t))

@@ -108,7 +108,7 @@ Friend Class frmMain
         ' Steps back exactly one dblTimeStep (in days); there is no lower bound, so time can go
         ' before the start date.
         dblSimulationTime = dblSimulationTime - dblTimeStep
-        Sim_update()
+        Sim_update(dblTimeStep)
     End Sub
     Private Sub cmdStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStop.Click
         cmdFwd.Enabled = True
@@ -150,7 +150,7 @@ Friend Class frmMain
         ' Steps forward exactly one dblTimeStep, independent of wall-clock time, unlike the
         ' continuous loop.
         dblSimulationTime = dblSimulationTime + dblTimeStep
-        Sim_update()
+        Sim_update(dblTimeStep)
     End Sub
 
 #End Region 'frmMain - Buttons
@@ -339,6 +339,7 @@ Friend Class frmMain
         frmReportPwr.Focus()
     End Sub
     Private Sub cmdPowerDiagram_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPowerDiagram.Click
+        frmPowerDiagram.update_panels()
         frmPowerDiagram.Show()
         frmPowerDiagram.Focus()
     End Sub
@@ -945,9 +946,10 @@ Friend Class frmMain
 
     ''' <summary>
     ''' Recomputes the date, Sun, Moon, orbit and eclipse state for dblSimulationTime, then redraws
-    ''' the active view.
+    ''' the active view. A run or a one-step move passes the simulated time elapsed (days), over
+    ''' which the power state is computed; the power diagram shows it while it is open.
     ''' </summary>
-    Sub Sim_update()
+    Sub Sim_update(Optional ByVal dblElapsed As Double = 0)
 
         Call update_CurrentDate(dblSimulationTime)
         Call update_Sun(dblSimulationTime, SunPos)
@@ -957,7 +959,9 @@ Friend Class frmMain
         If Not (SatOrbit.Name) Is Nothing Then
             SatOrbit = Satellite.getOrbit(dblSimulationTime)
             blnEclipse = Eclipse(SatPos, SunPos)
+            If dblElapsed > 0 Then compute_power(dblSimulationTime, dblElapsed)
         End If
+        If frmPowerDiagram.Visible Then frmPowerDiagram.update_panels()
         If displayOpened Then
             Select Case selectedView
                 Case 3
@@ -992,7 +996,7 @@ Friend Class frmMain
                         TickNow = GetTickCount
                         ticks = TickNow - TickLast
                         dblSimulationTime = dblSimulationTime + dblTimeStep * ticks / 1000
-                        Sim_update()
+                        Sim_update(dblTimeStep * ticks / 1000)
                         TickLast = TickNow
                         ' DoEvents is what lets Pause, Stop and the step buttons run and clear
                         ' simloop; without it the loop would never end.
@@ -1003,7 +1007,7 @@ Friend Class frmMain
                 TickNow = GetTickCount
                 ticks = TickNow - TickLast
                 dblSimulationTime = dblSimulationTime + dblTimeStep * ticks / 1000
-                Sim_update()
+                Sim_update(dblTimeStep * ticks / 1000)
                 TickLast = TickNow
                 System.Windows.Forms.Application.DoEvents()
             End While
@@ -1012,7 +1016,7 @@ Friend Class frmMain
                 TickNow = GetTickCount
                 ticks = TickNow - TickLast
                 dblSimulationTime = dblSimulationTime + dblTimeStep * ticks / 1000
-                Sim_update()
+                Sim_update(dblTimeStep * ticks / 1000)
                 TickLast = TickNow
                 System.Windows.Forms.Application.DoEvents()
             End While

@@ -7,7 +7,7 @@ Partial Public Class frmPowerConf
 	''' Stores the chosen type and, for preset types, overwrites every curve array, the limits and
 	''' the charge settings before redrawing.
 	''' </summary>
-	Private Sub bat_cmb_type_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bat_cmb_type.SelectedIndexChanged
+	Private Sub bat_cmb_type_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bat_cmb_type.SelectionChangeCommitted
 		power_bat.bat_type = bat_cmb_type.SelectedIndex
 		
 		' Types 0 and 1 share one preset and type 2 has its own. Type 3 loads nothing and only

@@ -346,7 +346,7 @@ Partial Public Class frmPowerConf
 
     End Sub
 
-    Private Sub cel_cmb_type_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cel_cmb_type.SelectedIndexChanged
+    Private Sub cel_cmb_type_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cel_cmb_type.SelectionChangeCommitted
         ' Index 2 has no defaults, so switching to it keeps whatever values are already stored.
         ' Both default sets keep isc above imp and voc above vmp, as graph_cellule needs.
         power.cell_type = cel_cmb_type.SelectedIndex
@@ -455,11 +455,11 @@ Partial Public Class frmPowerConf
             value = cel_txt_dimp.Text
             value = value_limiter3(value, -0.05, 0.0499)
             power.cell_dimp = value
-            cel_txt_dimp.Text = Format(power.cell_dimp, "#0.000")
+            cel_txt_dimp.Text = Format(power.cell_dimp, "0.00000")
             graph_cellule()
         Else
             MsgBox("Please enter a number !")
-            cel_txt_dimp.Text = Format(power.cell_dimp, "#0.000")
+            cel_txt_dimp.Text = Format(power.cell_dimp, "0.00000")
             cel_txt_dimp.Focus()
         End If
         blnIsNewPrj = True
@@ -471,11 +471,11 @@ Partial Public Class frmPowerConf
             value = cel_txt_disc.Text
             value = value_limiter3(value, -0.05, 0.0499)
             power.cell_disc = value
-            cel_txt_disc.Text = Format(power.cell_disc, "#0.000")
+            cel_txt_disc.Text = Format(power.cell_disc, "0.00000")
             graph_cellule()
         Else
             MsgBox("Please enter a number !")
-            cel_txt_disc.Text = Format(power.cell_disc, "#0.000")
+            cel_txt_disc.Text = Format(power.cell_disc, "0.00000")
             cel_txt_disc.Focus()
         End If
         blnIsNewPrj = True

@@ -290,10 +290,10 @@ Partial Public Class frmPowerConf
             cliplevel = gst_txt_cour_ent.Text
             cliplevel = Utilitaires.value_limiter3(cliplevel, 0.0#, 100.0#)
             bat_courant_entretien = cliplevel
-            gst_txt_cour_ent.Text = Format$(bat_courant_entretien, "#0.0")
+            gst_txt_cour_ent.Text = Format$(bat_courant_entretien, "0.000")
         Else
             MsgBox("Please enter a number !")
-            gst_txt_cour_ent.Text = Format$(bat_courant_entretien, "#0.0")
+            gst_txt_cour_ent.Text = Format$(bat_courant_entretien, "0.000")
             gst_txt_cour_ent.Focus()
         End If
         blnIsNewPrj = True
@@ -321,10 +321,10 @@ Partial Public Class frmPowerConf
             ' Lower bound 1 for kcharge.
             cliplevel = Utilitaires.value_down3(cliplevel, 1.0#, True)
             kcharge = cliplevel
-            gst_txt_kcharge.Text = Format$(kcharge, "#0.0")
+            gst_txt_kcharge.Text = Format$(kcharge, "0.000")
         Else
             MsgBox("Please enter a number !")
-            gst_txt_kcharge.Text = Format$(kcharge, "#0.0")
+            gst_txt_kcharge.Text = Format$(kcharge, "0.000")
             gst_txt_kcharge.Focus()
         End If
         blnIsNewPrj = True
@@ -391,10 +391,10 @@ Partial Public Class frmPowerConf
             cliplevel = gst_txt_chvmax.Text
             cliplevel = Utilitaires.value_down3(cliplevel, 1.0#, True)
             chvmax = cliplevel
-            gst_txt_chvmax.Text = Format$(chvmax, "#0.0")
+            gst_txt_chvmax.Text = Format$(chvmax, "0.000")
         Else
             MsgBox("Please enter a number !")
-            gst_txt_chvmax.Text = Format$(chvmax, "#0.0")
+            gst_txt_chvmax.Text = Format$(chvmax, "0.000")
             gst_txt_chvmax.Focus()
         End If
         blnIsNewPrj = True

@@ -159,7 +159,7 @@ Module power_bat
 
 erreur:
         MsgBox("Incompatibility between battery discharge paramters !", MsgBoxStyle.Critical)
-        frmPowerConf.tabPower.TabIndex = 3
+        frmPowerConf.tabPower.SelectedIndex = 2
         frmPowerConf.Show()
     End Function
 
@@ -225,10 +225,10 @@ erreur:
 erreur:
         Dim resp As String
         resp = MsgBox("Incompatibilité entre les paramètres de charge des batteries !!", MsgBoxStyle.Critical)
-        frmPowerConf.tabPower.TabIndex = 3
+        frmPowerConf.tabPower.SelectedIndex = 2
         frmPowerConf.Show()
-        frmPowerConf.tabPower.TabIndex = 3
-        frmPowerConf.bat_onglet_batterie.TabIndex = 0
+        frmPowerConf.tabPower.SelectedIndex = 2
+        frmPowerConf.bat_onglet_batterie.SelectedIndex = 0
     End Function
 
 
