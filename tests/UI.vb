@@ -10,6 +10,7 @@ Friend Module UI
     Private ReadOnly work As New BlockingCollection(Of Action)
     Private uiThread As Thread
     Private started As Boolean
+    Private uiError As Exception
 
     Public Sub Run(ByVal action As Action)
         SyncLock work
@@ -19,6 +20,7 @@ Friend Module UI
                                               a()
                                           Next
                                       End Sub)
+                AddHandler Application.ThreadException, Sub(sender, e) uiError = e.Exception
                 uiThread.SetApartmentState(ApartmentState.STA)
                 uiThread.IsBackground = True
                 uiThread.Start()
@@ -32,12 +34,15 @@ Friend Module UI
                              started = True
                              Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Simusat.frmMain).Assembly.Location)
                              Forms.frmFirst.Show()
+                             For i = 1 To 50 : Application.DoEvents() : Threading.Thread.Sleep(20) : Next
                          End If
-                         action()
-                         Application.DoEvents()
+                         If uiError Is Nothing Then action()
+                         For i = 1 To 50 : Application.DoEvents() : Threading.Thread.Sleep(20) : Next
                      Catch ex As Exception
                          failure = ex
                      Finally
+                         If uiError IsNot Nothing Then failure = uiError
+                         uiError = Nothing
                          finished.Set()
                      End Try
                  End Sub)
