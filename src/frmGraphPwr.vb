@@ -1,10 +1,10 @@
 Public Class frmGraphPwr
 
     ''' <summary>
-    ''' Runs on every activation, so the dates and combo choices are reset each time the window
-    ''' regains focus; lstData is kept.
+    ''' Runs each time the window is shown or hidden (not on each activation, which Mono may not
+    ''' raise), so the dates and combo choices are reset when it opens; lstData is kept.
     ''' </summary>
-    Private Sub frmGraph_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmGraph_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         Dim MyDate As udtDate
         Dim i As Integer
 
@@ -287,7 +287,7 @@ Public Class frmGraphPwr
         initialize_power()
 
         'Simulation
-        Do While TimeCounter <= JulianFinish
+        Do While TimeCounter <= JulianFinish + timestep / 1000
 
             'Calculate Sun's position
             update_Sun(TimeCounter, SunPos)

@@ -477,6 +477,7 @@ Friend Class frmMain
         cell_Tref = 28
         cell_Tetad = 50
         cell_Tetam = 75
+        cell_eff = 0.18
 
         Pdem(0) = 50
         diss(0) = 15
@@ -484,6 +485,7 @@ Friend Class frmMain
         diss(1) = 15
         rendgs = 90
         rendbat = 90
+        BodySpecHeat = 45000
 
         Cnom = 10.0
         bat_Ns = 10

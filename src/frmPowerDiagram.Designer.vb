@@ -98,7 +98,7 @@ Partial Class frmPowerDiagram
         '
         'lab_amperemeter
         '
-        Me.lab_amperemeter.AutoSize = True
+        Me.lab_amperemeter.AutoSize = False
         Me.lab_amperemeter.BackColor = System.Drawing.Color.Black
         Me.lab_amperemeter.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lab_amperemeter.Font = New System.Drawing.Font("Verdana", 24.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -122,7 +122,7 @@ Partial Class frmPowerDiagram
         '
         'lab_voltmeter
         '
-        Me.lab_voltmeter.AutoSize = True
+        Me.lab_voltmeter.AutoSize = False
         Me.lab_voltmeter.BackColor = System.Drawing.Color.Black
         Me.lab_voltmeter.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lab_voltmeter.Font = New System.Drawing.Font("Verdana", 24.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

@@ -192,7 +192,7 @@ Friend Class frmReportPwr
         ' Runs once per report, before the first step, not inside the loop.
         initialize_power()
         row = 0
-        Do While (ReportDate <= JEndDate)
+        Do While (ReportDate <= JEndDate + timestep / 1000)
             ' satellite position and orientation
             update_Sun(ReportDate, SunPos)
             SatOrbit = Satellite.getOrbit(ReportDate)
