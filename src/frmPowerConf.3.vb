@@ -25,6 +25,9 @@ Partial Public Class frmPowerConf
         ' bat_type must be -1 or a valid item index of bat_cmb_type. Any other value raises an
         ' error, and the rest of the form is then left unfilled.
         bat_cmb_type.SelectedIndex = power_bat.bat_type
+        ' Preset types keep their curves locked, as choosing one does; type 3 (other) unlocks them.
+        bat_frm_charge.Enabled = (power_bat.bat_type = 3)
+        bat_frm_decharge.Enabled = bat_frm_charge.Enabled
 
         ' Rows 0 to 5 of ch0, ch1, ch2 and och are written. Each array must hold at least six
         ' entries. Numbers become text through implicit conversion, using the current culture's

@@ -1,0 +1,215 @@
+Imports System.Reflection
+
+Public Class PowerTests
+
+    ''' <summary>Raises a control's event the way the user's action does (e.g. "OnLeave").</summary>
+    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String)
+        c.GetType().GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Types a value into a box and leaves it.</summary>
+    Private Shared Sub Type(ByVal box As TextBox, ByVal text As String)
+        box.Text = text
+        Raise(box, "OnLeave")
+    End Sub
+
+    ''' <summary>Picks a combo item as the user does.</summary>
+    Private Shared Sub Pick(ByVal combo As ComboBox, ByVal index As Integer)
+        combo.SelectedIndex = index
+        Raise(combo, "OnSelectionChangeCommitted")
+    End Sub
+
+    ''' <summary>Answers the next file dialog as a user typing a path and pressing Save.</summary>
+    Private Shared Sub AnswerFileDialog(ByVal path As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                   t.Stop()
+                                   For Each box In f.Controls.OfType(Of ComboBox)().Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
+                                       box.Text = path
+                                   Next
+                                   f.AcceptButton.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>A new project (the blank template) with one Sun-tracking panel, battery at 60 %.</summary>
+    Private Shared Sub OnePanelProject()
+        load_att_and_pwr_conf(IO.Path.Combine(Environment.CurrentDirectory, "blank_file.att"))
+        SolarPanels.Clear()
+        SolarPanels.Add(New CSolarPanel With {.PanelType = "Type1", .PanelName = "wing", .PanelFace = "+ Y", .PanelLength = 1, .PanelWidth = 0.5,
+                                              .PanelSurf = 0.5, .PanelNbString = 8, .PanelCellAlf = 0.8, .PanelCellEps = 0.8, .PanelBackAlf = 0.2,
+                                              .PanelBackEps = 0.8, .PanelSpecHeat = 5000, .PanelConduction = 1})
+        chini = 60
+    End Sub
+
+    ''' <summary>Battery charge per step rises in sunlight and falls in eclipse.</summary>
+    Private Shared Sub AssertChargesInSunAndDischargesInEclipse(ByVal charge As IList(Of Double), ByVal eclipse As IList(Of Boolean))
+        Assert.Contains(True, eclipse)
+        Assert.Contains(False, eclipse)
+        For i = 1 To charge.Count - 1
+            If eclipse(i) Then Assert.True(charge(i) < charge(i - 1), "discharge at step " & i) Else Assert.True(charge(i) > charge(i - 1) OrElse charge(i) = 100, "charge at step " & i)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CellPresetAndTypedCharacteristicChangeTheIVCurve()
+        UI.Run(Sub()
+                   Forms.frmMain.cmdCells.PerformClick()
+                   Dim f = Forms.frmPowerConf
+                   Pick(f.cel_cmb_type, 1)
+                   Dim pts = f.cel_charac_graph.Series("Tref").Points
+                   Assert.Equal(1.0, pts(0).YValues(0), 4)
+                   Assert.Equal(0.54 * cell_ns, pts(100).XValue, 3)
+                   Pick(f.cel_cmb_type, 2)
+                   Type(f.cel_txt_isc, "1.2")
+                   Type(f.cel_txt_disc, "0.0003")
+                   Type(f.cel_txt_disc, f.cel_txt_disc.Text)
+                   Assert.Equal(1.2, f.cel_charac_graph.Series("Tref").Points(0).YValues(0), 4)
+                   Assert.Equal(0.0003F, cell_disc)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThermalAndManagementFieldsStoreIntoTheGlobals()
+        UI.Run(Sub()
+                   Forms.frmMain.cmdTherm.PerformClick()
+                   Dim f = Forms.frmPowerConf
+                   Type(f.thr_txtBodyCspec, "30000")
+                   Type(f.thr_txtTBat, "15")
+                   Type(f.thr_txtBodyAlf_px, "0.3")
+                   Type(f.thr_txtBodyEps_mz, "0.7")
+                   Assert.Equal(30000.0F, BodySpecHeat)
+                   Assert.Equal(15.0, T_battery)
+                   Assert.Equal(0.3F, BodyAlf(0))
+                   Assert.Equal(0.7F, BodyEps(5))
+                   Forms.frmMain.cmdGestPwr.PerformClick()
+                   f.gst_opt_regul_1.PerformClick()
+                   Type(f.gst_txt_pdem_1, "60")
+                   Type(f.gst_txt_cour_ent, "0.001")
+                   Type(f.gst_txt_kcharge, "1.05")
+                   ' Tabbing through again stores what the boxes show.
+                   Type(f.gst_txt_cour_ent, f.gst_txt_cour_ent.Text)
+                   Type(f.gst_txt_kcharge, f.gst_txt_kcharge.Text)
+                   Assert.Equal(0, gst_type)
+                   Assert.Equal(60.0F, pdem(1))
+                   Assert.Equal(0.001F, bat_courant_entretien)
+                   Assert.Equal(1.05F, kcharge)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BatteryTypeAndItsCurves()
+        UI.Run(Sub()
+                   Forms.frmMain.cmdBat.PerformClick()
+                   Dim f = Forms.frmPowerConf
+                   ' Filling the form (as on opening it) keeps the project's values and locks preset curves.
+                   bat_type = 0 : chvmax = 1.5F
+                   f.bat_cmb_type.SelectedIndex = -1
+                   f.update_power_conf()
+                   Assert.Equal(0, f.bat_cmb_type.SelectedIndex)
+                   Assert.Equal(1.5F, chvmax)
+                   Assert.False(f.bat_frm_charge.Enabled)
+                   Pick(f.bat_cmb_type, 2)
+                   Assert.Equal(4.0F, chvmax)
+                   Assert.Equal(3.3, f.bat_charge_graph.Series("C").Points(0).YValues(0), 2)
+                   f.bat_ch_opt_temp.Checked = True
+                   Assert.Equal(4, f.bat_charge_graph.Series.Count)
+                   Assert.True(f.bat_decharge_graph.Series(0).Points.Count > 0)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PowerCurvesOverAShortPeriodAndSavedImage()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "power_curves_" & Guid.NewGuid().ToString("N") & ".bmp")
+        UI.Run(Sub()
+                   OnePanelProject()
+                   Forms.frmMain.cmdCurvesPwr.PerformClick()
+                   Application.DoEvents()
+                   Dim f = Forms.frmGraphPwr
+                   f.txt_date_fin.Value = f.txt_date_debut.Value.AddHours(2)
+                   f.updwTimeStep.SelectedItem = "60 s"
+                   f.cmbGeneral.SelectedIndex = 1
+                   f.cmdAdd.PerformClick()
+                   f.optParPan.Checked = True
+                   f.cmbPanelData.SelectedIndex = 7
+                   f.cmdAdd.PerformClick()
+                   f.cmdDraw.PerformClick()
+                   Dim charge = f.Graph.Series("Battery charge (%)").Points.Select(Function(p) p.YValues(0)).ToList()
+                   Dim power = f.Graph.Series("P1_Power (W)").Points.Select(Function(p) p.YValues(0)).ToList()
+                   Assert.Equal(121, charge.Count)
+                   AssertChargesInSunAndDischargesInEclipse(charge, power.Select(Function(p) p = 0).ToList())
+                   AnswerFileDialog(path)
+                   f.cmdSave.PerformClick()
+                   Using b As New Bitmap(path)
+                       Assert.Equal(f.Graph.Width, b.Width)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PowerReportOverAShortPeriodSavedAsTextAndThroughExcel()
+        Dim txt = IO.Path.Combine(IO.Path.GetTempPath(), "power_report_" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim xls = IO.Path.ChangeExtension(txt, ".xls")
+        UI.Run(Sub()
+                   OnePanelProject()
+                   Forms.frmMain.cmdReportPwr.PerformClick()
+                   Dim f = Forms.frmReportPwr
+                   f.txt_date_fin.Value = f.txt_date_debut.Value.AddHours(2)
+                   f.updwTimeStep.SelectedItem = "60 s"
+                   f.cmdReport.PerformClick()
+                   Dim g = CType(f.Controls.Find("grdReport", True)(0), DataGridView)
+                   Dim rows = Enumerable.Range(0, g.RowCount)
+                   AssertChargesInSunAndDischargesInEclipse(rows.Select(Function(r) CDbl(g.Item(2, r).Value)).ToList(),
+                                                            rows.Select(Function(r) g.Item(0, r).Style.BackColor = Color.LightGray).ToList())
+                   f.optText.Checked = True
+                   AnswerFileDialog(txt)
+                   f.cmdSave.PerformClick()
+                   Dim lines = IO.File.ReadAllLines(txt)
+                   Assert.Equal(g.RowCount + 2, lines.Length)
+                   Assert.Equal(Format(g.Item(2, 5).Value, "#0.000"), lines(7).Split(vbTab)(2))
+                   f.optExcel.Checked = True
+                   AnswerFileDialog(xls)
+                   f.cmdSave.PerformClick()
+                   lines = IO.File.ReadAllLines(xls)
+                   Assert.Equal("Battery charge (%)", lines(0).Split(vbTab)(2))
+                   Assert.Equal(CDbl(g.Item(2, 5).Value), Double.Parse(lines(6).Split(vbTab)(2), Globalization.CultureInfo.InvariantCulture), 6)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DuringARunTheDiagramShowsTheComputedState()
+        UI.Run(Sub()
+                   OnePanelProject()
+                   Dim m = Forms.frmMain, d = Forms.frmPowerDiagram
+                   m.cmdPowerDiagram.PerformClick()
+                   m.cmdStop.PerformClick()
+                   Dim charge As New List(Of Double), eclipse As New List(Of Boolean)
+                   For i = 0 To 12
+                       m.cmdOneFwd.PerformClick()
+                       Assert.Equal(Format(batch, "#0.0%"), d.Label3.Text)
+                       Assert.Equal(Format(panels_power, "0.00 "), d.lab_pgs.Text)
+                       Assert.Equal(blnEclipse, d.img_pan_eclipse.Visible)
+                       charge.Add(batch * 100) : eclipse.Add(blnEclipse)
+                   Next
+                   AssertChargesInSunAndDischargesInEclipse(charge, eclipse)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SunTrackingPanelIncidenceIsFiniteWhenTheCosineRoundsAboveOne()
+        UI.Run(Sub()
+                   Dim sat = Satellite, sun = SunPos
+                   Satellite = New CSatellite
+                   Satellite.construct("inertial", 0, 0, 0, False)
+                   SunPos = vct(0, 2, 3)
+                   Try
+                       Dim panel As New CSolarPanel With {.PanelType = "Type1", .PanelFace = "+ X"}
+                       Assert.Equal(0.0, panel.SunIncidence(0), 3)
+                   Finally
+                       Satellite = sat : SunPos = sun
+                   End Try
+               End Sub)
+    End Sub
+End Class
