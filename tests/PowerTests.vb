@@ -1,10 +1,23 @@
-Imports System.Reflection
-
 Public Class PowerTests
+    Implements IDisposable
+    Private state As Object()
+
+    ''' <summary>Each test finds the start-up state; the orbit, panels, time step and clock are put back after it.</summary>
+    Public Sub New()
+        UI.Run(Sub() state = {SatOrbit0, SatOrbit, Forms.frmMain.updwTimeStep.SelectedItem})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub()
+                   SatOrbit0 = state(0) : SatOrbit = state(1) : SolarPanels.Clear()
+                   Forms.frmMain.updwTimeStep.SelectedItem = state(2)
+                   Forms.frmMain.cmdStop.PerformClick()
+               End Sub)
+    End Sub
 
     ''' <summary>Raises a control's event the way the user's action does (e.g. "OnLeave").</summary>
     Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String)
-        c.GetType().GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {EventArgs.Empty})
+        c.GetType().GetMethod(onEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, New Object() {EventArgs.Empty})
     End Sub
 
     ''' <summary>Types a value into a box and leaves it.</summary>
@@ -44,13 +57,15 @@ Public Class PowerTests
         chini = 60
     End Sub
 
-    ''' <summary>Battery charge per step rises in sunlight and falls in eclipse.</summary>
+    ''' <summary>Between two steps in the same light, battery charge rises in sunlight (or stays full) and falls in eclipse.</summary>
     Private Shared Sub AssertChargesInSunAndDischargesInEclipse(ByVal charge As IList(Of Double), ByVal eclipse As IList(Of Boolean))
-        Assert.Contains(True, eclipse)
-        Assert.Contains(False, eclipse)
+        Dim checkedSun = 0, checkedEclipse = 0
         For i = 1 To charge.Count - 1
-            If eclipse(i) Then Assert.True(charge(i) < charge(i - 1), "discharge at step " & i) Else Assert.True(charge(i) > charge(i - 1) OrElse charge(i) = 100, "charge at step " & i)
+            If eclipse(i) <> eclipse(i - 1) Then Continue For
+            If eclipse(i) Then checkedEclipse += 1 : Assert.True(charge(i) < charge(i - 1), "discharge at step " & i)
+            If Not eclipse(i) Then checkedSun += 1 : Assert.True(charge(i) > charge(i - 1) OrElse charge(i) = 100, "charge at step " & i)
         Next
+        Assert.True(checkedSun > 0 AndAlso checkedEclipse > 0, "sunlight and eclipse steps")
     End Sub
 
     <Fact>
@@ -126,7 +141,6 @@ Public Class PowerTests
         UI.Run(Sub()
                    OnePanelProject()
                    Forms.frmMain.cmdCurvesPwr.PerformClick()
-                   Application.DoEvents()
                    Dim f = Forms.frmGraphPwr
                    f.txt_date_fin.Value = f.txt_date_debut.Value.AddHours(2)
                    f.updwTimeStep.SelectedItem = "60 s"
@@ -183,16 +197,21 @@ Public Class PowerTests
         UI.Run(Sub()
                    OnePanelProject()
                    Dim m = Forms.frmMain, d = Forms.frmPowerDiagram
+                   Dim charge As New List(Of Double), eclipse As New List(Of Boolean), shown As New List(Of Boolean)
+                   m.updwTimeStep.SelectedItem = "3600 s"
                    m.cmdPowerDiagram.PerformClick()
                    m.cmdStop.PerformClick()
-                   Dim charge As New List(Of Double), eclipse As New List(Of Boolean)
-                   For i = 0 To 12
-                       m.cmdOneFwd.PerformClick()
-                       Assert.Equal(Format(batch, "#0.0%"), d.Label3.Text)
-                       Assert.Equal(Format(panels_power, "0.00 "), d.lab_pgs.Text)
-                       Assert.Equal(blnEclipse, d.img_pan_eclipse.Visible)
-                       charge.Add(batch * 100) : eclipse.Add(blnEclipse)
-                   Next
+                   ' Looks at the diagram ten times a second while the run goes on, then pauses it.
+                   Dim t As New Timer With {.Interval = 100}
+                   AddHandler t.Tick, Sub()
+                                          charge.Add(batch * 100) : eclipse.Add(blnEclipse)
+                                          shown.Add(d.Label3.Text = Format(batch, "#0.0%") AndAlso d.lab_pgs.Text = Format(panels_power, "0.00 ") AndAlso d.img_pan_eclipse.Visible = blnEclipse)
+                                          If charge.Count = 40 Then t.Stop() : m.cmdPause.PerformClick()
+                                      End Sub
+                   t.Start()
+                   m.cmdFwd.PerformClick()
+                   d.cmd_close.PerformClick()
+                   Assert.DoesNotContain(False, shown)
                    AssertChargesInSunAndDischargesInEclipse(charge, eclipse)
                End Sub)
     End Sub
