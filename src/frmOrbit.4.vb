@@ -68,7 +68,7 @@ Partial Friend Class frmOrbit
 
         Dim k As Short
         Dim nom_fichiers As String
-        Dim adresse As String = "http://www.celestrak.com/NORAD/elements/"
+        Dim adresse As String = My.Settings.NoradAddress
 
         ProgressBar1.Value = 0
         ProgressBar1.Maximum = UBound(listFiles)

@@ -7,27 +7,31 @@ Imports System.Reflection
 ''' rules of the orbit module they rest on.
 ''' </summary>
 Public Class OrbitTests
-    Implements IDisposable
-    Private state As Object()
+    Implements IClassFixture(Of OrbitTests.Restore)
 
-    ''' <summary>The program's state as each test finds it, put back after it for the other tests.</summary>
-    Public Sub New()
-        UI.Run(Sub() state = {SatOrbit0, SatOrbit, dblSimulationStart, dblSimulationTime, SunPow, Albedo_month.Clone(), IR_month.Clone(),
-                              Satellite.primaryAxis, Satellite.primaryDir, Satellite.secondaryAxis, Satellite.secondaryDir})
-    End Sub
+    ''' <summary>The program's state as the orbit tests find it, put back after them for the other tests.</summary>
+    Public Class Restore
+        Implements IDisposable
+        Private state As Object()
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        UI.Run(Sub()
-                   SatOrbit0 = state(0) : SatOrbit = state(1) : dblSimulationStart = state(2) : dblSimulationTime = state(3) : SunPow = state(4)
-                   Albedo_month = state(5) : IR_month = state(6)
-                   Satellite.primaryAxis = state(7) : Satellite.primaryDir = state(8) : Satellite.secondaryAxis = state(9) : Satellite.secondaryDir = state(10)
-                   orbit_checked = New Double(7) {}
-                   ' A new orbit window, as at start
-                   Forms.frmOrbit = Nothing
-                   Forms.frmOrbit.Update_OrbitWindow()
-                   update_CurrentDate(dblSimulationTime)
-               End Sub)
-    End Sub
+        Public Sub New()
+            UI.Run(Sub() state = {SatOrbit0, SatOrbit, dblSimulationStart, dblSimulationTime, SunPow, Albedo_month.Clone(), IR_month.Clone(),
+                                  Satellite.primaryAxis, Satellite.primaryDir, Satellite.secondaryAxis, Satellite.secondaryDir})
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            UI.Run(Sub()
+                       SatOrbit0 = state(0) : SatOrbit = state(1) : dblSimulationStart = state(2) : dblSimulationTime = state(3) : SunPow = state(4)
+                       Albedo_month = state(5) : IR_month = state(6)
+                       Satellite.primaryAxis = state(7) : Satellite.primaryDir = state(8) : Satellite.secondaryAxis = state(9) : Satellite.secondaryDir = state(10)
+                       orbit_checked = New Double(7) {}
+                       ' A new orbit window, as at start
+                       Forms.frmOrbit = Nothing
+                       Forms.frmOrbit.Update_OrbitWindow()
+                       update_CurrentDate(dblSimulationTime)
+                   End Sub)
+        End Sub
+    End Class
 
     Private Const Iss As String = "ISS (ZARYA)" & vbCrLf &
         "1 25544U 98067A   08264.51782528 -.00002182  00000-0 -11606-4 0  2927" & vbCrLf &
@@ -144,6 +148,46 @@ Public Class OrbitTests
                    Assert.Equal(42164.92, SatOrbit.SemiMajor_Axis, 2)
                    Assert.NotEqual(start, Forms.frmMain.lblDate.Text)
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CatalogueUpdateFromTheStandInServer()
+        ' The stand-in catalogue server on a free loopback port, and the setting pointing at it
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim address = "http://127.0.0.1:" & CType(listener.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        listener.Stop()
+        Dim here = AppDomain.CurrentDomain.BaseDirectory
+        Dim server = Process.Start(New ProcessStartInfo("bash", """" & Path.GetFullPath(Path.Combine(here, "../../../../stubs/norad-server.sh")) & """ " & address.Split(":"c)(2).TrimEnd("/"c)) With {.UseShellExecute = False, .RedirectStandardError = True})
+        Dim norad = Path.Combine(here, "Data", "Norad")
+        Dim shipped = Directory.GetFiles(norad).ToDictionary(Function(f) f, Function(f) IO.File.ReadAllBytes(f))
+        Dim setting = Simusat.My.Settings.NoradAddress
+        Try
+            For i = 1 To 50
+                Try
+                    Call New Net.WebClient().DownloadString(address & "geo.txt")
+                    Exit For
+                Catch ex As Net.WebException
+                    Threading.Thread.Sleep(100)
+                End Try
+            Next
+            Simusat.My.Settings("NoradAddress") = address
+            UI.Run(Sub()
+                       Dim f = OrbitWindow()
+                       f.optMain_1.Checked = True
+                       f.cmbType_Sat.SelectedItem = " Geostationary"
+                       Raise(f.cmdUpdateNORAD, "OnClick")
+                       Assert.Equal("Completed !", f.etat_connex.Text)
+                       Assert.Equal({"AMC-4", "INTELSAT 902", "ITALSAT 2", "XM-3"}, f.lstSatellites.Items.Cast(Of String).Select(Function(s) s.Trim()))
+                       Assert.StartsWith("""MOLNIYA 1-83", IO.File.ReadAllText(Path.Combine(norad, "molniya.txt")))
+                   End Sub)
+        Finally
+            server.Kill()
+            Simusat.My.Settings("NoradAddress") = setting
+            For Each f In shipped
+                IO.File.WriteAllBytes(f.Key, f.Value)
+            Next
+        End Try
     End Sub
 
     <Fact>
