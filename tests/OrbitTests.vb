@@ -158,7 +158,7 @@ Public Class OrbitTests
         Dim address = "http://127.0.0.1:" & CType(listener.LocalEndpoint, Net.IPEndPoint).Port & "/"
         listener.Stop()
         Dim here = AppDomain.CurrentDomain.BaseDirectory
-        Dim server = Process.Start(New ProcessStartInfo("bash", """" & Path.GetFullPath(Path.Combine(here, "../../../../stubs/norad-server.sh")) & """ " & address.Split(":"c)(2).TrimEnd("/"c)) With {.UseShellExecute = False, .RedirectStandardError = True})
+        Dim server = Process.Start(New ProcessStartInfo("bash", """" & Path.GetFullPath(Path.Combine(here, "../../../../stubs/norad-server.sh")) & """ " & address.Split(":"c)(2).TrimEnd("/"c)) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
         Dim norad = Path.Combine(here, "Data", "Norad")
         Dim shipped = Directory.GetFiles(norad).ToDictionary(Function(f) f, Function(f) IO.File.ReadAllBytes(f))
         Dim setting = Simusat.My.Settings.NoradAddress
@@ -349,6 +349,15 @@ Public Class OrbitTests
         Dim n = WGS84_a / Math.Sqrt(1 - e2 / 2)
         coord_gamma_geodetic(jd, vct(-n * Math.Sqrt(0.5) * Math.Sin(th), n * Math.Sqrt(0.5) * Math.Cos(th), n * (1 - e2) * Math.Sqrt(0.5)), geo)
         Assert.Equal({90, 45, 0.0}, {Math.Round(geo.lon, 6), Math.Round(geo.lat, 6), Math.Round(geo.alt, 6)})
+    End Sub
+
+    <Fact>
+    Public Sub StarBetweenMinusOneAndZeroDegreesStaysSouth()
+        UI.Run(Sub()
+                   Dim star As New CStar
+                   star.initStarFromLine("    9 2.00A0V  1200  0.00-0030  0.0")
+                   Assert.Equal(CSng(-0.5 * rad), star.Dec, 6)
+               End Sub)
     End Sub
 
     <Fact>
