@@ -9,29 +9,6 @@ Imports System.Reflection
 Public Class AttitudeTests
     Private Shared ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "simusat_att")
 
-    ''' <summary>Raises a control's event as the user's action does (OnLeave, OnClick).</summary>
-    Private Shared Sub Raise(ByVal ctl As Control, ByVal onEvent As String)
-        ctl.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(ctl, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub Enter(ByVal box As TextBox, ByVal text As String)
-        box.Text = text
-        Raise(box, "OnLeave")
-    End Sub
-
-    ''' <summary>Runs a click whose file dialog the user accepts with the name it shows.</summary>
-    Private Shared Sub ClickAccepting(ByVal button As Button)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                   If f.GetType().DeclaringType Is GetType(CommonDialog) Then t.Stop() : f.AcceptButton.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Raise(button, "OnClick")
-        t.Stop()
-    End Sub
-
     ''' <summary>A new project: the blank template, shown in the form, as cmdNew_Click does.</summary>
     Private Shared Sub NewProject()
         load_att_and_pwr_conf(CurDir() & "\blank_file.att")

@@ -37,28 +37,6 @@ Public Class OrbitTests
         "1 25544U 98067A   08264.51782528 -.00002182  00000-0 -11606-4 0  2927" & vbCrLf &
         "2 25544  51.6416 247.4627 0006703 130.5360 325.0288 15.72125391563537"
 
-    Private Shared Sub Raise(ByVal ctl As Control, ByVal onEvent As String)
-        ctl.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(ctl, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub Enter(ByVal box As Control, ByVal text As String)
-        box.Text = text
-        Raise(box, "OnLeave")
-    End Sub
-
-    ''' <summary>Runs a click whose file dialog the user accepts with the name it shows.</summary>
-    Private Shared Sub ClickAccepting(ByVal button As Button)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                   If f.GetType().DeclaringType Is GetType(CommonDialog) Then t.Stop() : f.AcceptButton.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Raise(button, "OnClick")
-        t.Stop()
-    End Sub
-
     ''' <summary>The orbit window, opened from the main window on its orbit page.</summary>
     Private Shared Function OrbitWindow() As Simusat.frmOrbit
         Raise(Forms.frmMain.cmdOrbit, "OnClick")

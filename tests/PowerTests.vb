@@ -15,17 +15,6 @@ Public Class PowerTests
                End Sub)
     End Sub
 
-    ''' <summary>Raises a control's event the way the user's action does (e.g. "OnLeave").</summary>
-    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String)
-        c.GetType().GetMethod(onEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, New Object() {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>Types a value into a box and leaves it.</summary>
-    Private Shared Sub Type(ByVal box As TextBox, ByVal text As String)
-        box.Text = text
-        Raise(box, "OnLeave")
-    End Sub
-
     ''' <summary>Picks a combo item as the user does.</summary>
     Private Shared Sub Pick(ByVal combo As ComboBox, ByVal index As Integer)
         combo.SelectedIndex = index
@@ -78,9 +67,9 @@ Public Class PowerTests
                    Assert.Equal(1.0, pts(0).YValues(0), 4)
                    Assert.Equal(0.54 * cell_ns, pts(100).XValue, 3)
                    Pick(f.cel_cmb_type, 2)
-                   Type(f.cel_txt_isc, "1.2")
-                   Type(f.cel_txt_disc, "0.0003")
-                   Type(f.cel_txt_disc, f.cel_txt_disc.Text)
+                   Enter(f.cel_txt_isc, "1.2")
+                   Enter(f.cel_txt_disc, "0.0003")
+                   Enter(f.cel_txt_disc, f.cel_txt_disc.Text)
                    Assert.Equal(1.2, f.cel_charac_graph.Series("Tref").Points(0).YValues(0), 4)
                    Assert.Equal(0.0003F, cell_disc)
                End Sub)
@@ -91,22 +80,22 @@ Public Class PowerTests
         UI.Run(Sub()
                    Forms.frmMain.cmdTherm.PerformClick()
                    Dim f = Forms.frmPowerConf
-                   Type(f.thr_txtBodyCspec, "30000")
-                   Type(f.thr_txtTBat, "15")
-                   Type(f.thr_txtBodyAlf_px, "0.3")
-                   Type(f.thr_txtBodyEps_mz, "0.7")
+                   Enter(f.thr_txtBodyCspec, "30000")
+                   Enter(f.thr_txtTBat, "15")
+                   Enter(f.thr_txtBodyAlf_px, "0.3")
+                   Enter(f.thr_txtBodyEps_mz, "0.7")
                    Assert.Equal(30000.0F, BodySpecHeat)
                    Assert.Equal(15.0, T_battery)
                    Assert.Equal(0.3F, BodyAlf(0))
                    Assert.Equal(0.7F, BodyEps(5))
                    Forms.frmMain.cmdGestPwr.PerformClick()
                    f.gst_opt_regul_1.PerformClick()
-                   Type(f.gst_txt_pdem_1, "60")
-                   Type(f.gst_txt_cour_ent, "0.001")
-                   Type(f.gst_txt_kcharge, "1.05")
+                   Enter(f.gst_txt_pdem_1, "60")
+                   Enter(f.gst_txt_cour_ent, "0.001")
+                   Enter(f.gst_txt_kcharge, "1.05")
                    ' Tabbing through again stores what the boxes show.
-                   Type(f.gst_txt_cour_ent, f.gst_txt_cour_ent.Text)
-                   Type(f.gst_txt_kcharge, f.gst_txt_kcharge.Text)
+                   Enter(f.gst_txt_cour_ent, f.gst_txt_cour_ent.Text)
+                   Enter(f.gst_txt_kcharge, f.gst_txt_kcharge.Text)
                    Assert.Equal(0, gst_type)
                    Assert.Equal(60.0F, pdem(1))
                    Assert.Equal(0.001F, bat_courant_entretien)

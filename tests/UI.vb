@@ -50,6 +50,30 @@ Friend Module UI
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
+    ''' <summary>Raises a control's event as the user's action does (OnLeave, OnClick).</summary>
+    Public Sub Raise(ByVal ctl As Control, ByVal onEvent As String)
+        ctl.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(ctl, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Types a value into a box and leaves it.</summary>
+    Public Sub Enter(ByVal box As Control, ByVal text As String)
+        box.Text = text
+        Raise(box, "OnLeave")
+    End Sub
+
+    ''' <summary>Runs a click whose file dialog the user accepts with the name it shows.</summary>
+    Public Sub ClickAccepting(ByVal button As Button)
+        Dim t As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                   If f.GetType().DeclaringType Is GetType(CommonDialog) Then t.Stop() : f.AcceptButton.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Raise(button, "OnClick")
+        t.Stop()
+    End Sub
+
     ''' <summary>The program's default form instances.</summary>
     Public ReadOnly Property Forms As Simusat.My.MyProject.MyForms
         Get
