@@ -172,6 +172,8 @@ Module basGraphics
     ''' </summary>
     Sub resizeGLWindow(ByRef width As Single, ByRef height As Single)
         'set the coordinate system for the opengl window
+        ' It is frmDisplay.picMapView's window, so frmMain's context is made current first.
+        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
 
         Gl.glPushMatrix()
 

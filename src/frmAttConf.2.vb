@@ -826,10 +826,6 @@ Partial Public Class frmAttConf
 		gl_DrawSatellite()
 	End Sub
 	
-	Private Sub tmrAnimate_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles tmrAnimate.Tick
-		If Me.Visible Then gl_DrawSatellite()
-	End Sub
-	
 	''' <summary>
 	''' Mouse on the preview, as Label1 says: a left drag turns the eye around the satellite, a
 	''' right drag brings it closer or further.

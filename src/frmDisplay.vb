@@ -59,7 +59,6 @@ Friend Class frmDisplay
     End Sub
     Private Sub picMapView_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles picMapView.Resize
         If blnSimulationInitialized Then
-            Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
             resizeGLWindow(CSng(picMapView.Width), CSng(picMapView.Height))
             frmMain.Sim_update()
         End If

@@ -225,7 +225,6 @@ Friend Class frmMain
         ' frame is not drawn at a stale size.
         width = frmDisplay.picMapView.Width
         height = frmDisplay.picMapView.Height
-        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
         resizeGLWindow(width, height)
 
         Sim_update()
@@ -247,7 +246,6 @@ Friend Class frmMain
 
         width = frmDisplay.picMapView.Width
         height = frmDisplay.picMapView.Height
-        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
         resizeGLWindow(width, height)
 
         Sim_update()
@@ -265,7 +263,6 @@ Friend Class frmMain
 
         width = frmDisplay.picMapView.Width
         height = frmDisplay.picMapView.Height
-        Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
         resizeGLWindow(width, height)
 
         Sim_update()
@@ -938,7 +935,6 @@ Friend Class frmMain
                 With .picMapView
                     ' The GL window is resized after the view switch, because the chosen view
                     ' decides how picMapView is drawn.
-                    Wgl.wglMakeCurrent(m_intptrHdc, hGLRC)
                     resizeGLWindow(.Width, .Height)
                 End With
 

@@ -41,11 +41,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Enum
 
     Public Enum ChartImageFormat
-        Jpeg = 0
-        Png = 1
         Bmp = 2
-        Tiff = 3
-        Gif = 4
     End Enum
 
     ''' <summary>Fonts used when the caller sets none.</summary>
@@ -92,7 +88,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             End Get
         End Property
 
-        Public Function FindByName(name As String) As T
+        Private Function FindByName(name As String) As T
             For Each element As T In Me
                 If element.Name = name Then Return element
             Next
@@ -400,19 +396,9 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                     End If
                     Render(g, New Rectangle(0, 0, bmp.Width, bmp.Height))
                 End Using
-                bmp.Save(imageFileName, ToImageFormat(format))
+                bmp.Save(imageFileName, ImageFormat.Bmp)
             End Using
         End Sub
-
-        Private Shared Function ToImageFormat(format As ChartImageFormat) As ImageFormat
-            Select Case format
-                Case ChartImageFormat.Bmp : Return ImageFormat.Bmp
-                Case ChartImageFormat.Jpeg : Return ImageFormat.Jpeg
-                Case ChartImageFormat.Tiff : Return ImageFormat.Tiff
-                Case ChartImageFormat.Gif : Return ImageFormat.Gif
-                Case Else : Return ImageFormat.Png
-            End Select
-        End Function
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)

@@ -131,7 +131,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         Private ReadOnly m_items As New List(Of Worksheet)
 
-        Public ReadOnly Property Count As Integer
+        Friend ReadOnly Property Count As Integer
             Get
                 Return m_items.Count
             End Get

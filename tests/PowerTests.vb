@@ -21,21 +21,6 @@ Public Class PowerTests
         Raise(combo, "OnSelectionChangeCommitted")
     End Sub
 
-    ''' <summary>Answers the next file dialog as a user typing a path and pressing Save.</summary>
-    Private Shared Sub AnswerFileDialog(ByVal path As String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                   t.Stop()
-                                   For Each box In f.Controls.OfType(Of ComboBox)().Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
-                                       box.Text = path
-                                   Next
-                                   f.AcceptButton.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-    End Sub
-
     ''' <summary>A new project (the blank template) with one Sun-tracking panel, battery at 60 %.</summary>
     Private Shared Sub OnePanelProject()
         load_att_and_pwr_conf(IO.Path.Combine(Environment.CurrentDirectory, "blank_file.att"))
@@ -143,8 +128,7 @@ Public Class PowerTests
                    Dim power = f.Graph.Series("P1_Power (W)").Points.Select(Function(p) p.YValues(0)).ToList()
                    Assert.Equal(121, charge.Count)
                    AssertChargesInSunAndDischargesInEclipse(charge, power.Select(Function(p) p = 0).ToList())
-                   AnswerFileDialog(path)
-                   f.cmdSave.PerformClick()
+                   ClickAccepting(f.cmdSave, path)
                    Using b As New Bitmap(path)
                        Assert.Equal(f.Graph.Width, b.Width)
                    End Using
@@ -167,14 +151,12 @@ Public Class PowerTests
                    AssertChargesInSunAndDischargesInEclipse(rows.Select(Function(r) CDbl(g.Item(2, r).Value)).ToList(),
                                                             rows.Select(Function(r) g.Item(0, r).Style.BackColor = Color.LightGray).ToList())
                    f.optText.Checked = True
-                   AnswerFileDialog(txt)
-                   f.cmdSave.PerformClick()
+                   ClickAccepting(f.cmdSave, txt)
                    Dim lines = IO.File.ReadAllLines(txt)
                    Assert.Equal(g.RowCount + 2, lines.Length)
                    Assert.Equal(Format(g.Item(2, 5).Value, "#0.000"), lines(7).Split(vbTab)(2))
                    f.optExcel.Checked = True
-                   AnswerFileDialog(xls)
-                   f.cmdSave.PerformClick()
+                   ClickAccepting(f.cmdSave, xls)
                    lines = IO.File.ReadAllLines(xls)
                    Assert.Equal("Battery charge (%)", lines(0).Split(vbTab)(2))
                    Assert.Equal(CDbl(g.Item(2, 5).Value), Double.Parse(lines(6).Split(vbTab)(2), Globalization.CultureInfo.InvariantCulture), 6)
@@ -190,9 +172,13 @@ Public Class PowerTests
                    m.updwTimeStep.SelectedItem = "3600 s"
                    m.cmdPowerDiagram.PerformClick()
                    m.cmdStop.PerformClick()
-                   ' Looks at the diagram ten times a second while the run goes on, then pauses it.
+                   ' Looks at the diagram ten times a second while the run goes on (each time it has
+                   ' moved on), then pauses it.
                    Dim t As New Timer With {.Interval = 100}
+                   Dim seen As Double
                    AddHandler t.Tick, Sub()
+                                          If dblSimulationTime = seen Then Exit Sub
+                                          seen = dblSimulationTime
                                           charge.Add(batch * 100) : eclipse.Add(blnEclipse)
                                           shown.Add(d.Label3.Text = Format(batch, "#0.0%") AndAlso d.lab_pgs.Text = Format(panels_power, "0.00 ") AndAlso d.img_pan_eclipse.Visible = blnEclipse)
                                           If charge.Count = 40 Then t.Stop() : m.cmdPause.PerformClick()

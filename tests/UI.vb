@@ -61,12 +61,22 @@ Friend Module UI
         Raise(box, "OnLeave")
     End Sub
 
-    ''' <summary>Runs a click whose file dialog the user accepts with the name it shows.</summary>
-    Public Sub ClickAccepting(ByVal button As Button)
+    ''' <summary>
+    ''' Runs a click whose file dialog the user accepts, with the name it shows or with fileName
+    ''' typed in. Every tick while the dialog is open tries again, as it may not be ready yet.
+    ''' </summary>
+    Public Sub ClickAccepting(ByVal button As Button, Optional ByVal fileName As String = Nothing)
         Dim t As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                   If f.GetType().DeclaringType Is GetType(CommonDialog) Then t.Stop() : f.AcceptButton.PerformClick()
+                                   If f.Visible AndAlso f.GetType().DeclaringType Is GetType(CommonDialog) Then
+                                       If fileName IsNot Nothing Then
+                                           For Each box In f.Controls.OfType(Of ComboBox)().Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
+                                               box.Text = fileName
+                                           Next
+                                       End If
+                                       f.AcceptButton.PerformClick()
+                                   End If
                                Next
                            End Sub
         t.Start()
