@@ -229,6 +229,7 @@ Public Class AttitudeTests
                    g.dlgGraphSave.InitialDirectory = dir
                    ClickAccepting(g.cmdSave)
                    Assert.Equal("BM", File.ReadAllText(bmp).Substring(0, 2))
+                   File.Delete(bmp)
 
                    Dim r = Forms.frmReportAtt
                    r.Show()

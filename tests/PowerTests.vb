@@ -132,6 +132,7 @@ Public Class PowerTests
                    Using b As New Bitmap(path)
                        Assert.Equal(f.Graph.Width, b.Width)
                    End Using
+                   IO.File.Delete(path)
                End Sub)
     End Sub
 

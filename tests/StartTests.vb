@@ -16,7 +16,7 @@ Public Class StartTests
         UI.Run(Sub()
                    Forms.frmMain.AboutToolStripMenuItem.PerformClick()
                    Dim about As Form = Application.OpenForms.OfType(Of frmAbout)().Single()
-                   Assert.Contains("Simusat", about.Text)
+                   Assert.Equal("About " & Simusat.My.Application.Info.Title, about.Text)
                    CType(about.AcceptButton, Button).PerformClick()
                    Assert.Empty(Application.OpenForms.OfType(Of frmAbout)())
                End Sub)

@@ -64,6 +64,8 @@ Friend Module UI
     ''' <summary>
     ''' Runs a click whose file dialog the user accepts, with the name it shows or with fileName
     ''' typed in. Every tick while the dialog is open tries again, as it may not be ready yet.
+    ''' Tests delete the images they save: Mono's dialog makes thumbnails of the images in its
+    ''' folder on another thread, and accepting it meanwhile deadlocks.
     ''' </summary>
     Public Sub ClickAccepting(ByVal button As Button, Optional ByVal fileName As String = Nothing)
         Dim t As New Windows.Forms.Timer With {.Interval = 100}

@@ -1,12 +1,13 @@
 #!/usr/bin/env bash
-# Builds the program and its tests, then runs the tests under Mono in a virtual display.
+# Builds the program and its tests, then runs the tests under Mono in a virtual display. The tests
+# run in the runner's own domain: Mono's unload of a test domain can wait forever on its threads.
 set -eu
 cd "$(dirname "$0")"
 dotnet build -nologo -v q
 cd bin/Debug/net48
 status=0
 MONO_IOMAP=all LANG=fr_FR.UTF-8 xvfb-run -a -s "-screen 0 1400x1000x24" \
-    mono xunit.console.exe Simusat.Tests.dll -noshadow -parallel none -xml results.xml "$@" || status=$?
+    mono xunit.console.exe Simusat.Tests.dll -noshadow -noappdomain -parallel none -xml results.xml "$@" || status=$?
 python3 - <<'PY'
 import xml.etree.ElementTree as ET
 a = ET.parse("results.xml").getroot().find("assembly")
