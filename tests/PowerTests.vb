@@ -171,6 +171,9 @@ Public Class PowerTests
                    Dim m = Forms.frmMain, d = Forms.frmPowerDiagram
                    Dim charge As New List(Of Double), eclipse As New List(Of Boolean), shown As New List(Of Boolean)
                    m.updwTimeStep.SelectedItem = "3600 s"
+                   ' The circular orbit, chosen afresh: an earlier test may have left it checked.
+                   Forms.frmOrbit.optType_Orbit_6.Checked = False
+                   Forms.frmOrbit.optType_Orbit_6.Checked = True
                    m.cmdPowerDiagram.PerformClick()
                    m.cmdStop.PerformClick()
                    ' Looks at the diagram ten times a second while the run goes on (each time it has

@@ -5,6 +5,7 @@ set -eu
 cd "$(dirname "$0")"
 dotnet build -nologo -v q
 cd bin/Debug/net48
+rm -f results.xml
 status=0
 MONO_IOMAP=all LANG=fr_FR.UTF-8 xvfb-run -a -s "-screen 0 1400x1000x24" \
     mono xunit.console.exe Simusat.Tests.dll -noshadow -noappdomain -parallel none -xml results.xml "$@" || status=$?
