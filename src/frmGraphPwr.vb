@@ -326,7 +326,7 @@ Public Class frmGraphPwr
                     Case "Panels power"
                         TabData(i).Add(panels_power)
                     Case "Available power"
-                        TabData(i).Add(pexcess + puseful)
+                        TabData(i).Add(pexcess + pdem(IIf(blnEclipse, 1, 0)))
                     Case "Excess power"
                         TabData(i).Add(pexcess)
                     Case "Useful power"

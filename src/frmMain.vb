@@ -650,6 +650,7 @@ Friend Class frmMain
         Dim i As Integer
         Dim j As Integer
         Dim fs As System.IO.StreamReader
+        sPath = sPath.Replace("\", IO.Path.DirectorySeparatorChar)
         fs = New System.IO.StreamReader(sPath)
         Dim currentline As String
         i = 0

@@ -282,6 +282,8 @@ Partial Friend Class frmOrbit
                 txtW.ReadOnly = True
                 lblW.Enabled = False
 
+                SatOrbit0.epoch = 18500 + 2433282.5
+
                 txtA.Text = CStr(500)
                 txtE.Text = CStr(0.74096938)
                 txtRAAN.Text = CStr(100)

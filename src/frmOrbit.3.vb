@@ -22,6 +22,8 @@ Private Sub select_orbit_type()
     txtRAAN.Enabled = True
     txtW.Enabled = True
     txtMu.Enabled = True
+    txtI.ReadOnly = False
+    txtW.ReadOnly = False
 
 
     '------on réinitialise les paramètres LEO

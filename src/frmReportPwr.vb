@@ -212,7 +212,7 @@ Friend Class frmReportPwr
                 .Item(3, row).Value = batv * bat_ns
                 .Item(4, row).Value = pbat
                 .Item(5, row).Value = panels_power
-                .Item(6, row).Value = pexcess + puseful
+                .Item(6, row).Value = pexcess + pdem(IIf(blnEclipse, 1, 0))
                 .Item(7, row).Value = pexcess
                 .Item(8, row).Value = puseful
                 .Item(9, row).Value = BodyTemp

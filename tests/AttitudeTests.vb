@@ -7,15 +7,7 @@ Imports System.Reflection
 ''' files, taking effect during a run), torque curves and report.
 ''' </summary>
 Public Class AttitudeTests
-    Private Shared ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "simusat_att")
-
-    ''' <summary>A new project: the blank template, shown in the form, as cmdNew_Click does.</summary>
-    Private Shared Sub NewProject()
-        load_att_and_pwr_conf(CurDir() & "\blank_file.att")
-        Forms.frmAttConf.update_attitude_conf()
-        Forms.frmAttConf.update_attitude_data_for_frmMain()
-        Directory.CreateDirectory(dir)
-    End Sub
+    Private Shared ReadOnly dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "simusat_att")).FullName
 
     Private Shared Sub AddPanel(ByVal kind As RadioButton, ByVal face As String, ByVal length As String, ByVal width As String, ByVal mass As String)
         With Forms.frmAttConf
@@ -31,29 +23,32 @@ Public Class AttitudeTests
     <Fact>
     Public Sub NewSaveOpenGivesBackTheProject()
         UI.Run(Sub()
-                   Dim f = Forms.frmAttConf
-                   Dim file = Path.Combine(dir, "project.att")
-                   NewProject()
+                   Dim f = Forms.frmAttConf, m = Forms.frmMain
+                   Dim project = Path.Combine(dir, "project.att")
+                   File.Delete(project)
+                   ClickAccepting(m.cmdNew)
                    Enter(f.mass_txtBodyMass, "55")
                    Enter(f.mass_txtIxy, "0.25")
                    AddPanel(f.mass_optPanelType_1, "- Y", "1.5", "0.5", "2.5")
-                   Dim stepBefore = dblTimeStep
-                   dblTimeStep = 5 / 86400
-                   save_att_and_pwr_conf(file)
+                   m.updwTimeStep.SelectedItem = "60 s"
+                   ClickAccepting(m.cmdSave, project)
+                   Assert.True(File.Exists(project))
 
-                   NewProject()
+                   ClickAccepting(m.cmdNew)
+                   Assert.Equal("600 s", m.updwTimeStep.Text)
+                   Assert.Equal("50.000", f.mass_txtBodyMass.Text)
                    ' The lower half of the inertia follows the file, not the project before.
                    Assert.Equal(BodyInertia(0, 1), BodyInertia(1, 0))
                    Assert.Equal(0, f.mass_lstPanels.Items.Count)
 
-                   load_att_and_pwr_conf(file)
-                   f.update_attitude_conf()
-                   Assert.Equal(5 / 86400, dblTimeStep, 15)
-                   dblTimeStep = stepBefore
+                   ClickAccepting(m.cmdOpen, project)
+                   Assert.Equal("60 s", m.updwTimeStep.Text)
+                   Assert.Equal(60 / 86400, dblTimeStep, 15)
                    Assert.Equal("55.000", f.mass_txtBodyMass.Text)
                    Assert.Equal(0.25, BodyInertia(1, 0))
                    Assert.Equal({"1_Type2 [- Y]"}, f.mass_lstPanels.Items.Cast(Of String))
                    Assert.Equal(2.5!, CType(SolarPanels(1), CSolarPanel).PanelMass)
+                   ClickAccepting(m.cmdNew)
                End Sub)
     End Sub
 
@@ -61,7 +56,7 @@ Public Class AttitudeTests
     Public Sub EachTabStoresItsFieldsAndTheSynthesisFollows()
         UI.Run(Sub()
                    Dim f = Forms.frmAttConf
-                   NewProject()
+                   ClickAccepting(Forms.frmMain.cmdNew)
                    For Each t In ("mass_txtBodyMass=40 mass_txtBodyHeigth=1 mass_txtBodyWidth=1 mass_txtGx=0.1 mass_txtGy=0 mass_txtGz=0 mass_txtIxx=2 mass_txtIyy=3 " &
                                   "mass_txtIzz=4 mass_txtIxy=0.5 mass_txtIxz=0 mass_txtIyz=0 mass_txtBoomMass=2 act_txtMX=0 act_txtMY=0 act_txtMZ=0").Split(" "c)
                        Enter(f.Controls.Find(t.Split("="c)(0), True)(0), t.Split("="c)(1))
@@ -96,7 +91,7 @@ Public Class AttitudeTests
     Public Sub PanelsAreAddedModifiedAndRemoved()
         UI.Run(Sub()
                    Dim f = Forms.frmAttConf
-                   NewProject()
+                   ClickAccepting(Forms.frmMain.cmdNew)
                    AddPanel(f.mass_optPanelType_1, "+ Z", "1", "1", "1")
                    f.mass_optPanelType_2.Checked = True
                    f.mass_cmbFace.Text = "- X"
@@ -126,7 +121,7 @@ Public Class AttitudeTests
     Public Sub EventsAreEditedSavedAndOpened()
         UI.Run(Sub()
                    Dim f = Forms.frmAttConf
-                   NewProject()
+                   ClickAccepting(Forms.frmMain.cmdNew)
                    EventsList.Clear() : f.gest_lstEvents.Items.Clear() : EventsNumber = 0
                    Enter(f.act_txtIRX, "1")
                    Enter(f.gest_txtTime, "60")
@@ -167,7 +162,7 @@ Public Class AttitudeTests
     Public Sub AnEventTakesEffectAtItsTimeDuringARun()
         UI.Run(Sub()
                    Dim f = Forms.frmAttConf
-                   NewProject()
+                   ClickAccepting(Forms.frmMain.cmdNew)
                    EventsList.Clear() : f.gest_lstEvents.Items.Clear() : EventsNumber = 0
                    Enter(f.act_txtIRX, "5")
                    Enter(f.gest_txtTime, "60")
@@ -201,7 +196,7 @@ Public Class AttitudeTests
     <Fact>
     Public Sub TorqueCurvesAndReportAreComputedAndSaved()
         UI.Run(Sub()
-                   NewProject()
+                   ClickAccepting(Forms.frmMain.cmdNew)
                    ' A product of inertia gives a gravity gradient torque with -z to nadir.
                    Enter(Forms.frmAttConf.mass_txtIxz, "0.5")
                    ' An epoch at 23:30: the default period of the curves ends the next day.

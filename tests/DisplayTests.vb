@@ -43,6 +43,8 @@ Public Class DisplayTests
                        Assert.True(.chkDayNight.Enabled)
                        Assert.False(.chkSphere.Enabled Or .cmbOptOrient.Enabled)
                    End With
+                   ' The stars of star.txt, read at start
+                   Assert.Equal(50, stars.Count(Function(s) s IsNot Nothing))
                    Dim psi0 As Double = psi, d0 As Double = distance_oeil
                    Mouse("picMapView_MouseDown", MouseButtons.Left, 100, 100)
                    Mouse("picMapView_MouseMove", MouseButtons.Left, 150, 100)

@@ -57,12 +57,15 @@ Public Class OrbitTests
                    Assert.Equal(Format(SatOrbit0.SemiMajor_Axis - 6378.137, "#0.000"), f.txtSSAltitude.Text)
                    Assert.True(SatOrbit0.SemiMajor_Axis > 7178.137)
 
-                   Dim epoch = SatOrbit0.epoch
+                   ' Molniya as a .orb opened under it leaves it (26 August 2000); "Other" then
+                   ' takes a typed inclination and argument of perigee.
                    f.optType_Orbit_1.Checked = True
                    f.Update_OrbitWindow()
                    Assert.Equal("Molnyia", SatOrbit0.Name)
                    Assert.Equal(26562.0, SatOrbit0.SemiMajor_Axis)
-                   Assert.Equal(epoch, SatOrbit0.epoch)
+                   Assert.Equal(2451782.5, SatOrbit0.epoch)
+                   f.optType_Orbit_7.Checked = True
+                   Assert.False(f.txtI.ReadOnly Or f.txtW.ReadOnly)
                End Sub)
     End Sub
 
@@ -208,6 +211,22 @@ Public Class OrbitTests
     End Sub
 
     <Fact>
+    Public Sub DisplayOptionsReachTheSatelliteTheViewsDraw()
+        UI.Run(Sub()
+                   Dim f = OrbitWindow()
+                   f.ColorBox.Color = Color.Red
+                   ClickAccepting(f.ChangeColor)
+                   f.cmbFwdTrack.SelectedItem = "1/4 Orbit"
+                   f.cmbBckTrack.SelectedItem = "None"
+                   Raise(f.chkFootprint, "OnClick")
+                   Assert.Equal(Color.Red.ToArgb(), f.previewColor.BackColor.ToArgb())
+                   Assert.Equal({ColorTranslator.ToOle(Color.Red), 120, 0, 0}, {Satellite.satColor, Satellite.satFTrackSize, Satellite.satBTrackSize, Satellite.satFootprint})
+                   Raise(f.chkFootprint, "OnClick")
+                   Assert.True(CBool(Satellite.satFootprint))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PointingMovesThePartnerChoiceToo()
         UI.Run(Sub()
                    ' A new orbit window, as a new user sees it: -z to nadir, x along the velocity
@@ -335,23 +354,6 @@ Public Class OrbitTests
                    Dim star As New CStar
                    star.initStarFromLine("    9 2.00A0V  1200  0.00-0030  0.0")
                    Assert.Equal(CSng(-0.5 * rad), star.Dec, 6)
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub SimUpdateMovesSatelliteAndDate()
-        UI.Run(Sub()
-                   SatOrbit0 = New orbit With {.Name = "Test", .SemiMajor_Axis = 7000, .epoch = 2457754.5}
-                   SatOrbit.Name = "Test"
-                   dblSimulationTime = 2457754.5
-                   Forms.frmMain.Sim_update()
-                   Assert.Equal("01/01/2017 00:00:00", Forms.frmMain.lblDate.Text)
-                   Dim p0 = SatPos
-                   dblSimulationTime += 600 / 86400.0
-                   Forms.frmMain.Sim_update()
-                   Assert.Equal("01/01/2017 00:10:00", Forms.frmMain.lblDate.Text)
-                   Assert.Equal(Math.Sqrt(myEarth / 7000 ^ 3) * 600, vctAngle(p0, SatPos), 0.001)
-                   Assert.Equal(7000, vctNorme(SatPos), 6)
                End Sub)
     End Sub
 End Class

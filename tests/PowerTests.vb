@@ -23,7 +23,7 @@ Public Class PowerTests
 
     ''' <summary>A new project (the blank template) with one Sun-tracking panel, battery at 60 %.</summary>
     Private Shared Sub OnePanelProject()
-        load_att_and_pwr_conf(IO.Path.Combine(Environment.CurrentDirectory, "blank_file.att"))
+        ClickAccepting(Forms.frmMain.cmdNew)
         SolarPanels.Clear()
         SolarPanels.Add(New CSolarPanel With {.PanelType = "Type1", .PanelName = "wing", .PanelFace = "+ Y", .PanelLength = 1, .PanelWidth = 0.5,
                                               .PanelSurf = 0.5, .PanelNbString = 8, .PanelCellAlf = 0.8, .PanelCellEps = 0.8, .PanelBackAlf = 0.2,
@@ -41,6 +41,16 @@ Public Class PowerTests
         Next
         Assert.True(checkedSun > 0 AndAlso checkedEclipse > 0, "sunlight and eclipse steps")
     End Sub
+
+    ''' <summary>The power report from the epoch over the given minutes, in 60 s steps.</summary>
+    Private Shared Function PowerReport(ByVal minutes As Integer) As DataGridView
+        Forms.frmMain.cmdReportPwr.PerformClick()
+        Dim f = Forms.frmReportPwr
+        f.txt_date_fin.Value = f.txt_date_debut.Value.AddMinutes(minutes)
+        f.updwTimeStep.SelectedItem = "60 s"
+        f.cmdReport.PerformClick()
+        Return CType(f.Controls.Find("grdReport", True)(0), DataGridView)
+    End Function
 
     <Fact>
     Public Sub CellPresetAndTypedCharacteristicChangeTheIVCurve()
@@ -142,12 +152,8 @@ Public Class PowerTests
         Dim xls = IO.Path.ChangeExtension(txt, ".xls")
         UI.Run(Sub()
                    OnePanelProject()
-                   Forms.frmMain.cmdReportPwr.PerformClick()
                    Dim f = Forms.frmReportPwr
-                   f.txt_date_fin.Value = f.txt_date_debut.Value.AddHours(2)
-                   f.updwTimeStep.SelectedItem = "60 s"
-                   f.cmdReport.PerformClick()
-                   Dim g = CType(f.Controls.Find("grdReport", True)(0), DataGridView)
+                   Dim g = PowerReport(120)
                    Dim rows = Enumerable.Range(0, g.RowCount)
                    AssertChargesInSunAndDischargesInEclipse(rows.Select(Function(r) CDbl(g.Item(2, r).Value)).ToList(),
                                                             rows.Select(Function(r) g.Item(0, r).Style.BackColor = Color.LightGray).ToList())
@@ -161,6 +167,33 @@ Public Class PowerTests
                    lines = IO.File.ReadAllLines(xls)
                    Assert.Equal("Battery charge (%)", lines(0).Split(vbTab)(2))
                    Assert.Equal(CDbl(g.Item(2, 5).Value), Double.Parse(lines(6).Split(vbTab)(2), Globalization.CultureInfo.InvariantCulture), 6)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InADeficitAvailablePowerIsWhatTheSourcesDeliver()
+        UI.Run(Sub()
+                   OnePanelProject()
+                   chini = 5
+                   Forms.frmMain.cmdGestPwr.PerformClick()
+                   Enter(Forms.frmPowerConf.gst_txt_pdem_0, "400")
+                   Enter(Forms.frmPowerConf.gst_txt_pdem_1, "400")
+                   Dim g = PowerReport(30)
+                   Assert.True(CDbl(g.Item(7, g.RowCount - 1).Value) < 0)
+                   For row = 0 To g.RowCount - 1
+                       Assert.Equal(CDbl(g.Item(7, row).Value) + 400, CDbl(g.Item(6, row).Value), 3)
+                       Assert.True(CDbl(g.Item(6, row).Value) >= 0)
+                   Next
+
+                   Forms.frmMain.cmdCurvesPwr.PerformClick()
+                   Dim c = Forms.frmGraphPwr
+                   c.txt_date_fin.Value = c.txt_date_debut.Value.AddMinutes(30)
+                   c.updwTimeStep.SelectedItem = "60 s"
+                   c.cmbGeneral.SelectedIndex = 5
+                   c.cmdAdd.PerformClick()
+                   c.cmdDraw.PerformClick()
+                   Dim available = c.Graph.Series("Available power (W)").Points.Select(Function(p) p.YValues(0))
+                   Assert.Equal(Enumerable.Range(0, g.RowCount).Select(Function(row) Math.Round(CDbl(g.Item(6, row).Value), 3)), available.Select(Function(p) Math.Round(p, 3)))
                End Sub)
     End Sub
 

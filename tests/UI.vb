@@ -62,12 +62,13 @@ Friend Module UI
     End Sub
 
     ''' <summary>
-    ''' Runs a click whose file dialog the user accepts, with the name it shows or with fileName
-    ''' typed in. Every tick while the dialog is open tries again, as it may not be ready yet.
+    ''' Runs a click whose file or colour dialog the user accepts, with the name or colour it shows
+    ''' or with fileName typed in, and whose message boxes are answered No, or OK where that is the only answer.
+    ''' Every tick while the dialog is open tries again, as it may not be ready yet.
     ''' Tests delete the images they save: Mono's dialog makes thumbnails of the images in its
     ''' folder on another thread, and accepting it meanwhile deadlocks.
     ''' </summary>
-    Public Sub ClickAccepting(ByVal button As Button, Optional ByVal fileName As String = Nothing)
+    Public Sub ClickAccepting(ByVal button As ButtonBase, Optional ByVal fileName As String = Nothing)
         Dim t As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
@@ -77,7 +78,9 @@ Friend Module UI
                                                box.Text = fileName
                                            Next
                                        End If
-                                       f.AcceptButton.PerformClick()
+                                       Call If(f.AcceptButton, f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK")).PerformClick()
+                                   ElseIf f.Visible AndAlso f.GetType().DeclaringType Is GetType(MessageBox) Then
+                                       f.Controls.OfType(Of Button)().OrderBy(Function(b) b.Text <> "No").First().PerformClick()
                                    End If
                                Next
                            End Sub
