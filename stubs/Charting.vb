@@ -3,9 +3,6 @@
 ' and code use: one chart area with X, Y and secondary Y axes, Line and Spline series drawn as
 ' polylines, titles on top and a legend on the right. SaveImage draws the same picture to a file.
 
-Option Strict On
-Option Explicit On
-
 Imports System.Collections.Generic
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
@@ -32,11 +29,9 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Enum ChartColorPalette
         None = 0
-        BrightPastel = 12
     End Enum
 
     Public Enum IntervalAutoMode
-        FixedCount = 0
         VariableCount = 1
     End Enum
 
@@ -70,57 +65,24 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Inherits Collection(Of T)
 
         Private ReadOnly m_chart As Chart
-        Private ReadOnly m_prefix As String
 
-        Friend Sub New(chart As Chart, prefix As String)
+        Friend Sub New(chart As Chart)
             m_chart = chart
-            m_prefix = prefix
         End Sub
 
-        ''' <summary>The element called <paramref name="name"/>; ArgumentException if there is none.</summary>
+        ''' <summary>The first element called <paramref name="name"/>, or Nothing.</summary>
         Default Public Overloads ReadOnly Property Item(name As String) As T
             Get
-                Dim found As T = FindByName(name)
-                If found Is Nothing Then
-                    Throw New ArgumentException("No chart element named '" & name & "'.", NameOf(name))
-                End If
-                Return found
+                For Each element As T In Me
+                    If element.Name = name Then Return element
+                Next
+                Return Nothing
             End Get
         End Property
 
-        Private Function FindByName(name As String) As T
-            For Each element As T In Me
-                If element.Name = name Then Return element
-            Next
-            Return Nothing
-        End Function
-
-        ''' <summary>Unnamed elements get the next free name (Series1, Series2...); a name in use throws.</summary>
         Protected Overrides Sub InsertItem(index As Integer, item As T)
-            If item Is Nothing Then Throw New ArgumentNullException(NameOf(item))
-            If String.IsNullOrEmpty(item.Name) Then
-                Dim n As Integer = Count + 1
-                While FindByName(m_prefix & n.ToString(CultureInfo.InvariantCulture)) IsNot Nothing
-                    n += 1
-                End While
-                item.Name = m_prefix & n.ToString(CultureInfo.InvariantCulture)
-            ElseIf FindByName(item.Name) IsNot Nothing Then
-                Throw New ArgumentException("A chart element named '" & item.Name & "' already exists.", NameOf(item))
-            End If
             item.Chart = m_chart
             MyBase.InsertItem(index, item)
-            m_chart.InvalidateChart()
-        End Sub
-
-        Protected Overrides Sub SetItem(index As Integer, item As T)
-            If item Is Nothing Then Throw New ArgumentNullException(NameOf(item))
-            item.Chart = m_chart
-            MyBase.SetItem(index, item)
-            m_chart.InvalidateChart()
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
             m_chart.InvalidateChart()
         End Sub
 
@@ -134,21 +96,21 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Class ChartAreaCollection
         Inherits ChartNamedElementCollection(Of ChartArea)
         Friend Sub New(chart As Chart)
-            MyBase.New(chart, "ChartArea")
+            MyBase.New(chart)
         End Sub
     End Class
 
     Public Class LegendCollection
         Inherits ChartNamedElementCollection(Of Legend)
         Friend Sub New(chart As Chart)
-            MyBase.New(chart, "Legend")
+            MyBase.New(chart)
         End Sub
     End Class
 
     Public Class TitleCollection
         Inherits ChartNamedElementCollection(Of Title)
         Friend Sub New(chart As Chart)
-            MyBase.New(chart, "Title")
+            MyBase.New(chart)
         End Sub
     End Class
 
@@ -156,7 +118,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Inherits ChartNamedElementCollection(Of Series)
 
         Friend Sub New(chart As Chart)
-            MyBase.New(chart, "Series")
+            MyBase.New(chart)
         End Sub
 
         ''' <summary>Adds and returns a new series called <paramref name="name"/>.</summary>
@@ -186,7 +148,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property Maximum As Double = Double.NaN
         Public Property Interval As Double = 0
         Public Property Title As String = ""
-        Public Property IntervalAutoMode As IntervalAutoMode = IntervalAutoMode.FixedCount
+        Public Property IntervalAutoMode As IntervalAutoMode
         Public Property IsStartedFromZero As Boolean = True
         Public Property IsLabelAutoFit As Boolean = True
         Public ReadOnly Property LabelStyle As New LabelStyle()
@@ -292,21 +254,12 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         ''' <summary>
         ''' Replaces the points: the n-th X value is paired with the n-th value of each Y list.
         ''' Items are numbers (boxed Single, Double, Integer...) or numeric text; Nothing gives NaN.
-        ''' All lists must have the same length.
         ''' </summary>
         Public Sub DataBindXY(xValue As IEnumerable, ParamArray yValues As IEnumerable())
-            If xValue Is Nothing Then Throw New ArgumentNullException(NameOf(xValue))
-            If yValues Is Nothing OrElse yValues.Length = 0 Then Throw New ArgumentNullException(NameOf(yValues))
-
             Dim xs As List(Of Double) = ToDoubles(xValue)
             Dim ys As New List(Of List(Of Double))
             For Each list As IEnumerable In yValues
-                If list Is Nothing Then Throw New ArgumentNullException(NameOf(yValues))
-                Dim values As List(Of Double) = ToDoubles(list)
-                If values.Count <> xs.Count Then
-                    Throw New ArgumentException("The X and Y value lists have different lengths.", NameOf(yValues))
-                End If
-                ys.Add(values)
+                ys.Add(ToDoubles(list))
             Next
 
             Clear()
@@ -365,7 +318,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public ReadOnly Property Legends As LegendCollection
         Public ReadOnly Property Titles As TitleCollection
 
-        Public Property Palette As ChartColorPalette = ChartColorPalette.BrightPastel
+        Public Property Palette As ChartColorPalette
         Public Property PaletteCustomColors As Color() = New Color() {}
         Public Property BorderlineColor As Color = Color.Black
         Public Property BorderlineDashStyle As ChartDashStyle = ChartDashStyle.NotSet
@@ -402,12 +355,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
-            Try
-                Render(e.Graphics, ClientRectangle)
-            Catch ex As Exception
-                ' A drawing error must not take the window down with it.
-                e.Graphics.DrawString(ex.Message, ChartDefaults.Font, Brushes.Red, 2, 2)
-            End Try
+            Render(e.Graphics, ClientRectangle)
         End Sub
 
         ''' <summary>The colour of the series at <paramref name="index"/>.</summary>
@@ -676,17 +624,13 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             g.Restore(state)
         End Sub
 
-        ' Pixel positions, held within a range GDI+ can draw.
+        ' Pixel positions.
         Private Shared Function MapX(x As Double, r As AxisRange, plot As RectangleF) As Single
-            Return CSng(Clamp(plot.Left + (x - r.Min) / (r.Max - r.Min) * plot.Width))
+            Return CSng(plot.Left + (x - r.Min) / (r.Max - r.Min) * plot.Width)
         End Function
 
         Private Shared Function MapY(y As Double, r As AxisRange, plot As RectangleF) As Single
-            Return CSng(Clamp(plot.Bottom - (y - r.Min) / (r.Max - r.Min) * plot.Height))
-        End Function
-
-        Private Shared Function Clamp(v As Double) As Double
-            Return Math.Max(-100000.0, Math.Min(100000.0, v))
+            Return CSng(plot.Bottom - (y - r.Min) / (r.Max - r.Min) * plot.Height)
         End Function
 
         ''' <summary>

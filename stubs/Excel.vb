@@ -4,9 +4,6 @@
 ' they are given, and Workbook.SaveAs writes them to the chosen file as tab-separated text.
 ' Formatting (colours, alignment, number formats, AutoFit) is accepted and kept but not saved.
 
-Option Strict On
-Option Explicit On
-
 Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.IO
@@ -17,7 +14,6 @@ Namespace Microsoft.Office.Core
     ''' <summary>Office tri-state value; present so that the namespace exists.</summary>
     Public Enum MsoTriState
         msoFalse = 0
-        msoTrue = -1
     End Enum
 
 End Namespace
@@ -34,8 +30,6 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Enum XlSaveAsAccessMode
         xlNoChange = 1
-        xlShared = 2
-        xlExclusive = 3
     End Enum
 
     ''' <summary>The Excel application.</summary>
@@ -44,7 +38,7 @@ Namespace Microsoft.Office.Interop.Excel
         Sub Quit()
     End Interface
 
-    ''' <summary>Creatable Excel application; it only holds workbooks in memory.</summary>
+    ''' <summary>Creatable Excel application; no Excel is started.</summary>
     Public Class ApplicationClass
         Implements Application
 
@@ -64,13 +58,9 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Class Workbooks
 
-        Private ReadOnly m_items As New List(Of Workbook)
-
-        ''' <summary>A new workbook with one empty sheet, "Sheet1".</summary>
-        Public Function Add(Optional Template As Object = Nothing) As Workbook
-            Dim book As New Workbook()
-            m_items.Add(book)
-            Return book
+        ''' <summary>A new workbook with no sheets.</summary>
+        Public Function Add() As Workbook
+            Return New Workbook()
         End Function
 
     End Class
@@ -78,10 +68,6 @@ Namespace Microsoft.Office.Interop.Excel
     Public Class Workbook
 
         Private ReadOnly m_sheets As New Sheets()
-
-        Public Sub New()
-            m_sheets.Add()
-        End Sub
 
         Public ReadOnly Property Sheets As Sheets
             Get
@@ -93,26 +79,9 @@ Namespace Microsoft.Office.Interop.Excel
         ''' Writes every sheet holding values to <paramref name="Filename"/> as tab-separated text:
         ''' one line per row from row 1 to the last used row, one field per column from column 1 to
         ''' the last used column of that sheet. Sheets follow each other in sheet order, separated
-        ''' by an empty line. Numbers are written with the invariant culture, dates as
-        ''' yyyy-MM-dd HH:mm:ss. The other parameters are accepted and ignored.
+        ''' by an empty line. Numbers are written with the invariant culture. AccessMode is ignored.
         ''' </summary>
-        Public Sub SaveAs(Optional Filename As Object = Nothing,
-                          Optional FileFormat As Object = Nothing,
-                          Optional Password As Object = Nothing,
-                          Optional WriteResPassword As Object = Nothing,
-                          Optional ReadOnlyRecommended As Object = Nothing,
-                          Optional CreateBackup As Object = Nothing,
-                          Optional AccessMode As XlSaveAsAccessMode = XlSaveAsAccessMode.xlNoChange,
-                          Optional ConflictResolution As Object = Nothing,
-                          Optional AddToMru As Object = Nothing,
-                          Optional TextCodepage As Object = Nothing,
-                          Optional TextVisualLayout As Object = Nothing,
-                          Optional Local As Object = Nothing)
-            Dim path As String = Convert.ToString(Filename, CultureInfo.InvariantCulture)
-            If String.IsNullOrEmpty(path) Then
-                Throw New ArgumentException("SaveAs needs a file name.", NameOf(Filename))
-            End If
-
+        Public Sub SaveAs(Filename As Object, Optional AccessMode As XlSaveAsAccessMode = XlSaveAsAccessMode.xlNoChange)
             Dim text As New StringBuilder()
             Dim first As Boolean = True
             For i As Integer = 0 To m_sheets.Count - 1
@@ -122,7 +91,7 @@ Namespace Microsoft.Office.Interop.Excel
                 sheet.WriteText(text)
                 first = False
             Next
-            File.WriteAllText(path, text.ToString(), New UTF8Encoding(False))
+            File.WriteAllText(Filename, text.ToString(), New UTF8Encoding(False))
         End Sub
 
     End Class
@@ -144,25 +113,15 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
 
         ''' <summary>
-        ''' Adds <paramref name="Count"/> new sheets (default 1) in front of the first sheet, or
-        ''' before / after the given sheet, and returns the last one added (a Worksheet).
+        ''' Adds <paramref name="Count"/> new sheets in front of the first sheet and returns the last
+        ''' one added (a Worksheet). Before and After are ignored.
         ''' </summary>
         Public Function Add(Optional Before As Object = Nothing, Optional After As Object = Nothing,
-                            Optional Count As Object = Nothing, Optional Type As Object = Nothing) As Object
-            Dim n As Integer = If(Count Is Nothing, 1, Convert.ToInt32(Count, CultureInfo.InvariantCulture))
-            Dim position As Integer = 0
-            If TypeOf Before Is Worksheet Then
-                position = Math.Max(m_items.IndexOf(DirectCast(Before, Worksheet)), 0)
-            ElseIf TypeOf After Is Worksheet Then
-                position = m_items.IndexOf(DirectCast(After, Worksheet)) + 1
-            End If
-
+                            Optional Count As Object = Nothing) As Object
             Dim sheet As Worksheet = Nothing
-            For i As Integer = 1 To Math.Max(n, 1)
+            For i As Integer = 0 To CInt(Count) - 1
                 sheet = New Worksheet()
-                sheet.Name = "Sheet" & (m_items.Count + 1).ToString(CultureInfo.InvariantCulture)
-                m_items.Insert(position, sheet)
-                position += 1
+                m_items.Insert(i, sheet)
             Next
             Return sheet
         End Function
@@ -174,24 +133,19 @@ Namespace Microsoft.Office.Interop.Excel
         ' Cell values by row, then by column (both 1-based).
         Private ReadOnly m_rows As New SortedDictionary(Of Integer, SortedDictionary(Of Integer, Object))
 
-        Public Property Name As String = ""
+        Public Property Name As String
 
         ''' <summary>All cells of the sheet; index it with (row, column).</summary>
         Public ReadOnly Property Cells As Range
             Get
-                Return New Range(Me, 1, 1, Excel.Range.MaxRows, Excel.Range.MaxColumns)
+                Return New Range(Me, 1, 1)
             End Get
         End Property
 
         ''' <summary>The rectangle spanning the cells <paramref name="Cell1"/> and <paramref name="Cell2"/>.</summary>
-        Public ReadOnly Property Range(Cell1 As Object, Optional Cell2 As Object = Nothing) As Range
+        Public ReadOnly Property Range(Cell1 As Range, Cell2 As Range) As Range
             Get
-                Dim a As Range = TryCast(Cell1, Range)
-                If a Is Nothing Then Throw New ArgumentException("Cell1 must be a Range.", NameOf(Cell1))
-                Dim b As Range = If(Cell2 Is Nothing, a, TryCast(Cell2, Range))
-                If b Is Nothing Then Throw New ArgumentException("Cell2 must be a Range.", NameOf(Cell2))
-                Return New Range(Me, Math.Min(a.Row1, b.Row1), Math.Min(a.Column1, b.Column1),
-                                 Math.Max(a.Row2, b.Row2), Math.Max(a.Column2, b.Column2))
+                Return New Range(Me, Math.Min(Cell1.Row1, Cell2.Row1), Math.Min(Cell1.Column1, Cell2.Column1))
             End Get
         End Property
 
@@ -236,78 +190,45 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
 
         Private Shared Function FormatValue(value As Object) As String
-            If value Is Nothing OrElse TypeOf value Is DBNull Then Return ""
-            Dim s As String
-            If TypeOf value Is Date Then
-                s = DirectCast(value, Date).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
-            Else
-                s = Convert.ToString(value, CultureInfo.InvariantCulture)
-            End If
-            Return s.Replace(vbTab, " ").Replace(vbCr, " ").Replace(vbLf, " ")
+            Return Convert.ToString(value, CultureInfo.InvariantCulture).Replace(vbTab, " ").Replace(vbCr, " ").Replace(vbLf, " ")
         End Function
 
     End Class
 
-    ''' <summary>A rectangle of cells (1-based rows and columns, both ends included).</summary>
+    ''' <summary>
+    ''' A cell or a rectangle of cells, known by its first cell (1-based row and column): the
+    ''' formatting set on a range is not saved, so its far corner is not kept.
+    ''' </summary>
     Public Class Range
-
-        Friend Const MaxRows As Integer = 1048576
-        Friend Const MaxColumns As Integer = 16384
 
         Private ReadOnly m_sheet As Worksheet
         Friend ReadOnly Row1 As Integer
         Friend ReadOnly Column1 As Integer
-        Friend ReadOnly Row2 As Integer
-        Friend ReadOnly Column2 As Integer
         Private ReadOnly m_interior As New Interior()
 
-        Friend Sub New(sheet As Worksheet, row1 As Integer, column1 As Integer, row2 As Integer, column2 As Integer)
+        Friend Sub New(sheet As Worksheet, row1 As Integer, column1 As Integer)
             m_sheet = sheet
             Me.Row1 = row1
             Me.Column1 = column1
-            Me.Row2 = row2
-            Me.Column2 = column2
         End Sub
 
         ''' <summary>
         ''' Get: the cell at (RowIndex, ColumnIndex) relative to this range, as a Range.
-        ''' Set: stores the value in that cell (a Range value gives its first cell's value).
-        ''' With RowIndex only, cells are counted row by row across the range.
+        ''' Set: stores the value in that cell.
         ''' </summary>
-        Default Public Property _Default(RowIndex As Object, Optional ColumnIndex As Object = Nothing) As Object
+        Default Public Property _Default(RowIndex As Object, ColumnIndex As Object) As Object
             Get
-                Dim r, c As Integer
-                Locate(RowIndex, ColumnIndex, r, c)
-                Return New Range(m_sheet, r, c, r, c)
+                Return New Range(m_sheet, Row1 + RowIndex - 1, Column1 + ColumnIndex - 1)
             End Get
             Set(value As Object)
-                Dim r, c As Integer
-                Locate(RowIndex, ColumnIndex, r, c)
-                Dim source As Range = TryCast(value, Range)
-                If source IsNot Nothing Then value = source.m_sheet.GetValue(source.Row1, source.Column1)
-                m_sheet.SetValue(r, c, value)
+                m_sheet.SetValue(Row1 + RowIndex - 1, Column1 + ColumnIndex - 1, value)
             End Set
         End Property
 
-        Private Sub Locate(rowIndex As Object, columnIndex As Object, ByRef row As Integer, ByRef column As Integer)
-            Dim ri As Integer = Convert.ToInt32(rowIndex, CultureInfo.InvariantCulture)
-            If columnIndex Is Nothing Then
-                Dim width As Integer = Column2 - Column1 + 1
-                row = Row1 + (ri - 1) \ width
-                column = Column1 + (ri - 1) Mod width
-            Else
-                row = Row1 + ri - 1
-                column = Column1 + Convert.ToInt32(columnIndex, CultureInfo.InvariantCulture) - 1
-            End If
-            If row < 1 OrElse column < 1 OrElse row > MaxRows OrElse column > MaxColumns Then
-                Throw New ArgumentOutOfRangeException(NameOf(rowIndex), "Cell outside the sheet.")
-            End If
-        End Sub
-
-        ''' <summary>The whole columns this range covers.</summary>
+        ''' <summary>The whole columns this range covers (from row 1).</summary>
         Public ReadOnly Property EntireColumn As Range
             Get
-                Return New Range(m_sheet, 1, Column1, MaxRows, Column2)
+                Return New Range(m_sheet, 1, Column1)
             End Get
         End Property
 

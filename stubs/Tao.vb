@@ -1,13 +1,8 @@
 ' Stand-in for the Tao Framework bindings (Tao.OpenGl.dll: Gl, Glu; Tao.Platform.Windows.dll: Wgl,
-' Gdi, User). Only the members Simusat calls, plus a few common drawing calls for the display code.
-' Nothing is rendered: drawing calls do nothing, list and texture ids are handed out in increasing
-' order, and the context and device-context calls return non-zero handles or True. Constants carry
-' their real OpenGL / Win32 values.
-
-Option Strict On
-Option Explicit On
-
-Imports System.Runtime.InteropServices
+' Gdi, User). Only the members Simusat calls. Nothing is rendered: drawing calls and SelectObject
+' do nothing, list and texture ids are handed out in increasing order, and the other context and
+' device-context calls return non-zero handles or True. Constants carry their real OpenGL / Win32
+' values.
 
 Namespace Tao.OpenGl
 
@@ -19,16 +14,12 @@ Namespace Tao.OpenGl
 
         Private Shared s_nextList As Integer = 1
         Private Shared s_nextTexture As Integer = 1
-        Private Shared ReadOnly s_lock As New Object
 
         ' Primitives
         Public Const GL_POINTS As Integer = &H0
         Public Const GL_LINES As Integer = &H1
         Public Const GL_LINE_LOOP As Integer = &H2
         Public Const GL_LINE_STRIP As Integer = &H3
-        Public Const GL_TRIANGLES As Integer = &H4
-        Public Const GL_TRIANGLE_STRIP As Integer = &H5
-        Public Const GL_TRIANGLE_FAN As Integer = &H6
         Public Const GL_QUADS As Integer = &H7
         Public Const GL_POLYGON As Integer = &H9
 
@@ -85,8 +76,6 @@ Namespace Tao.OpenGl
         End Sub
         Public Shared Sub glLineWidth(width As Single)
         End Sub
-        Public Shared Sub glFlush()
-        End Sub
 
         ' --- matrices ---
         Public Shared Sub glMatrixMode(mode As Integer)
@@ -101,15 +90,9 @@ Namespace Tao.OpenGl
         End Sub
         Public Shared Sub glTranslated(x As Double, y As Double, z As Double)
         End Sub
-        Public Shared Sub glTranslatef(x As Single, y As Single, z As Single)
-        End Sub
         Public Shared Sub glRotated(angle As Double, x As Double, y As Double, z As Double)
         End Sub
-        Public Shared Sub glRotatef(angle As Single, x As Single, y As Single, z As Single)
-        End Sub
         Public Shared Sub glScaled(x As Double, y As Double, z As Double)
-        End Sub
-        Public Shared Sub glScalef(x As Single, y As Single, z As Single)
         End Sub
 
         ' --- primitives ---
@@ -118,8 +101,6 @@ Namespace Tao.OpenGl
         Public Shared Sub glEnd()
         End Sub
         Public Shared Sub glVertex2d(x As Double, y As Double)
-        End Sub
-        Public Shared Sub glVertex2f(x As Single, y As Single)
         End Sub
         Public Shared Sub glVertex3d(x As Double, y As Double, z As Double)
         End Sub
@@ -131,8 +112,6 @@ Namespace Tao.OpenGl
         End Sub
         Public Shared Sub glTexCoord2f(s As Single, t As Single)
         End Sub
-        Public Shared Sub glColor3d(red As Double, green As Double, blue As Double)
-        End Sub
         Public Shared Sub glColor3f(red As Single, green As Single, blue As Single)
         End Sub
         Public Shared Sub glColor4f(red As Single, green As Single, blue As Single, alpha As Single)
@@ -143,11 +122,9 @@ Namespace Tao.OpenGl
         ' --- display lists ---
         ''' <summary>Hands out a block of <paramref name="range"/> consecutive list ids.</summary>
         Public Shared Function glGenLists(range As Integer) As Integer
-            SyncLock s_lock
-                Dim first As Integer = s_nextList
-                s_nextList += Math.Max(range, 1)
-                Return first
-            End SyncLock
+            Dim first As Integer = s_nextList
+            s_nextList += Math.Max(range, 1)
+            Return first
         End Function
         Public Shared Sub glNewList(list As Integer, mode As Integer)
         End Sub
@@ -163,10 +140,8 @@ Namespace Tao.OpenGl
         ' --- textures ---
         ''' <summary>Returns the next texture id in <paramref name="textures"/>; n ids are reserved.</summary>
         Public Shared Sub glGenTextures(n As Integer, ByRef textures As Integer)
-            SyncLock s_lock
-                textures = s_nextTexture
-                s_nextTexture += Math.Max(n, 1)
-            End SyncLock
+            textures = s_nextTexture
+            s_nextTexture += Math.Max(n, 1)
         End Sub
         Public Shared Sub glBindTexture(target As Integer, texture As Integer)
         End Sub
@@ -193,8 +168,6 @@ Namespace Tao.OpenGl
         End Sub
         Public Shared Sub gluLookAt(eyeX As Double, eyeY As Double, eyeZ As Double, centerX As Double, centerY As Double, centerZ As Double, upX As Double, upY As Double, upZ As Double)
         End Sub
-        Public Shared Sub gluOrtho2D(left As Double, right As Double, bottom As Double, top As Double)
-        End Sub
 
     End Class
 
@@ -209,13 +182,10 @@ Namespace Tao.Platform.Windows
         End Sub
 
         Private Shared s_next As Integer = &H1000
-        Private Shared ReadOnly s_lock As New Object
 
         Friend Shared Function NextHandle() As IntPtr
-            SyncLock s_lock
-                s_next += 4
-                Return New IntPtr(s_next)
-            End SyncLock
+            s_next += 4
+            Return New IntPtr(s_next)
         End Function
 
     End Class
@@ -254,38 +224,16 @@ Namespace Tao.Platform.Windows
         Public Const FW_NORMAL As Integer = 400
         Public Const FW_BOLD As Integer = 700
 
-        ''' <summary>Win32 PIXELFORMATDESCRIPTOR: 40 bytes.</summary>
-        <StructLayout(LayoutKind.Sequential)>
+        ''' <summary>The Win32 PIXELFORMATDESCRIPTOR fields Simusat sets.</summary>
         Public Structure PIXELFORMATDESCRIPTOR
             Public nSize As Short
             Public nVersion As Short
             Public dwFlags As Integer
             Public iPixelType As Byte
             Public cColorBits As Byte
-            Public cRedBits As Byte
-            Public cRedShift As Byte
-            Public cGreenBits As Byte
-            Public cGreenShift As Byte
-            Public cBlueBits As Byte
-            Public cBlueShift As Byte
-            Public cAlphaBits As Byte
-            Public cAlphaShift As Byte
-            Public cAccumBits As Byte
-            Public cAccumRedBits As Byte
-            Public cAccumGreenBits As Byte
-            Public cAccumBlueBits As Byte
-            Public cAccumAlphaBits As Byte
             Public cDepthBits As Byte
-            Public cStencilBits As Byte
-            Public cAuxBuffers As Byte
             Public iLayerType As Byte
-            Public bReserved As Byte
-            Public dwLayerMask As Integer
-            Public dwVisibleMask As Integer
-            Public dwDamageMask As Integer
         End Structure
-
-        Private Shared s_selected As IntPtr = New IntPtr(&H100)
 
         ''' <summary>Always finds pixel format 1.</summary>
         Public Shared Function ChoosePixelFormat(hdc As IntPtr, ByRef pfd As PIXELFORMATDESCRIPTOR) As Integer
@@ -304,12 +252,8 @@ Namespace Tao.Platform.Windows
             Return HandleSource.NextHandle()
         End Function
 
-        ''' <summary>Returns the object selected before.</summary>
-        Public Shared Function SelectObject(hdc As IntPtr, obj As IntPtr) As IntPtr
-            Dim previous As IntPtr = s_selected
-            s_selected = obj
-            Return previous
-        End Function
+        Public Shared Sub SelectObject(hdc As IntPtr, obj As IntPtr)
+        End Sub
 
     End Class
 
