@@ -57,8 +57,8 @@ Public Class OrbitTests
                    Assert.Equal(Format(SatOrbit0.SemiMajor_Axis - 6378.137, "#0.000"), f.txtSSAltitude.Text)
                    Assert.True(SatOrbit0.SemiMajor_Axis > 7178.137)
 
-                   ' Molniya as a .orb opened under it leaves it (26 August 2000); "Other" then
-                   ' takes a typed inclination and argument of perigee.
+                   ' A .orb opened under the Molniya preset gets the preset's epoch (26 August 2000);
+                   ' "Other" then frees the inclination and argument of perigee it locked.
                    f.optType_Orbit_1.Checked = True
                    f.Update_OrbitWindow()
                    Assert.Equal("Molnyia", SatOrbit0.Name)

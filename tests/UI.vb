@@ -63,8 +63,8 @@ Friend Module UI
 
     ''' <summary>
     ''' Runs a click whose file or colour dialog the user accepts, with the name or colour it shows
-    ''' or with fileName typed in, and whose message boxes are answered No, or OK where that is the only answer.
-    ''' Every tick while the dialog is open tries again, as it may not be ready yet.
+    ''' or with fileName typed in, and whose message boxes are answered No (OK where that is the
+    ''' only answer). Every tick while a dialog is open tries again, as it may not be ready yet.
     ''' Tests delete the images they save: Mono's dialog makes thumbnails of the images in its
     ''' folder on another thread, and accepting it meanwhile deadlocks.
     ''' </summary>
