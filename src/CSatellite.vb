@@ -339,7 +339,7 @@ Friend Class CSatellite
             value = vctNorme(unNormedValue1)
 
             res1 = vctInverse(res2)
-            unNormedValue2 = vctAdd(secSatVect, res1)
+            unNormedValue2 = vctAdd(Z, res1)
             ' Only the free axis flips; primary and secondary keep their directions.
             If value < vctNorme(unNormedValue2) Then
                 other_vector = vctInverse(other_vector)
