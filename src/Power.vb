@@ -76,7 +76,8 @@ Module power
         batch = chini / 100
         ' Starts the battery current at a millionth of cnom rather than zero.
         bati = 0.000001 * cnom
-        batv = charge_voltage(bati, T_battery, batch)
+        batv = charge_voltage(bati / cnom, T_battery, batch)
+        charging = True
         'init panels temperature
 
         Dim j As Integer
@@ -305,7 +306,6 @@ Module power
         pgs_diss = panels_power * (1.0! - rendgs / 100.0!)
 
 
-        charging = True
         ' panels_power here is the power produced by the solar panels
         If panels_power * rendgs / 100.0 >= pdem(eclispe) Then
 
@@ -352,6 +352,7 @@ Module power
             End If
             bat_discharge_time = 0L
         Else
+            charging = True
             temperature_derating = derating_temp(T_battery)
             current_derating = derating_current(bati / cnom)
             ' Uses the previous step's bati before it is recomputed. Capacity is derated for
@@ -464,11 +465,11 @@ Module power
 
         For t = 0 To 5
             Select Case t
-                Case 0 To 4
-                    ' Faces 0 to 4 use satBodyWidth squared; only face 5 uses width × height.
-                    surf(t) = CSng(Satellite.satBodyWidth * Satellite.satBodyWidth)
-                Case 5
+                Case 0 To 3
+                    ' Faces ±X and ±Y use width × height; faces ±Z use satBodyWidth squared.
                     surf(t) = CSng(Satellite.satBodyWidth * Satellite.satBodyHeight)
+                Case 4 To 5
+                    surf(t) = CSng(Satellite.satBodyWidth * Satellite.satBodyWidth)
             End Select
 
             ' vbody entries are unit normals, so this is the angle between the body-frame sun
@@ -734,7 +735,7 @@ Module power
         printOnConsoleIfBebugMode("Time for flux_incident_solar is:" + Time.ToString)
         printOnConsoleIfBebugMode("angle for flux_incident_solar is:" + angle.ToString)
 
-        tetaearth = panel.EarthIncidence(Time) + angle
+        tetaearth = Math.Abs(panel.EarthIncidence(Time) - angle)
         printOnConsoleIfBebugMode("tetaearth for flux_incident_solar is:" + tetaearth.ToString)
         Return flux_albedo * facteur_vue(CSng(tetaearth * 180 / Math.PI))
 
@@ -746,7 +747,7 @@ Module power
         printOnConsoleIfBebugMode(" panel.EarthIncidence(Time) is:" + panel.EarthIncidence(Time).ToString)
         printOnConsoleIfBebugMode(" flux_ir is:" + power.flux_ir.ToString)
         printOnConsoleIfBebugMode(" facteur_vue(tetaearth * 180 / pi) is:" + facteur_vue(CSng(tetaearth * 180 / Math.PI)).ToString)
-        tetaearth = panel.EarthIncidence(Time) + angle
+        tetaearth = Math.Abs(panel.EarthIncidence(Time) - angle)
         printOnConsoleIfBebugMode(" tetaearth is:" + tetaearth.ToString)
         flux_ir = CDbl(power.flux_ir * facteur_vue(CSng(tetaearth * 180 / Math.PI)))
         printOnConsoleIfBebugMode(" flux_incident_ir is:" + flux_ir.ToString)
