@@ -40,7 +40,7 @@ Module basAtmosphere
         End If
 
         ' Sun declination and right ascension
-        sinDec = SunPos.Z / Sqrt(SunPos.X * SunPos.X + SunPos.Y * SunPos.Y)
+        sinDec = SunPos.Z / Sqrt(SunPos.X * SunPos.X + SunPos.Y * SunPos.Y + SunPos.Z * SunPos.Z)
         sunDec = ArcSin(sinDec)
         sunRa = Actan(SunPos.Y / Sqrt(SunPos.X * SunPos.X + SunPos.Y * SunPos.Y), SunPos.X / Sqrt(SunPos.X * SunPos.X + SunPos.Y * SunPos.Y))
 
