@@ -4,13 +4,7 @@ Module basMath
 
     'Distance between Vector ends (||vec1 - vec2||)
     Function vctDist(ByRef a As vector, ByRef b As vector) As Double
-        Dim n1 As Double
-        Dim n2 As Double
-
-        n1 = vctNorme(a)
-        n2 = vctNorme(b)
-
-        Return Math.Sqrt(n1 ^ 2 + n2 ^ 2 - 2 * n1 * n2 * Math.Cos(vctAngle(a, b)))
+        Return vctNorme(vctSub(a, b))
     End Function
 
 
@@ -157,7 +151,7 @@ Module basMath
         If Y < 1.0E-08 Then
             progress = 100
         Else
-            progress = Int(X / Y * 100 + 0.5)
+            progress = CShort(Math.Min(100, Math.Max(0, Int(X / Y * 100 + 0.5))))
             If progress > 100 Then progress = 100
             If progress < 0 Then progress = 0
         End If
