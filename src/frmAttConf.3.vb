@@ -54,7 +54,7 @@ Partial Public Class frmAttConf
         Dim val As Double
         If IsNumeric(mass_txtIxz.Text) Then
             val = CDbl(mass_txtIxz.Text)
-            val = value_limiter(val, 0, 100)
+            val = value_limiter(val, BodyInertia_min, BodyInertia_max)
             mass_txtIxz.Text = Format(val, "#0.000")
             ' This is the same paired write as for Ixy, keeping cells (0,2) and (2,0) equal.
             BodyInertia(0, 2) = val
