@@ -210,6 +210,21 @@ Partial Public Class frmAttConf
 
     End Sub
 
+    ''' <summary>
+    ''' True, after the message that Add shows, when an event other than list row editedRow already
+    ''' has the time in gest_txtTime.
+    ''' </summary>
+    Private Function TimeOfAnotherEvent(ByVal editedRow As Integer) As Boolean
+        Dim i As Integer
+        For i = 1 To EventsList.Count
+            If i <> editedRow + 1 AndAlso CDbl(gest_txtTime.Text) = EventsList.Item(i).EventTime Then
+                MsgBox("Two events cannot happen at the same time !" & vbNewLine & "Please select another time of occurrence.")
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
     Private Sub gest_cmdModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gest_cmdModify.Click
         ' This function modifies the currently selected event
 
@@ -223,10 +238,11 @@ Partial Public Class frmAttConf
             Exit Sub
         End If
 
-        If EventsList.Count = 0 Then Exit Sub
+        If EventsList.Count = 0 OrElse gest_lstEvents.SelectedIndex = -1 Then Exit Sub
 
         ' Save data displayed in the selected event
         index = gest_lstEvents.SelectedIndex
+        If TimeOfAnotherEvent(index) Then Exit Sub
         ' oEvent is edited in place, then taken out and reinserted. The time may have changed, so
         ' its sorted position has to be found again.
         oEvent = EventsList.Item(index + 1)
@@ -401,20 +417,25 @@ filesave_Error:
         Dim str As String = ""
         Dim NEvent As New CEvent
 
-        ' Only the dialog and FileOpen run under Resume Next. Reading errors propagate after On
-        ' Error GoTo 0.
+        ' Only the dialog and FileOpen run under Resume Next. Reading errors go to fileopen_Error,
+        ' which closes the file.
         On Error Resume Next
 
         If (dlgScenarioOpen.ShowDialog() = Windows.Forms.DialogResult.Cancel) Then
             Exit Sub
         Else
             filename = dlgScenarioOpen.FileName
-            gest_txtName.Text = filename
 
             ' File number 1 is shared by save and open; each closes it before returning normally.
+            Err.Clear()
             FileOpen(1, filename, OpenMode.Input)
+            If Err.Number <> 0 Then
+                MsgBox("Reading error" + Chr(13) + " Loading data is not possible !!", MsgBoxStyle.Critical)
+                Exit Sub
+            End If
+            gest_txtName.Text = filename
 
-            On Error GoTo 0
+            On Error GoTo fileopen_Error
             ' Skips the five comment header lines written by gest_cmdSave_Click.
             str = read_line()
             str = read_line()
@@ -473,6 +494,10 @@ filesave_Error:
             FileClose(1)
 
         End If
+        Exit Sub
+fileopen_Error:
+        FileClose(1)
+        MsgBox("Reading error" + Chr(13) + " Loading data is not possible !!", MsgBoxStyle.Critical)
 
     End Sub
 
