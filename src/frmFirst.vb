@@ -14,7 +14,7 @@ Friend Class frmFirst
         ' Stays the separator when the locale query fails.
         decimalSeparator = "."
         Dim cBuf As String
-        cBuf = ""
+        cBuf = Space(4)
         If GetLocaleInfo(GetSystemDefaultLCID(), LOCALE_SDECIMAL, cBuf, 4) Then
             decimalSeparator = Cstr2Bstr(cBuf)
         End If
