@@ -14,8 +14,9 @@ Private Sub select_orbit_type()
     'parametres par defaut
     strSatName = strDefaultSatName
     ' All six element fields are re-enabled before each branch locks its own fixed ones, so locks
-    ' from the previous type do not carry over. txtBstar is not in this list, so once the
-    ' repeating type disables it, this routine never re-enables it.
+    ' from the previous type do not carry over. txtBstar is re-enabled here as well, so the
+    ' repeating type's lock on it does not carry over either.
+    txtBstar.Enabled = True
     txtA.Enabled = True
     txtE.Enabled = True
     txtI.Enabled = True
@@ -396,9 +397,8 @@ Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.Event
 
     ' ouvre le fichier en mode entrée
     FileOpen(1, strFile, OpenMode.Input)
-    ' Only the dialog and FileOpen are covered by ErrorHandler. A bad value read below raises an
-    ' exception instead of the "doesn't exist" message.
-    On Error GoTo 0
+    ' A bad value read below closes the file, then shows the "doesn't exist" message.
+    On Error GoTo ReadError
 
     'lecture de l'orbite
     strligne = read_line()
@@ -458,11 +458,14 @@ Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.Event
     End With
 
     FileClose(1)
+    On Error GoTo 0
 
     Update_OrbitWindow()
 
     Exit Sub
 
+ReadError:
+    FileClose(1)
 ErrorHandler:
     Dim Message As String
     Message = MsgBox("Reading error" & vbCr & _
@@ -495,6 +498,7 @@ Private Sub optMain_0_CheckedChanged(ByVal sender As Object, ByVal e As System.E
         txtRAAN.Enabled = True
         txtW.Enabled = True
         txtMu.Enabled = True
+        txtBstar.Enabled = True
 
     End If
 End Sub
