@@ -38,7 +38,8 @@ Partial Friend Class frmOrbit
             SatOrbit0.epoch = SatOrbit0.epoch + CDbl(Microsoft.VisualBasic.Right(InList, Len(InList) - 2)) + 2433282.5#
         Else
             MsgBox("Please enter a number !")
-            txtNoradEpoch.Text = Format(SatOrbit0.epoch, "#0.00000000")
+            convert_Julian_Gregorian(SatOrbit0.epoch, date0)
+            txtNoradEpoch.Text = Strings.Right(date0.year, 2) & Format(SatOrbit0.epoch - convert_Gregorian_Julian(New udtDate With {.year = date0.year, .month = 1, .day = 1}) + 1, "000.00000000")
             txtNoradEpoch.Focus()
         End If
 
@@ -213,8 +214,8 @@ Partial Friend Class frmOrbit
 
         If IsNumeric(txtSSInclination.Text) = True Then
             tmp_i = CDbl(txtSSInclination.Text)
-            If tmp_i < 96 Then
-                MsgBox("96 deg is the mininum possible inclination for a circular sun-synchronous orbit", MsgBoxStyle.OkOnly, "Entry error")
+            If tmp_i < 96 Or tmp_i > 180 Then
+                MsgBox("The inclination of a circular sun-synchronous orbit must be between 96 and 180 deg", MsgBoxStyle.OkOnly, "Entry error")
                 txtSSInclination.Focus()
             Else
                 tmp_cos = Math.Cos(tmp_i * (Math.PI / 180))
@@ -482,18 +483,18 @@ Partial Friend Class frmOrbit
     End Sub
 #End Region
     ''' <summary>
-    ''' Any size other than 0, 12, 25 or 50 returns an empty string.
+    ''' Any size other than 0, 120, 250 or 500 returns an empty string.
     ''' </summary>
     Private Function TrackName(ByRef tracksize As Int16, ByRef a As Double) As String
         Dim name As String = ""
         Select Case tracksize
             Case 0
                 name = "None"
-            Case 12
+            Case 120
                 name = "1/4 Orbit"
-            Case 25
+            Case 250
                 name = "1/2 Orbit"
-            Case 50
+            Case 500
                 name = "1 Orbit"
         End Select
         Return (name)
