@@ -6,7 +6,7 @@ Partial Friend Class frmOrbit
 #Region "orbital elements ploting"
 
     Private Sub trace_environment()
-        Dim env_init As Boolean
+        Static env_init As Boolean
         Dim mois As Integer
         Dim sea_x, sol As New ArrayList
         Dim x As New ArrayList
