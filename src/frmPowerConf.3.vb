@@ -8,8 +8,8 @@ Partial Public Class frmPowerConf
     ''' </summary>
     Sub update_power_conf()
 
-        ' Any runtime error jumps to the label at the end, which only leaves the sub. No message
-        ' is shown, and every field after the failing line keeps its previous content.
+        ' Any runtime error jumps to the label at the end, which shows the error and leaves the
+        ' sub. Every field after the failing line keeps its previous content.
         On Error GoTo error_update_power_conf
 
         Dim i As Short
@@ -276,7 +276,8 @@ Partial Public Class frmPowerConf
         ' This stops the normal path from falling into the error label.
         Exit Sub
 
-' Reached only on an error. The sub ends here with no message or recovery.
+' Reached only on an error. The error is shown and the sub ends here with no recovery.
 error_update_power_conf:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 End Class
