@@ -354,7 +354,7 @@ Partial Public Class frmPowerConf
 				' +25.
 				vit_max = (power_bat.och(0) + power_bat.och(1) * 25) / 100 + 0.1
 			Else
-				vit_max = (power_bat.och(0) - power_bat.och(1) * 75) / 100 + 0.1
+				vit_max = (power_bat.och(0) - power_bat.och(1) * 50) / 100 + 0.1
 			End If
 
 			For k = 0 To 3
