@@ -257,7 +257,7 @@ Partial Public Class frmPowerConf
 	Private Sub bat_txt_0_0_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bat_txt_0_0.Leave
 		If IsNumeric(bat_txt_0_0.Text) Then
             Dim value_limited As Double = CDbl(bat_txt_0_0.Text)
-            value_limited = value_down3(value_limited, 0, True)
+            value_limited = value_limiter3(value_limited, 0, power_bat.ch1(0) - 0.0001)
             power_bat.ch0(0) = value_limited
 			' "#0.0" rounds the display to one decimal, and a later Leave re-parses that text. So
 			' 12.34 is stored, shown as 12.3, and stored as 12.3 if the box is left again.
