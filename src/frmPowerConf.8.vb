@@ -571,7 +571,7 @@ Partial Public Class frmPowerConf
         ' The comparison with Int rejects fractional entries before the range limit is applied.
         If IsNumeric(cel_txt_ns.Text) AndAlso cel_txt_ns.Text = Int(cel_txt_ns.Text) Then
             value = cel_txt_ns.Text
-            value = value_limiter3(value, 0.0, 99.0)
+            value = value_limiter3(value, 1.0, 99.0)
             power.cell_ns = value
             cel_txt_ns.Text = Format(power.cell_ns, "#0")
             graph_cellule()
