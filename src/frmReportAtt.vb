@@ -259,6 +259,7 @@ Friend Class frmReportAtt
             x = x + 1
             JD = JD + pas_jour
         Loop
+        grdReport.RowCount = x
 
         Me.Cursor = Cursors.Default
 
@@ -272,7 +273,7 @@ Friend Class frmReportAtt
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim temp_short As Short
         Dim x, y As Integer
-        Dim objExcel As Microsoft.Office.Interop.Excel.Application
+        Dim objExcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim objBk As Workbook
         Dim objSheet As Worksheet
 
@@ -370,7 +371,7 @@ Friend Class frmReportAtt
                     'Applique l'AutoFit pour toutes les colonnes selectionnees
                     .Range(.Cells(1, 1), .Cells(1, grdReport.ColumnCount)).EntireColumn.AutoFit()
 
-                    .Range(.Cells(1, 1), .Cells(1, grdReport.ColumnCount)).Interior.Color = System.Drawing.Color.Cyan
+                    .Range(.Cells(1, 1), .Cells(1, grdReport.ColumnCount)).Interior.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Cyan)
                     .Range(.Cells(1, 1), .Cells(1, grdReport.ColumnCount)).HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignCenter
 
                     ' Only data cells are centered; column 1 is left for the dates.
@@ -396,6 +397,10 @@ Friend Class frmReportAtt
         Exit Sub
 err_report_save:
         MsgBox(Err.Description)
+        If objExcel IsNot Nothing Then
+            objExcel.DisplayAlerts = False
+            objExcel.Quit()
+        End If
 
     End Sub
 

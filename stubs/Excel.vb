@@ -35,6 +35,7 @@ Namespace Microsoft.Office.Interop.Excel
     ''' <summary>The Excel application.</summary>
     Public Interface Application
         ReadOnly Property Workbooks As Workbooks
+        Property DisplayAlerts As Boolean
         Sub Quit()
     End Interface
 
@@ -49,6 +50,9 @@ Namespace Microsoft.Office.Interop.Excel
                 Return m_workbooks
             End Get
         End Property
+
+        ''' <summary>No Excel asks anything; kept only.</summary>
+        Public Property DisplayAlerts As Boolean Implements Application.DisplayAlerts
 
         ''' <summary>Nothing to close.</summary>
         Public Sub Quit() Implements Application.Quit
