@@ -288,80 +288,80 @@ Friend Class frmReportPwr
             With grdReport
                 ' Two header lines follow, names and then units, each in grid column order. The
                 ' date column's unit line reads "EUR_UTC".
-                Print(1, "Date" & vbTab)
-                Print(1, "Battery current" & vbTab)
-                Print(1, "Battery charge" & vbTab)
-                Print(1, "Battery voltage" & vbTab)
-                Print(1, "Batterie power" & vbTab)
-                Print(1, "Panels power" & vbTab)
-                Print(1, "Available power" & vbTab)
-                Print(1, "Excess power" & vbTab)
-                Print(1, "Useful power" & vbTab)
-                Print(1, "Body temperature" & vbTab)
+                Print(FileNumber, "Date" & vbTab)
+                Print(FileNumber, "Battery current" & vbTab)
+                Print(FileNumber, "Battery charge" & vbTab)
+                Print(FileNumber, "Battery voltage" & vbTab)
+                Print(FileNumber, "Batterie power" & vbTab)
+                Print(FileNumber, "Panels power" & vbTab)
+                Print(FileNumber, "Available power" & vbTab)
+                Print(FileNumber, "Excess power" & vbTab)
+                Print(FileNumber, "Useful power" & vbTab)
+                Print(FileNumber, "Body temperature" & vbTab)
                 For col = 1 To SolarPanels.Count
                     If chkPanelsData.Checked = True Then
-                        Print(1, "P" & col & "_Sun incidence" & vbTab)
-                        Print(1, "P" & col & "_Albedo incidence" & vbTab)
-                        Print(1, "P" & col & "_Solar flux" & vbTab)
-                        Print(1, "P" & col & "_Albedo flux" & vbTab)
-                        Print(1, "P" & col & "_IR flux" & vbTab)
-                        Print(1, "P" & col & "_Total flux" & vbTab)
-                        Print(1, "P" & col & "_Efficient flux" & vbTab)
-                        Print(1, "P" & col & "_Power" & vbTab)
-                        Print(1, "P" & col & "_Temperature")
+                        Print(FileNumber, "P" & col & "_Sun incidence" & vbTab)
+                        Print(FileNumber, "P" & col & "_Albedo incidence" & vbTab)
+                        Print(FileNumber, "P" & col & "_Solar flux" & vbTab)
+                        Print(FileNumber, "P" & col & "_Albedo flux" & vbTab)
+                        Print(FileNumber, "P" & col & "_IR flux" & vbTab)
+                        Print(FileNumber, "P" & col & "_Total flux" & vbTab)
+                        Print(FileNumber, "P" & col & "_Efficient flux" & vbTab)
+                        Print(FileNumber, "P" & col & "_Power" & vbTab)
+                        Print(FileNumber, "P" & col & "_Temperature")
                     Else
-                        Print(1, "P" & col & "_Power")
+                        Print(FileNumber, "P" & col & "_Power")
                     End If
                     ' Each panel group ends without a tab. The separator after it is a tab, or a
                     ' line end after the last panel.
                     If col = SolarPanels.Count Then
-                        Print(1, vbCrLf)
+                        Print(FileNumber, vbCrLf)
                     Else
-                        Print(1, vbTab)
+                        Print(FileNumber, vbTab)
                     End If
                 Next col
 
-                Print(1, "EUR_UTC" & vbTab)
-                Print(1, "A" & vbTab)
-                Print(1, "%" & vbTab)
-                Print(1, "V" & vbTab)
-                Print(1, "W" & vbTab)
-                Print(1, "W" & vbTab)
-                Print(1, "W" & vbTab)
-                Print(1, "W" & vbTab)
-                Print(1, "W" & vbTab)
-                Print(1, "°C" & vbTab)
+                Print(FileNumber, "EUR_UTC" & vbTab)
+                Print(FileNumber, "A" & vbTab)
+                Print(FileNumber, "%" & vbTab)
+                Print(FileNumber, "V" & vbTab)
+                Print(FileNumber, "W" & vbTab)
+                Print(FileNumber, "W" & vbTab)
+                Print(FileNumber, "W" & vbTab)
+                Print(FileNumber, "W" & vbTab)
+                Print(FileNumber, "W" & vbTab)
+                Print(FileNumber, "°C" & vbTab)
                 For col = 1 To SolarPanels.Count
                     If chkPanelsData.Checked = True Then
-                        Print(1, "deg" & vbTab)
-                        Print(1, "deg" & vbTab)
-                        Print(1, "W/m²" & vbTab)
-                        Print(1, "W/m²" & vbTab)
-                        Print(1, "W/m²" & vbTab)
-                        Print(1, "W/m²" & vbTab)
-                        Print(1, "W/m²" & vbTab)
-                        Print(1, "W" & vbTab)
-                        Print(1, "°C")
+                        Print(FileNumber, "deg" & vbTab)
+                        Print(FileNumber, "deg" & vbTab)
+                        Print(FileNumber, "W/m²" & vbTab)
+                        Print(FileNumber, "W/m²" & vbTab)
+                        Print(FileNumber, "W/m²" & vbTab)
+                        Print(FileNumber, "W/m²" & vbTab)
+                        Print(FileNumber, "W/m²" & vbTab)
+                        Print(FileNumber, "W" & vbTab)
+                        Print(FileNumber, "°C")
                     Else
-                        Print(1, "W")
+                        Print(FileNumber, "W")
                     End If
                     If col = SolarPanels.Count Then
-                        Print(1, vbCrLf)
+                        Print(FileNumber, vbCrLf)
                     Else
-                        Print(1, vbTab)
+                        Print(FileNumber, vbTab)
                     End If
                 Next col
 
                 For row = 0 To grdReport.RowCount - 1
-                    Print(1, .Item(0, row).Value & vbTab)
+                    Print(FileNumber, .Item(0, row).Value & vbTab)
                     For col = 1 To grdReport.ColumnCount - 1
                         ' Numbers are written with three decimals through Format$, which uses the
                         ' current culture's decimal separator; 12.3456 gives "12.346".
-                        Print(1, Format$(.Item(col, row).Value, "#0.000"))
+                        Print(FileNumber, Format$(.Item(col, row).Value, "#0.000"))
                         If col = grdReport.ColumnCount - 1 Then
-                            Print(1, vbCrLf)
+                            Print(FileNumber, vbCrLf)
                         Else
-                            Print(1, vbTab)
+                            Print(FileNumber, vbTab)
                         End If
                     Next col
                 Next row
@@ -408,7 +408,7 @@ Friend Class frmReportPwr
                 ' format
                 RangeToFormat = l_feuille.Range(l_feuille.Cells(1, 1), l_feuille.Cells(1, grdReport.ColumnCount))
                 RangeToFormat.EntireColumn.AutoFit()
-                RangeToFormat.Interior.Color = Color.Cyan
+                RangeToFormat.Interior.Color = ColorTranslator.ToOle(Color.Cyan)
                 RangeToFormat.HorizontalAlignment = Excel.Constants.xlCenter
 
                 ' The numeric block skips the date column and the header row; 61 rows and 10
@@ -430,7 +430,13 @@ Friend Class frmReportPwr
         Cursor = Cursors.Default
         Exit Sub
 cmdSave_InvalidFileName:
+        Cursor = Cursors.Default
         MsgBox(VB.Err.Description)
+        If FileNumber <> 0 Then FileClose(FileNumber)
+        If l_app IsNot Nothing Then
+            l_app.DisplayAlerts = False
+            l_app.Quit()
+        End If
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
