@@ -228,7 +228,7 @@ Module Utilitaires
         ' then fails on file number 1 instead.
         On Error Resume Next
         FileOpen(1, file, OpenMode.Input)
-        On Error GoTo 0
+        On Error GoTo load_Error
 
         'Skips commented header lines
         strDummy = read_line()
@@ -537,7 +537,12 @@ Module Utilitaires
 
         ' This releases file number 1 for the next routine.
         FileClose(1)
+        Exit Sub
 
+load_Error:
+        ' A reading error releases file number 1 too, then goes on to the caller.
+        FileClose(1)
+        Throw Err.GetException()
     End Sub
 
     ''' <summary>
