@@ -267,6 +267,7 @@ Partial Public Class frmAttConf
 
         EventOrder = gest_lstEvents.SelectedIndex
         If EventOrder < 0 Then Exit Sub
+        If TimeOfAnotherEvent(EventOrder) Then Exit Sub
         ' EventsList is a 1-based Collection while list box rows start at 0, so row i holds item i
         ' + 1. Every step below keeps that pairing.
         tmpEvent = EventsList.Item(EventOrder + 1)
