@@ -151,6 +151,8 @@ Public Class AttitudeTests
                    f.dlgScenarioOpen.FileName = f.gest_txtName.Text
                    ClickAccepting(f.gest_cmdOpen)
                    ClickAccepting(f.gest_cmdOpen)
+                   ' Nothing is selected after opening: Modify leaves the list as it is.
+                   Raise(f.gest_cmdModify, "OnClick")
                    Assert.Equal(1, f.gest_lstEvents.Items.Count)
                    Assert.Equal(1, EventsList.Count)
                    Assert.Equal({120.0, 3.0}, {CType(EventsList(1), CEvent).EventTime, CType(EventsList(1), CEvent).EventJR(0)})

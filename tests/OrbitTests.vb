@@ -243,6 +243,13 @@ Public Class OrbitTests
                    Assert.Equal("nadir", Satellite.secondaryDir)
                    Assert.Equal("sun-pointing", Satellite.primaryDir)
                    Assert.DoesNotContain("nadir", f.cmbPrinOrient.Items.Cast(Of String))
+
+                   ' z to the Sun and y towards inertial x, 11 degrees apart: the body axes stay right-handed.
+                   Dim sun = SunPos
+                   SunPos = vct(100000000.0, 20000000.0, 0)
+                   Satellite.primaryAxis = "z" : Satellite.primaryDir = "sun-pointing" : Satellite.secondaryAxis = "y" : Satellite.secondaryDir = "inertial x"
+                   Assert.True(vctDot(vctCross(Satellite.getX(dblSimulationTime), Satellite.getY(dblSimulationTime)), Satellite.getZ(dblSimulationTime)) > 0)
+                   SunPos = sun
                End Sub)
     End Sub
 

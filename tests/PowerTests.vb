@@ -167,6 +167,13 @@ Public Class PowerTests
                    lines = IO.File.ReadAllLines(xls)
                    Assert.Equal("Battery charge (%)", lines(0).Split(vbTab)(2))
                    Assert.Equal(CDbl(g.Item(2, 5).Value), Double.Parse(lines(6).Split(vbTab)(2), Globalization.CultureInfo.InvariantCulture), 6)
+
+                   ' A full battery in sunlight takes no more charging power.
+                   chini = 100
+                   g = PowerReport(120)
+                   Dim full = Enumerable.Range(1, g.RowCount - 1).Where(Function(r) CDbl(g.Item(2, r - 1).Value) = 100 AndAlso g.Item(0, r).Style.BackColor <> Color.LightGray).ToList()
+                   Assert.NotEmpty(full)
+                   Assert.All(full, Sub(r) Assert.Equal(0.0, CDbl(g.Item(4, r).Value)))
                End Sub)
     End Sub
 
