@@ -138,8 +138,8 @@ Module power
         Dim p1 As Double
         Dim p2 As Double
         Dim flux_incident As Double
-        p2 = CDbl(cell_tetam * (Math.PI / 180))
-        p1 = CDbl(cell_tetad * (Math.PI / 180))
+        p2 = cell_tetam * rad
+        p1 = cell_tetad * rad
         ' The quadratic a(0)·teta² + a(1)·teta + a(2) meets cos(teta) at cell_tetad with the same
         ' value and slope, and reaches zero at cell_tetam. The ratio therefore falls smoothly to 0
         ' between the two angles. This needs cell_tetam > cell_tetad, both in degrees.
@@ -172,7 +172,7 @@ Module power
         sun_sat_norm = vctNorme(SunPos)
         ' Half-angle of the Earth disk seen from the satellite, with 6378.137 km as Earth radius;
         ' positions are in km. At r = 7078 km this is 1.122 rad, and coeff is about 0.993.
-        earth_angle_from_sat = Math.Asin(6378.137 / earth_sat_norm)
+        earth_angle_from_sat = Math.Asin(RE / earth_sat_norm)
         coeff = 0.664 + 0.521 * earth_angle_from_sat - 0.203 * earth_angle_from_sat ^ 2
         cos_sun_earth_sat = vctDot(SunPos, SatPos) / sun_sat_norm / earth_sat_norm
         ' solair = cos(0.9 × sun-Earth-satellite angle)^1.5. It is 1 with the satellite under the
@@ -185,9 +185,9 @@ Module power
         ' Month 1..12 selects index 0..11 of Albedo_month and IR_month.
         albedo = Albedo_month(date1.month - 1)
         ' Both Earth fluxes scale with (6378.137 / r)². At r = 7078 km the factor is 0.812.
-        flux_albedo = flux_solaire * albedo * coeff * solair * (6378.137 / earth_sat_norm) ^ 2
+        flux_albedo = flux_solaire * albedo * coeff * solair * (RE / earth_sat_norm) ^ 2
 
-        flux_ir = IR_month(date1.month - 1) * (6378.137 / earth_sat_norm) ^ 2
+        flux_ir = IR_month(date1.month - 1) * (RE / earth_sat_norm) ^ 2
 
 
     End Sub
@@ -588,7 +588,7 @@ Module power
 
         ' Explicit Euler step with BodySpecHeat as heat capacity in J/K. Example: 10 W net, 5000
         ' J/K and a 60 s step give +0.12 °C.
-        pas1 = selfrad / BodySpecHeat * TimeStep * 86400
+        pas1 = selfrad / BodySpecHeat * TimeStep * secday
 
         printOnConsoleIfBebugMode("BodySpecHeat is:" & BodySpecHeat.ToString())
         printOnConsoleIfBebugMode("deltaT is:" & pas1.ToString())
@@ -692,11 +692,11 @@ Module power
                 printOnConsoleIfBebugMode(".PanelSpecHeat for panelTmp is:" + .PanelSpecHeat.ToString)
                 printOnConsoleIfBebugMode("X for panelTmp is:" + selfrad.ToString)
                 printOnConsoleIfBebugMode("TimeStep for panelTmp is:" + TimeStep.ToString)
-                printOnConsoleIfBebugMode("secday for panelTmp is:" + (86400).ToString)
+                printOnConsoleIfBebugMode("secday for panelTmp is:" + secday.ToString)
 
                 ' PanelSpecHeat is the panel heat capacity in J/K, with the same time conversion
                 ' as the body.
-                pas1 = selfrad / .PanelSpecHeat * TimeStep * 86400
+                pas1 = selfrad / .PanelSpecHeat * TimeStep * secday
                 printOnConsoleIfBebugMode("deltaT for panelTmp is:" + pas1.ToString)
                 'Set the solar panel parameters
                 paneltmp2.PanelTemp = CSng(paneltmp2.PanelTemp + pas1)
@@ -761,7 +761,7 @@ Module power
         Dim earth_angle_from_sat As Double
 
         R = CSng(vctNorme(SatPos))
-        earth_angle_from_sat = Math.Asin(6378.137 / R)
+        earth_angle_from_sat = Math.Asin(RE / R)
 
         printOnConsoleIfBebugMode(" R is:" + R.ToString)
         printOnConsoleIfBebugMode(" earth_angle_from_sat is:" + earth_angle_from_sat.ToString)
@@ -770,20 +770,20 @@ Module power
         fp0 = CSng((0.664 + 0.521 * earth_angle_from_sat - 0.203 * earth_angle_from_sat * earth_angle_from_sat) * Math.Sin(earth_angle_from_sat) * Math.Sin(earth_angle_from_sat))
 
         printOnConsoleIfBebugMode(" fp0 is:" + fp0.ToString)
-        printOnConsoleIfBebugMode(" RE is:" + (6378.137).ToString)
+        printOnConsoleIfBebugMode(" RE is:" + RE.ToString)
         printOnConsoleIfBebugMode(" a is:" + a.ToString)
-        printOnConsoleIfBebugMode("  Math.Log(R - RE) is:" + Math.Log(R - 6378.137).ToString)
+        printOnConsoleIfBebugMode("  Math.Log(R - RE) is:" + Math.Log(R - RE).ToString)
 
 
         ' Natural log of the altitude R − 6378.137 km. R must exceed the Earth radius, or Asin and
         ' Log give NaN. At 700 km and a = 60° the result is about 0.52 × fp0, i.e. 0.42.
         If a < 90 Then
-            facteur_vue = CSng(fp0 * (1 - 0.0031 * a - 0.0007422222222222222 * a * Math.Log(R - 6378.137)))
+            facteur_vue = CSng(fp0 * (1 - 0.0031 * a - 0.0007422222222222222 * a * Math.Log(R - RE)))
             printOnConsoleIfBebugMode(" facteur_vue IF is:" + facteur_vue.ToString)
             ' Factors below 0.001 are treated as zero.
             If facteur_vue < 0.001 Then facteur_vue = 0
         Else
-            facteur_vue = CSng(fp0 * (0.00005367 * a ^ 2 - 0.02345 * a + 2.395 - (0.1091 - 0.000002833 * a ^ 2 - 0.000215 * a) * Math.Log(R - 6378.137)))
+            facteur_vue = CSng(fp0 * (0.00005367 * a ^ 2 - 0.02345 * a + 2.395 - (0.1091 - 0.000002833 * a ^ 2 - 0.000215 * a) * Math.Log(R - RE)))
             printOnConsoleIfBebugMode(" facteur_vue ELSE is:" + facteur_vue.ToString)
             If facteur_vue < 0.001 Then facteur_vue = 0
         End If

@@ -45,8 +45,8 @@ Module basAtmosphere
         sunRa = Actan(SunPos.Y / Sqrt(SunPos.X * SunPos.X + SunPos.Y * SunPos.Y), SunPos.X / Sqrt(SunPos.X * SunPos.X + SunPos.Y * SunPos.Y))
 
         ' Degrees to radians.
-        lat = lat * 0.017453292519943295
-        lng = lng * 0.017453292519943295
+        lat = lat * rad
+        lng = lng * rad
 
         eta = 0.5 * Abs(lat - sunDec)
         theta = 0.5 * Abs(lat + sunDec)

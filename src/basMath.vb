@@ -71,8 +71,8 @@ Module basMath
     ''' </summary>
     Function ArcSin(ByRef X As Double) As Double
         If X < -1 Then X = -1
-        If Math.Abs(X - 1) < 0.00001 Then Return 1.5707963267948966
-        If X = -1 Then Return -1.5707963267948966
+        If Math.Abs(X - 1) < 0.00001 Then Return pi / 2
+        If X = -1 Then Return -pi / 2
         Return Math.Atan(X / Math.Sqrt(-X * X + 1))
     End Function
 

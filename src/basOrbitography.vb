@@ -20,8 +20,8 @@ Module basOrbitography
         Dim z, s, a, b, c, m, e As Long
 
         z = Math.Floor(jd + 0.5)
-        s = Math.Round((jd + 0.5 - z) * 86400)
-        If s >= 86400 Then z = z + 1 : s = s - 86400
+        s = Math.Round((jd + 0.5 - z) * secday)
+        If s >= secday Then z = z + 1 : s = s - secday
         ' Richards' inverse of the day number
         a = z + 32044
         b = (4 * a + 3) \ 146097
@@ -48,7 +48,7 @@ Module basOrbitography
         y = d.year + 4800 - a
         m = d.month + 12 * a - 3
         Return d.day + (153 * m + 2) \ 5 + 365 * y + y \ 4 - y \ 100 + y \ 400 - 32045 - 0.5 _
-               + (d.hour * 3600.0 + d.minute * 60.0 + d.second) / 86400
+               + (d.hour * 3600.0 + d.minute * 60.0 + d.second) / secday
     End Function
 
     Sub update_CurrentDate(ByVal jd As Double)
@@ -136,7 +136,7 @@ Module basOrbitography
             o.Eccentricity = num("0." & l(k + 1).Substring(26, 7))
             o.Argument_Perigee = num(l(k + 1).Substring(34, 8))
             o.Mean_Anomaly = num(l(k + 1).Substring(43, 8))
-            o.SemiMajor_Axis = (myEarth * (86400.0 / num(l(k + 1).Substring(52, 11)) / (2 * pi)) ^ 2) ^ (1 / 3)
+            o.SemiMajor_Axis = (myEarth * (secday / num(l(k + 1).Substring(52, 11)) / (2 * pi)) ^ 2) ^ (1 / 3)
             orb = o
         Catch ex As Exception
         End Try

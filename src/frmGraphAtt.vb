@@ -191,7 +191,7 @@ Partial Public Class frmGraphAtt
         ' Drops the two-character " s" suffix from the step item, so every item must end that way.
         ' Example: "60 s" gives 60, and 60 / 86400 ≈ 0.000694 days per step.
         strStep = Microsoft.VisualBasic.Left(strStep, Microsoft.VisualBasic.Len(strStep) - 2)
-        pas = CDbl(strStep) / 86400#
+        pas = CDbl(strStep) / secday
 
         ' Asks for confirmation above 6000 steps. Example: one hour at 1 s is 3600 steps with no
         ' prompt, and two hours at 1 s is 7200 steps with a prompt.

@@ -267,7 +267,7 @@ Public Class frmGraphPwr
         StrDays = Microsoft.VisualBasic.Left(StrDays, Len(StrDays) - 2)
 
         ' e.g. "60 s" gives 60 / 86400 ≈ 0.000694 days, the unit of the Julian dates.
-        timestep = CDbl(StrDays) / 86400 'Convert seconds to days
+        timestep = CDbl(StrDays) / secday 'Convert seconds to days
         ' Number of steps in the period, e.g. one day at 10 s is 8640 steps and asks the user; one
         ' hour at 1 s is 3600 steps and does not.
         If (JulianFinish - JulianStart) / timestep > 6000 Then
@@ -347,9 +347,9 @@ Public Class frmGraphPwr
 
                             Case "Sun incidence"
                                 ' Radians to degrees, to match the " (°)" label.
-                                TabData(i).Add(solarpanel.SunIncidence(TimeCounter) * (180 / Math.PI))
+                                TabData(i).Add(solarpanel.SunIncidence(TimeCounter) * deg)
                             Case "Albedo incidence"
-                                TabData(i).Add(solarpanel.EarthIncidence(TimeCounter) * (180 / Math.PI))
+                                TabData(i).Add(solarpanel.EarthIncidence(TimeCounter) * deg)
                             Case "Solar flux"
                                 TabData(i).Add(solarpanel.PanelSolarFlux)
                             Case "Albedo flux"
@@ -372,7 +372,7 @@ Public Class frmGraphPwr
             'Time
             For i = 0 To Qtt - 1
                 ' Days to minutes, e.g. with a 60 s step the points fall at 0, 1, 2 ... minutes.
-                TabTime(i).Add((TimeCounter - JulianStart) * 1440) 'In minutes
+                TabTime(i).Add((TimeCounter - JulianStart) * minday) 'In minutes
             Next
 
             'Next computation date

@@ -193,7 +193,7 @@ Friend Class frmMain
             ' current culture.
             scrap = VB.Left(scrap, Len(scrap) - 2)
             ' Affectation du pas de temps dblTimeStep :
-            dblTimeStep = CDbl(scrap) / 86400
+            dblTimeStep = CDbl(scrap) / secday
         End If
     End Sub
 
@@ -393,7 +393,7 @@ Friend Class frmMain
         ' orbit.
         SatOrbit = SatOrbit0
 
-        dblTimeStep = 1 / 1440
+        dblTimeStep = 1 / minday
         ' Setting SelectedIndex raises SelectedItemChanged, which recomputes dblTimeStep from the
         ' item text, so the value on the line above holds only until here.
         updwTimeStep.SelectedIndex = 3
@@ -810,9 +810,9 @@ Friend Class frmMain
     Private Sub selectTimeStepIndex()
         ' dblTimeStep is in days; matching is done in seconds with a 0.1% tolerance. If no step
         ' matches, no control is changed.
-        Dim timeStepSeconds As Double = dblTimeStep * 86400
+        Dim timeStepSeconds As Double = dblTimeStep * secday
 
-        If almostEqual(timeStepSeconds, 86400.0#, (timeStepSeconds / 1000)) Then
+        If almostEqual(timeStepSeconds, secday, (timeStepSeconds / 1000)) Then
             ' Main list indices 0..9 are 1 day, 3600, 1800, 600, 300, 180, 60, 10, 5 and 1 s.
             ' Setting an index raises SelectedItemChanged, which rewrites dblTimeStep from the
             ' item text.

@@ -68,7 +68,7 @@ Partial Friend Class frmOrbit
 		
 		
 		'************CALCUL DE LA PERIODE ET LA FREQUENCE
-		period = 2 * Math.PI * (SatOrbit0.SemiMajor_Axis ^ 3 / 398600.8) ^ 0.5
+		period = 2 * Math.PI * (SatOrbit0.SemiMajor_Axis ^ 3 / myEarth) ^ 0.5
 		period = period / 60
 		
 		cmbTime.SelectedIndex = 0
@@ -327,7 +327,7 @@ Partial Friend Class frmOrbit
 		txtBstar.Text = Format(SatOrbit0.bstar, "#0.0000")
 		' Recomputed here because SatOrbit0 may have just been replaced by a preset or a catalogue
 		' record.
-		period = 2 * Math.PI * ((SatOrbit0.SemiMajor_Axis ^ 3) / 398600.8) ^ 0.5
+		period = 2 * Math.PI * ((SatOrbit0.SemiMajor_Axis ^ 3) / myEarth) ^ 0.5
 		period = period / 60
 		
 	End Sub

@@ -124,7 +124,7 @@ Partial Friend Class frmOrbit
             cmbSemiMajor.SelectedIndex = 4
             ' Index 4 makes this field show mean motion. 1440 minutes per day divided by a period
             ' in minutes gives revolutions per day, e.g. 1440 / 96 = 15.
-            txtA.Text = Format(1440 / get_period(SatOrbit0), "#0.00000000")
+            txtA.Text = Format(minday / get_period(SatOrbit0), "#0.00000000")
 
             cmbEccentricity.SelectedIndex = 0
             txtE.Text = Format(SatOrbit0.Eccentricity, "#0.000000")
@@ -158,7 +158,7 @@ Partial Friend Class frmOrbit
         txtW.Text = Format(SatOrbit0.Argument_Perigee, "#0.0000")
         txtBstar.Text = Format(SatOrbit0.bstar, "#0.000000")
         txtName.Text = SatOrbit0.Name
-        txtA.Text = Format(1440 / get_period(SatOrbit0), "#0.00000000")
+        txtA.Text = Format(minday / get_period(SatOrbit0), "#0.00000000")
         txtE.Text = Format(SatOrbit0.Eccentricity, "#0.000000")
         txtRAAN.Text = Format(SatOrbit0.RAAN, "#0.0000")
         txtMu.Text = Format(SatOrbit0.Mean_Anomaly, "#0.0000")
@@ -200,14 +200,14 @@ Partial Friend Class frmOrbit
                         a = value_limiter2(a, 85, 1.0E+69)
                         ' Kepler's third law, with the period entered in minutes. For 90 min: a =
                         ' (398600.8 × (5400 / 2π)²)^(1/3) ≈ 6653 km.
-                        SatOrbit0.SemiMajor_Axis = (398600.8 * (a * 60.0 / 6.283185307179586) ^ 2) ^ (1 / 3)
+                        SatOrbit0.SemiMajor_Axis = (myEarth * (a * 60.0 / 6.283185307179586) ^ 2) ^ (1 / 3)
 
                     Case "Mean Motion"
 
                         a = value_limiter2(a, 0, 16.93)
                         ' 86400 / n is the period in seconds. For n = 15 rev/day, a ≈ 6945 km. The
                         ' upper bound of 16.93 keeps the orbit above the minimum altitude.
-                        SatOrbit0.SemiMajor_Axis = (398600.8 * (86400.0 / a / 6.283185307179586) ^ 2) ^ (1 / 3)
+                        SatOrbit0.SemiMajor_Axis = (myEarth * (secday / a / 6.283185307179586) ^ 2) ^ (1 / 3)
 
                 End Select
             End With
@@ -247,7 +247,7 @@ Partial Friend Class frmOrbit
                     ' If the perigee falls below the Earth's surface, a is raised so the perigee
                     ' sits at 100 km altitude. With e = 0.5 and a = 7000 (perigee 3500), a becomes
                     ' 12956.274.
-                    If SatOrbit0.SemiMajor_Axis * (1 - SatOrbit0.Eccentricity) < 6378.137 Then
+                    If SatOrbit0.SemiMajor_Axis * (1 - SatOrbit0.Eccentricity) < RE Then
                         SatOrbit0.SemiMajor_Axis = 6478.137 / (1 - SatOrbit0.Eccentricity)
                         txtA.Text = Format(SatOrbit0.SemiMajor_Axis, "#0.000")
                     End If
@@ -313,7 +313,7 @@ Partial Friend Class frmOrbit
                     txtRAAN.Text = Format(x, "#0.0000")
                     ' The node longitude is converted to RAAN by adding sidereal time at the
                     ' epoch. The factor 180/π shows temps_sideral is taken in radians.
-                    SatOrbit0.RAAN = x + temps_sideral(SatOrbit0.epoch) * 57.29577951308232
+                    SatOrbit0.RAAN = x + temps_sideral(SatOrbit0.epoch) * deg
 
             End Select
         Else
@@ -363,19 +363,19 @@ Partial Friend Class frmOrbit
                 Case "True Anomaly"
 
                     x = value_limiter2(x, -180, 360)
-                    nu_local = x * 0.017453292519943295
+                    nu_local = x * rad
                     E0 = trueAnom_to_eccentricAnom(nu_local, SatOrbit0.Eccentricity)
                     ' Kepler's equation, M = E − e·sin E, in radians.
                     mu_local = E0 - SatOrbit0.Eccentricity * Math.Sin(E0)
-                    SatOrbit0.Mean_Anomaly = mu_local * 57.29577951308232
+                    SatOrbit0.Mean_Anomaly = mu_local * deg
                     txtMu.Text = Format(x, "#0.0000")
 
                 Case "Eccentric Anomaly"
 
                     x = value_limiter2(x, -180, 360)
                     ' Example: with E = 90° and e = 0.1, M = 1.5708 − 0.1 = 1.4708 rad ≈ 84.27°.
-                    mu_local = x * 0.017453292519943295 - SatOrbit0.Eccentricity * Math.Sin(x * 0.017453292519943295)
-                    SatOrbit0.Mean_Anomaly = mu_local * 57.29577951308232
+                    mu_local = x * rad - SatOrbit0.Eccentricity * Math.Sin(x * rad)
+                    SatOrbit0.Mean_Anomaly = mu_local * deg
                     txtMu.Text = Format(x, "#0.0000")
 
             End Select

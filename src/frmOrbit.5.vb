@@ -96,7 +96,7 @@ Partial Friend Class frmOrbit
                     End If
                     ' 1440 minutes per day divided by the period in minutes gives revolutions per
                     ' day. A 100 min period gives 14.4 rev/day.
-                    txtA.Text = Format(1440 / get_period(SatOrbit0), "#0.00000000")
+                    txtA.Text = Format(minday / get_period(SatOrbit0), "#0.00000000")
                     lblAUnits.Text = "rev/day"
                 Case Else
                     If cmbEccentricity.Text <> "Eccentricity" Then
@@ -152,7 +152,7 @@ Partial Friend Class frmOrbit
                 Case "Longitude of Asc. Node"
                     ' temps_sideral is taken as radians and converted to degrees before it is
                     ' subtracted from the RAAN. The result is not reduced to 0-360.
-                    txtRAAN.Text = Format(SatOrbit0.RAAN - temps_sideral(SatOrbit0.epoch) * (180 / Math.PI), "#0.0000")
+                    txtRAAN.Text = Format(SatOrbit0.RAAN - temps_sideral(SatOrbit0.epoch) * deg, "#0.0000")
             End Select
         End If
     End Sub
@@ -190,11 +190,11 @@ Partial Friend Class frmOrbit
                 MsgBox("5970 km is the maximum possible altitude for a circular sun-synchronous orbit", MsgBoxStyle.OkOnly, "Entry error")
                 txtSSAltitude.Focus()
             Else
-                tmp_a = 6378.137 + CDbl(txtSSAltitude.Text)
+                tmp_a = RE + CDbl(txtSSAltitude.Text)
                 ' cos i = -a^3.5 * 4.773624117289E-15. For an altitude of 800 km, a = 7178.137 and
                 ' cos i is about -0.1495, giving about 98.60 deg.
                 tmp_cos = -(tmp_a ^ 3.5) * 4.773624117289E-15
-                tmp_i = Math.Acos(tmp_cos) * (180 / Math.PI)
+                tmp_i = Math.Acos(tmp_cos) * deg
                 txtSSInclination.Text = Format(tmp_i, "#0.0000")
 
                 SatOrbit0.SemiMajor_Axis = tmp_a
@@ -218,12 +218,12 @@ Partial Friend Class frmOrbit
                 MsgBox("The inclination of a circular sun-synchronous orbit must be between 96 and 180 deg", MsgBoxStyle.OkOnly, "Entry error")
                 txtSSInclination.Focus()
             Else
-                tmp_cos = Math.Cos(tmp_i * (Math.PI / 180))
+                tmp_cos = Math.Cos(tmp_i * rad)
                 ' 209484445241100 is 1 / 4.773624117289E-15, so this inverts the altitude formula:
                 ' a = (-cos i / 4.773624117289E-15)^(2/7). The check above keeps cos i negative
                 ' here.
                 tmp_a = (-tmp_cos * 209484445241100.0#) ^ (2 / 7)
-                txtSSAltitude.Text = Format(tmp_a - 6378.137, "#0.000")
+                txtSSAltitude.Text = Format(tmp_a - RE, "#0.000")
                 SatOrbit0.SemiMajor_Axis = tmp_a
                 SatOrbit0.Inclination = tmp_i
                 txtA.Text = Format(SatOrbit0.SemiMajor_Axis, "#0.000")

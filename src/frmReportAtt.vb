@@ -178,7 +178,7 @@ Friend Class frmReportAtt
         temp_string = Microsoft.VisualBasic.Left(temp_string, Len(temp_string) - 2)
         ' The step is turned into days so it can be added to Julian dates, e.g. 60 / 86400 =
         ' 6.944E-4 day.
-        pas_jour = CDbl(temp_string) / 86400
+        pas_jour = CDbl(temp_string) / secday
 
         ' Gestion des longues analyses
         If (jd_fin - jd_debut) / pas_jour > 6000 Then

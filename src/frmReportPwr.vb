@@ -171,7 +171,7 @@ Friend Class frmReportPwr
         ' Strips the trailing " s" from the chosen item, so every step item must keep the
         ' "<seconds> s" form; "60 s" gives 60 / 86400 ≈ 0.000694 day.
         tstp = Microsoft.VisualBasic.Left(tstp, Microsoft.VisualBasic.Len(tstp) - 2)
-        timestep = CDbl(tstp) / (60 * 60 * 24)
+        timestep = CDbl(tstp) / secday
 
         ' check if too much results
         If (JEndDate - JStartDate) / timestep > 6000 Then
@@ -223,10 +223,10 @@ Friend Class frmReportPwr
                 If chkPanelsData.Checked = True Then
                     For col_p = 1 To SolarPanels.Count
                         panel = SolarPanels(col_p)
-                        ' 57.29577951308232 is 180 / π, which turns radians into degrees; 0.5236
+                        ' deg (180 / π) turns radians into degrees; 0.5236
                         ' rad shows as 30°.
-                        .Item(col, row).Value = panel.SunIncidence(ReportDate) * 57.29577951308232
-                        .Item(col + 1, row).Value = panel.EarthIncidence(ReportDate) * 57.29577951308232
+                        .Item(col, row).Value = panel.SunIncidence(ReportDate) * deg
+                        .Item(col + 1, row).Value = panel.EarthIncidence(ReportDate) * deg
                         .Item(col + 2, row).Value = panel.PanelSolarFlux
                         .Item(col + 3, row).Value = panel.PanelAlbedoFlux
                         .Item(col + 4, row).Value = panel.PanelIRFlux

@@ -351,7 +351,7 @@ erreur:
         Dim tc As Single
         ' The time constant, in days, goes exponentially from tc0 at 0 °C to tc50 at 50 °C; tc0 =
         ' 100 and tc50 = 10 give about 31.6 days at 25 °C.
-        tc = tc0 * Exp(Log(tc50 / tc0) * t / 50) * 86400 ' remettre en seconde au lieu de jours
+        tc = tc0 * Exp(Log(tc50 / tc0) * t / 50) * secday ' remettre en seconde au lieu de jours
         ' Fraction of charge kept after pas seconds; one day (86400 s) with tc = 31.6 days gives
         ' about 0.969.
         Return Exp(-pas / tc)
