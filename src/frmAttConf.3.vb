@@ -212,7 +212,7 @@ Partial Public Class frmAttConf
         If IsNumeric(prop_txtCN_0.Text) Then
             val = CDbl(prop_txtCN_0.Text)
             ' Coefficients are held to the range 0 to 1 inclusive.
-            val = value_limiter(val, 0, 1)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCN_0.Text = Format(val, "#0.000")
             Cn_aero(0) = val
         Else : MsgBox("Please enter a number !")
@@ -230,7 +230,7 @@ Partial Public Class frmAttConf
         Dim val As Double
         If IsNumeric(prop_txtCN_3.Text) Then
             val = CDbl(prop_txtCN_3.Text)
-            val = value_limiter(val, 0, 1)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCN_3.Text = Format(val, "#0.000")
             Cn_aero(3) = val
         Else : MsgBox("Please enter a number !")
@@ -244,7 +244,7 @@ Partial Public Class frmAttConf
         Dim val As Double
         If IsNumeric(prop_txtCN_1.Text) Then
             val = CDbl(prop_txtCN_1.Text)
-            val = value_limiter(val, 0, 1)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCN_1.Text = Format(val, "#0.000")
             Cn_aero(1) = val
         Else : MsgBox("Please enter a number !")
@@ -258,7 +258,7 @@ Partial Public Class frmAttConf
         Dim val As Double
         If IsNumeric(prop_txtCN_4.Text) Then
             val = CDbl(prop_txtCN_4.Text)
-            val = value_limiter(val, 0, 1)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCN_4.Text = Format(val, "#0.000")
             Cn_aero(4) = val
         Else : MsgBox("Please enter a number !")
@@ -272,7 +272,7 @@ Partial Public Class frmAttConf
         Dim val As Double
         If IsNumeric(prop_txtCN_2.Text) Then
             val = CDbl(prop_txtCN_2.Text)
-            val = value_limiter(val, 0, 1)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCN_2.Text = Format(val, "#0.000")
             Cn_aero(2) = val
         Else : MsgBox("Please enter a number !")
@@ -286,7 +286,7 @@ Partial Public Class frmAttConf
         Dim val As Double
         If IsNumeric(prop_txtCN_5.Text) Then
             val = CDbl(prop_txtCN_5.Text)
-            val = value_limiter(val, 0, 1)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCN_5.Text = Format(val, "#0.000")
             Cn_aero(5) = val
         Else : MsgBox("Please enter a number !")
@@ -304,7 +304,7 @@ Partial Public Class frmAttConf
         Dim val_CT As Double
         If IsNumeric(prop_txtCT_0.Text) Then
             val_CT = CDbl(prop_txtCT_0.Text)
-            val_CT = value_limiter(val_CT, 0, 1)
+            val_CT = value_limiter(val_CT, Coeff_min, Coeff_max)
             prop_txtCT_0.Text = Format(val_CT, "#0.000")
             Ct_aero(0) = val_CT
         Else : MsgBox("Please enter a number !")
@@ -318,7 +318,7 @@ Partial Public Class frmAttConf
         Dim val_CT As Double
         If IsNumeric(prop_txtCT_3.Text) Then
             val_CT = CDbl(prop_txtCT_3.Text)
-            val_CT = value_limiter(val_CT, 0, 1)
+            val_CT = value_limiter(val_CT, Coeff_min, Coeff_max)
             prop_txtCT_3.Text = Format(val_CT, "#0.000")
             Ct_aero(3) = val_CT
         Else : MsgBox("Please enter a number !")
@@ -332,7 +332,7 @@ Partial Public Class frmAttConf
         Dim val_CT As Double
         If IsNumeric(prop_txtCT_1.Text) Then
             val_CT = CDbl(prop_txtCT_1.Text)
-            val_CT = value_limiter(val_CT, 0, 1)
+            val_CT = value_limiter(val_CT, Coeff_min, Coeff_max)
             prop_txtCT_1.Text = Format(val_CT, "#0.000")
             Ct_aero(1) = val_CT
         Else : MsgBox("Please enter a number !")
@@ -346,7 +346,7 @@ Partial Public Class frmAttConf
         Dim val_CT As Double
         If IsNumeric(prop_txtCT_4.Text) Then
             val_CT = CDbl(prop_txtCT_4.Text)
-            val_CT = value_limiter(val_CT, 0, 1)
+            val_CT = value_limiter(val_CT, Coeff_min, Coeff_max)
             prop_txtCT_4.Text = Format(val_CT, "#0.000")
             Ct_aero(4) = val_CT
         Else : MsgBox("Please enter a number !")
@@ -360,7 +360,7 @@ Partial Public Class frmAttConf
         Dim val_CT As Double
         If IsNumeric(prop_txtCT_2.Text) Then
             val_CT = CDbl(prop_txtCT_2.Text)
-            val_CT = value_limiter(val_CT, 0, 1)
+            val_CT = value_limiter(val_CT, Coeff_min, Coeff_max)
             prop_txtCT_2.Text = Format(val_CT, "#0.000")
             Ct_aero(2) = val_CT
         Else : MsgBox("Please enter a number !")
@@ -374,7 +374,7 @@ Partial Public Class frmAttConf
         Dim val_CT As Double
         If IsNumeric(prop_txtCT_5.Text) Then
             val_CT = CDbl(prop_txtCT_5.Text)
-            val_CT = value_limiter(val_CT, 0, 1)
+            val_CT = value_limiter(val_CT, Coeff_min, Coeff_max)
             prop_txtCT_5.Text = Format(val_CT, "#0.000")
             Ct_aero(5) = val_CT
         Else : MsgBox("Please enter a number !")
@@ -391,7 +391,7 @@ Partial Public Class frmAttConf
         Dim val As Double
         If IsNumeric(prop_txtCR_0.Text) Then
             val = CDbl(prop_txtCR_0.Text)
-            val = value_limiter(val, 0, 1)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCR_0.Text = Format(val, "#0.000")
             Cr_solar(0) = val
         Else : MsgBox("Please enter a number !")
@@ -405,7 +405,7 @@ Partial Public Class frmAttConf
         Dim val As Double
         If IsNumeric(prop_txtCR_3.Text) Then
             val = CDbl(prop_txtCR_3.Text)
-            val = value_limiter(val, 0, 1)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCR_3.Text = Format(val, "#0.000")
             Cr_solar(3) = val
         Else : MsgBox("Please enter a number !")
@@ -419,7 +419,7 @@ Partial Public Class frmAttConf
         Dim val As Double
         If IsNumeric(prop_txtCR_1.Text) Then
             val = CDbl(prop_txtCR_1.Text)
-            val = value_limiter(val, 0, 1)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCR_1.Text = Format(val, "#0.000")
             Cr_solar(1) = val
         Else : MsgBox("Please enter a number !")
@@ -433,7 +433,7 @@ Partial Public Class frmAttConf
         Dim val As Double
         If IsNumeric(prop_txtCR_4.Text) Then
             val = CDbl(prop_txtCR_4.Text)
-            val = value_limiter(val, 0, 1)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCR_4.Text = Format(val, "#0.000")
             Cr_solar(4) = val
         Else : MsgBox("Please enter a number !")
@@ -447,7 +447,7 @@ Partial Public Class frmAttConf
         Dim val As Double
         If IsNumeric(prop_txtCR_2.Text) Then
             val = CDbl(prop_txtCR_2.Text)
-            val = value_limiter(val, 0, 1)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCR_2.Text = Format(val, "#0.000")
             Cr_solar(2) = val
         Else : MsgBox("Please enter a number !")
@@ -461,7 +461,7 @@ Partial Public Class frmAttConf
         Dim val As Double
         If IsNumeric(prop_txtCR_5.Text) Then
             val = CDbl(prop_txtCR_5.Text)
-            val = value_limiter(val, 0, 1)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCR_5.Text = Format(val, "#0.000")
             Cr_solar(5) = val
         Else : MsgBox("Please enter a number !")

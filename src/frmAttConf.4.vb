@@ -19,7 +19,7 @@ Partial Public Class frmAttConf
             val = CDbl(prop_txtCD_0.Text)
 
             'contrôle de la valeur           (0 < Cd < 1)
-            val = value_limiter(val, 0.0, 1.0)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             ' The field shows the value rounded to three places, but Cd_solar keeps the unrounded
             ' value. For example, 0.12345 shows as "0.123" and is stored as 0.12345.
             prop_txtCD_0.Text = Format(val, "#0.000")
@@ -49,7 +49,7 @@ Partial Public Class frmAttConf
             val = CDbl(prop_txtCD_3.Text)
 
             'contrôle de la valeur           (0 < Cd < 1)
-            val = value_limiter(val, 0.0, 1.0)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCD_3.Text = Format(val, "#0.000")
             Cd_solar(3) = val
 
@@ -75,7 +75,7 @@ Partial Public Class frmAttConf
             val = CDbl(prop_txtCD_1.Text)
 
             'contrôle de la valeur           (0 < Cd < 1)
-            val = value_limiter(val, 0.0, 1.0)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCD_1.Text = Format(val, "#0.000")
             Cd_solar(1) = val
 
@@ -101,7 +101,7 @@ Partial Public Class frmAttConf
             val = CDbl(prop_txtCD_4.Text)
 
             'contrôle de la valeur           (0 < Cd < 1)
-            val = value_limiter(val, 0.0, 1.0)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCD_4.Text = Format(val, "#0.000")
             Cd_solar(4) = val
 
@@ -127,7 +127,7 @@ Partial Public Class frmAttConf
             val = CDbl(prop_txtCD_2.Text)
 
             'contrôle de la valeur           (0 < Cd < 1)
-            val = value_limiter(val, 0.0, 1.0)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCD_2.Text = Format(val, "#0.000")
             Cd_solar(2) = val
 
@@ -153,7 +153,7 @@ Partial Public Class frmAttConf
             val = CDbl(prop_txtCD_5.Text)
 
             'contrôle de la valeur           (0 < Cd < 1)
-            val = value_limiter(val, 0.0, 1.0)
+            val = value_limiter(val, Coeff_min, Coeff_max)
             prop_txtCD_5.Text = Format(val, "#0.000")
             Cd_solar(5) = val
 
