@@ -185,7 +185,7 @@ Public Class frmGraphPwr
         Dim PanelIndex As Integer
         Dim Qtt As Integer
         Dim solarpanel As CSolarPanel
-        Dim StrJDStart, StrJDFinish, StrDays As String
+        Dim StrParamName, StrJDFinish, StrStep As String
         ' Eight slots, matching the eight axis checkboxes and the limit in cmdAdd_Click.
         Dim ParamsToShow(7) As String
         Dim ParamsAxis(7) As Boolean 'Choose between the first axis and the second one
@@ -262,12 +262,12 @@ Public Class frmGraphPwr
             Exit Sub
         End If
 
-        StrDays = updwTimeStep.Text
+        StrStep = updwTimeStep.Text
         ' Strips the trailing " s" from the step text, e.g. "60 s" becomes "60".
-        StrDays = Microsoft.VisualBasic.Left(StrDays, Len(StrDays) - 2)
+        StrStep = Microsoft.VisualBasic.Left(StrStep, Len(StrStep) - 2)
 
         ' e.g. "60 s" gives 60 / 86400 ≈ 0.000694 days, the unit of the Julian dates.
-        timestep = CDbl(StrDays) / secday 'Convert seconds to days
+        timestep = CDbl(StrStep) / secday 'Convert seconds to days
         ' Number of steps in the period, e.g. one day at 10 s is 8640 steps and asks the user; one
         ' hour at 1 s is 3600 steps and does not.
         If (JulianFinish - JulianStart) / timestep > 6000 Then
@@ -306,8 +306,8 @@ Public Class frmGraphPwr
             StrJDFinish = Format(MyDate.day, "00") & "/" & Format(MyDate.month, "00") & "/" & Format(MyDate.year, "0000") & " "
             StrJDFinish = StrJDFinish & Format(MyDate.hour, "00") & ":" & Format(MyDate.minute, "00") & ":" & Format(MyDate.second, "00") & " "
             For i = 0 To Qtt - 1
-                StrJDStart = ParamsToShow(i)
-                Select Case StrJDStart
+                StrParamName = ParamsToShow(i)
+                Select Case StrParamName
                     Case "Battery current"
                         ' The sign of the plotted current follows pbat: it is negated when pbat is
                         ' positive.
@@ -335,12 +335,12 @@ Public Class frmGraphPwr
                         TabData(i).Add(BodyTemp)
                     Case Else 'Solar map
                         'Must give here the panel's number
-                        PanelIndex = Mid(StrJDStart, 2, 1)
+                        PanelIndex = Mid(StrParamName, 2, 1)
                         solarpanel = SolarPanels(PanelIndex)  'solarpanel must be a CSolarPanel variable
 
                         ' Drops the three-character prefix, e.g. "P2_Power" leaves "Power"; this
                         ' assumes a one-digit panel number.
-                        StrParam = Microsoft.VisualBasic.Right(StrJDStart, Len(StrJDStart) - 3)
+                        StrParam = Microsoft.VisualBasic.Right(StrParamName, Len(StrParamName) - 3)
 
                         'Additioonal procedure for a solar flux...
                         Select Case StrParam
@@ -383,45 +383,45 @@ Public Class frmGraphPwr
         'Drawing
         'adding of they units in the labels
         For i = 0 To Qtt - 1
-            StrJDStart = ParamsToShow(i)
-            Select Case StrJDStart
+            StrParamName = ParamsToShow(i)
+            Select Case StrParamName
                 Case "Battery current"
-                    StrJDStart += " (A)"
+                    StrParamName += " (A)"
                 Case "Battery charge"
-                    StrJDStart += " (%)"
+                    StrParamName += " (%)"
                 Case "Battery voltage"
-                    StrJDStart += " (V)"
+                    StrParamName += " (V)"
                 ' The item texts, including the "Batterie power" spelling, are matched by exact
                 ' text here, in the simulation loop and in the combo list, so all three must
                 ' change together.
                 Case "Batterie power", "Panels power", "Available power", "Excess power", "Useful power"
-                    StrJDStart += " (W)"
+                    StrParamName += " (W)"
                 Case "Body temperature"
-                    StrJDStart += " (°C)"
+                    StrParamName += " (°C)"
                     'Instructions for a solar flux
                 Case Else
                     'Must give here the panel's number
-                    PanelIndex = Mid(StrJDStart, 2, 1)
+                    PanelIndex = Mid(StrParamName, 2, 1)
                     solarpanel = SolarPanels(PanelIndex) 'solarpanel must be a CSolarPanel variable
-                    StrParam = Microsoft.VisualBasic.Right(StrJDStart, Len(StrJDStart) - 3)
+                    StrParam = Microsoft.VisualBasic.Right(StrParamName, Len(StrParamName) - 3)
 
                     'Additioonal procedure for a solar flux...
                     Select Case StrParam
 
                         Case "Sun incidence", "Albedo incidence"
-                            StrJDStart += " (°)"
+                            StrParamName += " (°)"
                         Case "Solar flux", "Albedo flux", "IR flux", "Total flux", "Efficient flux"
-                            StrJDStart += " (W/m²)"
+                            StrParamName += " (W/m²)"
                         Case "Power"
-                            StrJDStart += " (W)"
+                            StrParamName += " (W)"
                         Case "Temperature"
-                            StrJDStart += " (°C)"
+                            StrParamName += " (°C)"
                     End Select
 
             End Select
             ' The label with its unit becomes the series name, so names must stay unique;
             ' cmdAdd_Click rejects duplicates.
-            ParamsToShow(i) = StrJDStart
+            ParamsToShow(i) = StrParamName
         Next
 
         Dim gra As System.Windows.Forms.DataVisualization.Charting.Chart = Graph

@@ -432,12 +432,12 @@ Partial Public Class frmPowerConf
 		Dim t As Integer 'Time
 		Dim perte As Single 'Self-discharge
 		Dim var_t As Integer
-		Dim vx As New ArrayList() 'Temps
-		Dim vy As New ArrayList() 'Charge
-		Dim vx50 As New ArrayList() 'Temps
-		Dim vy50 As New ArrayList() 'Charge
 		Dim vx0 As New ArrayList() 'Temps
 		Dim vy0 As New ArrayList() 'Charge
+		Dim vx50 As New ArrayList() 'Temps
+		Dim vy50 As New ArrayList() 'Charge
+		Dim vx25 As New ArrayList() 'Temps
+		Dim vy25 As New ArrayList() 'Charge
 
 		' The time axis spans 1.5 times the 0°C time constant, one point per whole time unit.
 		var_t = Int(power_bat.tc0 * 1.5)
@@ -446,11 +446,11 @@ Partial Public Class frmPowerConf
 			' Remaining charge in percent decays exponentially: 100 at t = 0, about 37 after one
 			' time constant.
 			perte = 100 * Math.Exp(-t / power_bat.tc0) 'self-discharge at 0°C
-			vx.Add(CSng(t)) : vy.Add(perte)
+			vx0.Add(CSng(t)) : vy0.Add(perte)
 			' The 25°C time constant is interpolated geometrically halfway between tc0 and tc50,
 			' i.e. sqrt(tc0 * tc50). For example, tc0 = 400 and tc50 = 100 give 200.
 			perte = 100 * Math.Exp(-t / (power_bat.tc0 * Math.Exp(Math.Log(power_bat.tc50 / power_bat.tc0) * 25 / 50))) 'self-discharge at 25°C
-			vx0.Add(CSng(t)) : vy0.Add(perte)
+			vx25.Add(CSng(t)) : vy25.Add(perte)
 			perte = 100 * Math.Exp(-t / power_bat.tc50) 'self-discharge at 50°C
 			vx50.Add(CSng(t)) : vy50.Add(perte)
 		Next
@@ -463,11 +463,11 @@ Partial Public Class frmPowerConf
 			.ChartAreas.Item(0).AxisY.Maximum = 100
 			.Series.Clear()
 			.Series.Add("0°C")
-			.Series("0°C").Points.DataBindXY(vx, vy)
+			.Series("0°C").Points.DataBindXY(vx0, vy0)
 			.Series("0°C").ChartType = DataVisualization.Charting.SeriesChartType.Spline
 			.Series("0°C").ShadowOffset = 1 : .Series("0°C").Color = Color.Blue
 			.Series.Add("25°C")
-			.Series("25°C").Points.DataBindXY(vx0, vy0)
+			.Series("25°C").Points.DataBindXY(vx25, vy25)
 			.Series("25°C").ChartType = DataVisualization.Charting.SeriesChartType.Spline
 			.Series("25°C").ShadowOffset = 1 : .Series("25°C").Color = Color.Orange
 			.Series.Add("50°C")

@@ -197,10 +197,10 @@ Partial Public Class frmPowerConf
     End Sub
     Private Sub graph_cellule()
         Dim k As Short
-        Dim isc As Single
+        Dim voc As Single
         Dim imp As Single
         Dim v As Single
-        Dim VPOINT As Single
+        Dim isc As Single
         Dim i As Single
         Dim vmp As Single
         Dim ideal As Single
@@ -227,32 +227,32 @@ Partial Public Class frmPowerConf
 
             'Draw Curve for ref temperature
             'curve for ref temperature
-            isc = power.cell_voc
+            voc = power.cell_voc
             vmp = power.cell_vmp
             imp = power.cell_imp
-            VPOINT = power.cell_isc
+            isc = power.cell_isc
             'apply Beol modifications if necessary
             If cel_opt_beol_1.Checked Then
-                isc = power.cell_radvoc * isc
+                voc = power.cell_radvoc * voc
                 vmp = power.cell_radvmp * vmp
                 imp = power.cell_radimp * imp
-                VPOINT = power.cell_radisc * VPOINT
+                isc = power.cell_radisc * isc
             End If
             ' Create array for series charting
             For k = 1 To 101 Step 1
-                ' k runs 1 to 101, giving 101 points from 0 to isc·ns in steps of 1 %.
-                v = isc * (k - 1) / 100.0F * power.cell_ns
-                ' Rs0 is chosen so that exp((vmp - isc) / Rs0) = (VPOINT - imp) / VPOINT. With the
+                ' k runs 1 to 101, giving 101 points from 0 to voc·ns in steps of 1 %.
+                v = voc * (k - 1) / 100.0F * power.cell_ns
+                ' Rs0 is chosen so that exp((vmp - voc) / Rs0) = (isc - imp) / isc. With the
                 ' "-1" terms neglected, the curve then passes close to (vmp·ns, imp). The log
-                ' needs VPOINT > imp, and Rs0 is positive only while isc > vmp. Example with the
+                ' needs isc > imp, and Rs0 is positive only while voc > vmp. Example with the
                 ' Ga-As defaults: ln(0.53 / 0.03) ≈ 2.872, so Rs0 ≈ 0.14 / 2.872 ≈ 0.0487.
-                Rs0 = ((isc - vmp) / System.Math.Log(VPOINT / (VPOINT - imp)))
-                ' Scales the exponential so that the current is exactly zero at v = isc·ns. With
+                Rs0 = ((voc - vmp) / System.Math.Log(isc / (isc - imp)))
+                ' Scales the exponential so that the current is exactly zero at v = voc·ns. With
                 ' the example above, exp(1 / 0.0487) ≈ 8.2e8, so ideal is about 6.4e-10.
-                ideal = VPOINT / (System.Math.Exp(isc / Rs0) - 1)
-                ' At v = 0 this gives i = VPOINT. The end points of each curve are therefore (0,
-                ' VPOINT) and (isc·ns, 0).
-                i = VPOINT - ideal * (System.Math.Exp((v / Rs0 / power.cell_ns)) - 1)
+                ideal = isc / (System.Math.Exp(voc / Rs0) - 1)
+                ' At v = 0 this gives i = isc. The end points of each curve are therefore (0,
+                ' isc) and (voc·ns, 0).
+                i = isc - ideal * (System.Math.Exp((v / Rs0 / power.cell_ns)) - 1)
                 ' Single rounding near the last voltage step can leave a tiny negative current,
                 ' which would plot below the axis.
                 If i < 0 Then i = 0
@@ -265,22 +265,22 @@ Partial Public Class frmPowerConf
             Next k
 
             'Draw Curve for 50C
-            isc = power.cell_voc + power.cell_dvoc * (50.0F - power.cell_tref)
+            voc = power.cell_voc + power.cell_dvoc * (50.0F - power.cell_tref)
             vmp = power.cell_vmp + power.cell_dvmp * (50.0F - power.cell_tref)
             imp = power.cell_imp + power.cell_dimp * (50.0F - power.cell_tref)
-            VPOINT = power.cell_isc + power.cell_disc * (50.0F - power.cell_tref)
+            isc = power.cell_isc + power.cell_disc * (50.0F - power.cell_tref)
             'apply Beol modifications if necessary
             If cel_opt_beol_1.Checked Then
-                isc = power.cell_radvoc * isc
+                voc = power.cell_radvoc * voc
                 vmp = power.cell_radvmp * vmp
                 imp = power.cell_radimp * imp
-                VPOINT = power.cell_radisc * VPOINT
+                isc = power.cell_radisc * isc
             End If
             For k = 1 To 101 Step 1
-                v = isc * (k - 1) / 100.0F * power.cell_ns
-                Rs0 = ((isc - vmp) / System.Math.Log(VPOINT / (VPOINT - imp)))
-                ideal = VPOINT / (System.Math.Exp(isc / Rs0) - 1)
-                i = VPOINT - ideal * (System.Math.Exp((v / Rs0 / power.cell_ns)) - 1)
+                v = voc * (k - 1) / 100.0F * power.cell_ns
+                Rs0 = ((voc - vmp) / System.Math.Log(isc / (isc - imp)))
+                ideal = isc / (System.Math.Exp(voc / Rs0) - 1)
+                i = isc - ideal * (System.Math.Exp((v / Rs0 / power.cell_ns)) - 1)
                 If i < 0 Then i = 0
 
                 list50_1.Add(v)
@@ -292,22 +292,22 @@ Partial Public Class frmPowerConf
             Next k
 
             'Draw Curve for 75C
-            isc = power.cell_voc + power.cell_dvoc * (75.0F - power.cell_tref)
+            voc = power.cell_voc + power.cell_dvoc * (75.0F - power.cell_tref)
             vmp = power.cell_vmp + power.cell_dvmp * (75.0F - power.cell_tref)
             imp = power.cell_imp + power.cell_dimp * (75.0F - power.cell_tref)
-            VPOINT = power.cell_isc + power.cell_disc * (75.0F - power.cell_tref)
+            isc = power.cell_isc + power.cell_disc * (75.0F - power.cell_tref)
             'apply Beol modifications if necessary
             If cel_opt_beol_1.Checked Then
-                isc = power.cell_radvoc * isc
+                voc = power.cell_radvoc * voc
                 vmp = power.cell_radvmp * vmp
                 imp = power.cell_radimp * imp
-                VPOINT = power.cell_radisc * VPOINT
+                isc = power.cell_radisc * isc
             End If
             For k = 1 To 101 Step 1
-                v = isc * (k - 1) / 100.0F * power.cell_ns
-                Rs0 = ((isc - vmp) / System.Math.Log(VPOINT / (VPOINT - imp)))
-                ideal = VPOINT / (System.Math.Exp(isc / Rs0) - 1)
-                i = VPOINT - ideal * (System.Math.Exp((v / Rs0 / power.cell_ns)) - 1)
+                v = voc * (k - 1) / 100.0F * power.cell_ns
+                Rs0 = ((voc - vmp) / System.Math.Log(isc / (isc - imp)))
+                ideal = isc / (System.Math.Exp(voc / Rs0) - 1)
+                i = isc - ideal * (System.Math.Exp((v / Rs0 / power.cell_ns)) - 1)
                 If i < 0 Then i = 0
 
                 list75_1.Add(v)
