@@ -207,7 +207,7 @@ Friend Class CSatellite
     ''' </summary>
     Friend Function canSatSeePos(ByRef target As vector, ByRef time As Double) As Boolean
         Dim sat_pos As vector
-        Dim zenit As vector
+        Dim nadir As vector
         Dim displ As vector
         Dim c As Double
 
@@ -221,13 +221,13 @@ Friend Class CSatellite
 
 
         c = -1
-        zenit = vctMultScalar(sat_pos, c)
+        nadir = vctMultScalar(sat_pos, c)
 
         displ = vctSub(target, sat_pos)
 
         ' asin(a/|r|) is Earth's angular radius; at |r| = 2a it is 30°. Below |r| = a, Asin gives
         ' NaN, the test is False and only the horizon test decides.
-        If vctAngle(zenit, displ) > Math.Asin(WGS84_a / vctNorme(sat_pos)) Then
+        If vctAngle(nadir, displ) > Math.Asin(WGS84_a / vctNorme(sat_pos)) Then
             canSatSeePos = True
             Exit Function
         End If
@@ -235,10 +235,10 @@ Friend Class CSatellite
         displ = vctSub(sat_pos, target)
 
         c = -1
-        zenit = vctMultScalar(target, c)
+        nadir = vctMultScalar(target, c)
 
         ' Over 90° from the target's downward direction puts the satellite above its horizon.
-        If vctAngle(displ, zenit) > Math.PI / 2 Then
+        If vctAngle(displ, nadir) > Math.PI / 2 Then
             canSatSeePos = True
             Exit Function
         End If

@@ -33,64 +33,64 @@ Friend Class CSolarPanel
     ''' </summary>
     Friend Function EarthIncidence(ByRef time As Double) As Single
         Dim EarthIncidenceVec As vector
-        Dim dipsat_normal As vector
-        Dim dipsat_normal_COS As vector
+        Dim panel_normal As vector
+        Dim inertialZ_body As vector
 
         ' Type1 uses a fixed body +Z normal here, unlike SunIncidence.
         If PanelType = "Type1" Then
-            dipsat_normal.X = 0
-            dipsat_normal.Y = 0
-            dipsat_normal.Z = 1
+            panel_normal.X = 0
+            panel_normal.Y = 0
+            panel_normal.Z = 1
         ElseIf PanelType = "Type2" Then
             Select Case PanelFace
                 Case "+ X"
-                    dipsat_normal.X = 1
-                    dipsat_normal.Y = 0
-                    dipsat_normal.Z = 0
+                    panel_normal.X = 1
+                    panel_normal.Y = 0
+                    panel_normal.Z = 0
                 Case "- X"
-                    dipsat_normal.X = -1
-                    dipsat_normal.Y = 0
-                    dipsat_normal.Z = 0
+                    panel_normal.X = -1
+                    panel_normal.Y = 0
+                    panel_normal.Z = 0
                 Case "+ Y"
-                    dipsat_normal.X = 0
-                    dipsat_normal.Y = 1
-                    dipsat_normal.Z = 0
+                    panel_normal.X = 0
+                    panel_normal.Y = 1
+                    panel_normal.Z = 0
                 Case "- Y"
-                    dipsat_normal.X = 0
-                    dipsat_normal.Y = -1
-                    dipsat_normal.Z = 0
+                    panel_normal.X = 0
+                    panel_normal.Y = -1
+                    panel_normal.Z = 0
                 Case "+ Z"
-                    dipsat_normal.Z = 1
+                    panel_normal.Z = 1
                 Case "- Z"
-                    dipsat_normal.Z = -1
+                    panel_normal.Z = -1
             End Select
         Else
             Select Case PanelDir
                 Case "+ Z"
-                    dipsat_normal.X = 0
-                    dipsat_normal.Y = 0
-                    dipsat_normal.Z = 1
+                    panel_normal.X = 0
+                    panel_normal.Y = 0
+                    panel_normal.Z = 1
                 Case "- Z"
-                    dipsat_normal.X = 0
-                    dipsat_normal.Y = 0
-                    dipsat_normal.Z = -1
+                    panel_normal.X = 0
+                    panel_normal.Y = 0
+                    panel_normal.Z = -1
             End Select
         End If
 
-        dipsat_normal_COS.X = 0
-        dipsat_normal_COS.Y = 0
-        dipsat_normal_COS.Z = 1
-        dipsat_normal_COS = Satellite.getSatCOSCoords(time, dipsat_normal_COS)
+        inertialZ_body.X = 0
+        inertialZ_body.Y = 0
+        inertialZ_body.Z = 1
+        inertialZ_body = Satellite.getSatCOSCoords(time, inertialZ_body)
 
 
-        EarthIncidenceVec.X = dipsat_normal_COS.X
-        EarthIncidenceVec.Y = dipsat_normal_COS.Y
-        EarthIncidenceVec.Z = dipsat_normal_COS.Z
+        EarthIncidenceVec.X = inertialZ_body.X
+        EarthIncidenceVec.Y = inertialZ_body.Y
+        EarthIncidenceVec.Z = inertialZ_body.Z
 
 
         'vector_cos vers pan_normal vector
 
-        EarthIncidence = CSng(Math.Acos(Math.Max(-1, Math.Min(1, vctDot(EarthIncidenceVec, dipsat_normal) / vctNorme(EarthIncidenceVec) / vctNorme(dipsat_normal)))))
+        EarthIncidence = CSng(Math.Acos(Math.Max(-1, Math.Min(1, vctDot(EarthIncidenceVec, panel_normal) / vctNorme(EarthIncidenceVec) / vctNorme(panel_normal)))))
         printOnConsoleIfBebugMode("EarthIncidence for EarthIncidence is:" & EarthIncidence.ToString)
     End Function
 
@@ -101,7 +101,7 @@ Friend Class CSolarPanel
     Friend Function SunIncidence(ByRef time As Double) As Single
         Dim SunIncidenceVector As vector
         Dim SunIncidenceVec As vector
-        Dim dipsat_normal As vector
+        Dim panel_normal As vector
         SunIncidenceVector = Satellite.getSatCOSCoords(time, SunPos)
         SunIncidenceVec.X = SunIncidenceVector.X
         SunIncidenceVec.Y = SunIncidenceVector.Y
@@ -112,57 +112,57 @@ Friend Class CSolarPanel
                 ' leaving only the Sun's angle out of the plane normal to that axis. A Sun vector
                 ' along the axis gives a zero normal and NaN.
                 Case "+ X", "- X"
-                    dipsat_normal.X = 0
-                    dipsat_normal.Y = SunIncidenceVec.Y
-                    dipsat_normal.Z = SunIncidenceVec.Z
+                    panel_normal.X = 0
+                    panel_normal.Y = SunIncidenceVec.Y
+                    panel_normal.Z = SunIncidenceVec.Z
 
                     ' X faces: Sun at body (0, −1, 1) gives a roll of π/4; Atan2 keeps the range
                     ' −π to π.
-                    PanelRollAngle = Math.Atan2(dipsat_normal.Z, -dipsat_normal.Y)
+                    PanelRollAngle = Math.Atan2(panel_normal.Z, -panel_normal.Y)
                 Case "+ Y", "- Y"
-                    dipsat_normal.X = SunIncidenceVec.X
-                    dipsat_normal.Y = 0
-                    dipsat_normal.Z = SunIncidenceVec.Z
+                    panel_normal.X = SunIncidenceVec.X
+                    panel_normal.Y = 0
+                    panel_normal.Z = SunIncidenceVec.Z
 
                     ' Y faces: Sun at body (1, 0, 1) gives π/4.
-                    PanelRollAngle = Math.Atan2(dipsat_normal.Z, dipsat_normal.X)
+                    PanelRollAngle = Math.Atan2(panel_normal.Z, panel_normal.X)
             End Select
         ElseIf PanelType = "Type2" Then
             Select Case PanelFace
                 Case "+ X"
-                    dipsat_normal.X = 1
-                    dipsat_normal.Y = 0
-                    dipsat_normal.Z = 0
+                    panel_normal.X = 1
+                    panel_normal.Y = 0
+                    panel_normal.Z = 0
                 Case "- X"
-                    dipsat_normal.X = -1
-                    dipsat_normal.Y = 0
-                    dipsat_normal.Z = 0
+                    panel_normal.X = -1
+                    panel_normal.Y = 0
+                    panel_normal.Z = 0
                 Case "+ Y"
-                    dipsat_normal.X = 0
-                    dipsat_normal.Y = 1
-                    dipsat_normal.Z = 0
+                    panel_normal.X = 0
+                    panel_normal.Y = 1
+                    panel_normal.Z = 0
                 Case "- Y"
-                    dipsat_normal.X = 0
-                    dipsat_normal.Y = -1
-                    dipsat_normal.Z = 0
+                    panel_normal.X = 0
+                    panel_normal.Y = -1
+                    panel_normal.Z = 0
                 Case "+ Z"
-                    dipsat_normal.Z = 1
+                    panel_normal.Z = 1
                 Case "- Z"
-                    dipsat_normal.Z = -1
+                    panel_normal.Z = -1
             End Select
         Else
             Select Case PanelDir
                 Case "+ Z"
-                    dipsat_normal.X = 0
-                    dipsat_normal.Y = 0
-                    dipsat_normal.Z = 1
+                    panel_normal.X = 0
+                    panel_normal.Y = 0
+                    panel_normal.Z = 1
                 Case "- Z"
-                    dipsat_normal.X = 0
-                    dipsat_normal.Y = 0
-                    dipsat_normal.Z = -1
+                    panel_normal.X = 0
+                    panel_normal.Y = 0
+                    panel_normal.Z = -1
             End Select
         End If
-        SunIncidence = CSng(Math.Acos(Math.Max(-1, Math.Min(1, vctDot(SunIncidenceVec, dipsat_normal) / vctNorme(SunIncidenceVec) / vctNorme(dipsat_normal)))))
+        SunIncidence = CSng(Math.Acos(Math.Max(-1, Math.Min(1, vctDot(SunIncidenceVec, panel_normal) / vctNorme(SunIncidenceVec) / vctNorme(panel_normal)))))
 
     End Function
 

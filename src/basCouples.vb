@@ -20,17 +20,17 @@ Module basCouples
 
         Dim vectwk, Bsum As vector
 
-        Dim coselong(27), sinelong(27) As Double
+        Dim Pnm(27), dPnm(27) As Double
         Dim n, m As Integer
-        Dim lat, lon As Double
-        Dim Plm, Dplm As Double
+        Dim colat, lon As Double
+        Dim sinMLon, cosMLon As Double
         Dim K(27) As Double
         Dim Ra As Double
         Dim dat As udtDate
         Dim TT As Double
         Dim g(27), h(27) As Double
         Dim j, k1 As Integer
-        Dim Dtemp, Ptemp As Double
+        Dim cosPrev, sinPrev As Double
 
         ' Ra is compared with the reference radius 6371, so it must use the same unit and must not
         ' be zero.
@@ -134,44 +134,44 @@ Module basCouples
         Loop
         '*******************
         'LEGENDRE TRANSFORMATOR
-        lat = Math.PI / 2 - (SatGeoPos.lat * 2 * Math.PI / 360)
-        ' lat above is the colatitude in radians. lon is kept within 0 to 2*pi.
+        colat = Math.PI / 2 - (SatGeoPos.lat * 2 * Math.PI / 360)
+        ' colat above is the colatitude in radians. lon is kept within 0 to 2*pi.
         lon = Modulo(SatGeoPos.lon * 2 * Math.PI / 360, 2 * Math.PI)
         j = 0
 
-        ' coselong holds the associated Legendre values of the colatitude, using the same
+        ' Pnm holds the associated Legendre values of the colatitude, using the same
         ' triangular index as g and h.
-        coselong(0) = 1
-        coselong(1) = Math.Cos(lat)
+        Pnm(0) = 1
+        Pnm(1) = Math.Cos(colat)
 
         m = 2
         Do While m <= 6
-            ' The diagonal term j+m is built from coselong(j) before the rest of the row. The row
+            ' The diagonal term j+m is built from Pnm(j) before the rest of the row. The row
             ' loop then fills the lower orders of the next degree.
-            coselong(j + m) = Math.Sin(lat) * coselong(j)
+            Pnm(j + m) = Math.Sin(colat) * Pnm(j)
             For k1 = 0 To m - 1
                 ' The weight (m-1)^2 - k1^2 is zero when k1 = m-1, so the slot read two degrees
                 ' back contributes nothing there.
-                coselong(j + m + k1 + 1) = Math.Cos(lat) * _
-                coselong(j + k1 + 1) - (Math.Pow(m - 1, 2) - Math.Pow(k1, 2)) * coselong(j - m + k1 + 2) / (2 * m - 1) / (2 * m - 3)
+                Pnm(j + m + k1 + 1) = Math.Cos(colat) * _
+                Pnm(j + k1 + 1) - (Math.Pow(m - 1, 2) - Math.Pow(k1, 2)) * Pnm(j - m + k1 + 2) / (2 * m - 1) / (2 * m - 3)
             Next k1
             j = j + m
             m = m + 1
         Loop
         '********************
-        'derivation des polinomes associes des legendre normalises de schmidt * sin(lat)
+        'derivation des polinomes associes des legendre normalises de schmidt * sin(colat)
         j = 0
-        ' sinelong holds the colatitude derivatives. It relies on coselong being fully computed
+        ' dPnm holds the colatitude derivatives. It relies on Pnm being fully computed
         ' first.
-        sinelong(0) = 0
-        sinelong(1) = -Math.Sin(lat)
+        dPnm(0) = 0
+        dPnm(1) = -Math.Sin(colat)
 
         m = 2
         Do While m <= 6
-            sinelong(j + m) = Math.Sin(lat) * sinelong(j) + Math.Cos(lat) * coselong(j)
+            dPnm(j + m) = Math.Sin(colat) * dPnm(j) + Math.Cos(colat) * Pnm(j)
             For k1 = 0 To m - 1
-                sinelong(j + m + k1 + 1) = Math.Cos(lat) * sinelong(j + k1 + 1) _
-                - Math.Sin(lat) * coselong(j + k1 + 1) - (Math.Pow(m - 1, 2) - Math.Pow(k1, 2)) / (2 * m - 1) / (2 * m - 3) * sinelong(j - m + k1 + 2)
+                dPnm(j + m + k1 + 1) = Math.Cos(colat) * dPnm(j + k1 + 1) _
+                - Math.Sin(colat) * Pnm(j + k1 + 1) - (Math.Pow(m - 1, 2) - Math.Pow(k1, 2)) / (2 * m - 1) / (2 * m - 3) * dPnm(j - m + k1 + 2)
             Next k1
             j = j + m
             m = m + 1
@@ -183,30 +183,30 @@ Module basCouples
         Bsum.Z = 0
         n = 1
         Do While n <= 6
-            ' Dplm and Plm start as cos 0 and sin 0 and are rotated by lon on each pass. At order
+            ' cosMLon and sinMLon start as cos 0 and sin 0 and are rotated by lon on each pass. At order
             ' k1 they hold cos(k1*lon) and sin(k1*lon).
-            Dplm = 1
-            Plm = 0
+            cosMLon = 1
+            sinMLon = 0
             vectwk.X = 0
             vectwk.Y = 0
             vectwk.Z = 0
             For k1 = 0 To n
-                vectwk.X = vectwk.X + ((g(j + n + k1) * Dplm + _
-                h(j + n + k1) * Plm) * coselong(j + n + k1))
-                vectwk.Y = vectwk.Y + ((g(j + n + k1) * Dplm + _
-                h(j + n + k1) * Plm) * sinelong(j + n + k1))
+                vectwk.X = vectwk.X + ((g(j + n + k1) * cosMLon + _
+                h(j + n + k1) * sinMLon) * Pnm(j + n + k1))
+                vectwk.Y = vectwk.Y + ((g(j + n + k1) * cosMLon + _
+                h(j + n + k1) * sinMLon) * dPnm(j + n + k1))
                 ' The factor k1 comes from differentiating the longitude term, so order 0 adds
                 ' nothing to Z.
-                vectwk.Z = vectwk.Z + (k1 * (-(g(j + n + k1) * Plm) + _
-                h(j + n + k1) * Dplm) * coselong(j + n + k1))
+                vectwk.Z = vectwk.Z + (k1 * (-(g(j + n + k1) * sinMLon) + _
+                h(j + n + k1) * cosMLon) * Pnm(j + n + k1))
 
                 ' The old pair is kept so that both new values are built from the previous cos and
                 ' sin.
-                Dtemp = Dplm
-                Ptemp = Plm
+                cosPrev = cosMLon
+                sinPrev = sinMLon
 
-                Dplm = Math.Cos(lon) * Dtemp - Math.Sin(lon) * Ptemp
-                Plm = Math.Sin(lon) * Dtemp + Math.Cos(lon) * Ptemp
+                cosMLon = Math.Cos(lon) * cosPrev - Math.Sin(lon) * sinPrev
+                sinMLon = Math.Sin(lon) * cosPrev + Math.Cos(lon) * sinPrev
 
 
             Next k1
@@ -262,7 +262,7 @@ Module basCouples
         Dim rho, T_exo, Cste As Double
         Dim i As Integer
         Dim W_Eci As vector
-        Dim vecteur_solaire As vector
+        Dim neg_atm_vel As vector
         Dim Alt As Double
         Dim coefficient As Double
         Dim LenOfVel As Double
@@ -293,11 +293,11 @@ Module basCouples
         ' coefficient is reused for face forces below, so it is only valid up to here.
         W_Eci.Z = coefficient * (360 / 86164) * rad
 
-        vecteur_solaire = vctCross(W_Eci, SatPos)
-        vecteur_solaire = vctMultScalar(vecteur_solaire, -1)
+        neg_atm_vel = vctCross(W_Eci, SatPos)
+        neg_atm_vel = vctMultScalar(neg_atm_vel, -1)
         ' The relative wind is the satellite velocity minus the rotating-atmosphere velocity W x
         ' SatPos.
-        W_Eci = vctAdd(SatVel, vecteur_solaire)
+        W_Eci = vctAdd(SatVel, neg_atm_vel)
         VW_rel = Satellite.getSatCOSCoords(time, W_Eci)     'Vitesse-vent /Oi dans O3SRF
         LenOfVel = vctNorme(VW_rel)
 
@@ -394,13 +394,13 @@ Module basCouples
         Dim i As Integer
         Dim matinter(2, 2) As Double
         Dim j As Integer
-        Dim tout As Double
-        Dim toutg As vector
+        Dim sat_dist As Double
+        Dim u_radial As vector
         Dim vcosg, vptr, vectwk As vector
 
-        tout = vctNorme(SatPos)
+        sat_dist = vctNorme(SatPos)
         vectwk = Satellite.getSatCOSCoords(time, SatPos)
-        toutg = vctToNorm(vectwk)
+        u_radial = vctToNorm(vectwk)
 
         ' matinter is SatInertia with its off-diagonal terms sign-flipped.
         For i = 0 To 2
@@ -414,14 +414,14 @@ Module basCouples
         Next i
 
 
-        vcosg.X = matinter(0, 0) * toutg.X + matinter(0, 1) * toutg.Y + matinter(0, 2) * toutg.Z
-        vcosg.Y = matinter(1, 0) * toutg.X + matinter(1, 1) * toutg.Y + matinter(1, 2) * toutg.Z
-        vcosg.Z = matinter(2, 0) * toutg.X + matinter(2, 1) * toutg.Y + matinter(2, 2) * toutg.Z
+        vcosg.X = matinter(0, 0) * u_radial.X + matinter(0, 1) * u_radial.Y + matinter(0, 2) * u_radial.Z
+        vcosg.Y = matinter(1, 0) * u_radial.X + matinter(1, 1) * u_radial.Y + matinter(1, 2) * u_radial.Z
+        vcosg.Z = matinter(2, 0) * u_radial.X + matinter(2, 1) * u_radial.Y + matinter(2, 2) * u_radial.Z
 
-        vptr = vctCross(toutg, vcosg)
-        ' For example, tout = 7000 gives a scale of about 3.486e-6. A tout of zero gives
+        vptr = vctCross(u_radial, vcosg)
+        ' For example, sat_dist = 7000 gives a scale of about 3.486e-6. A sat_dist of zero gives
         ' non-finite values, not an exception.
-        resultat = vctMultScalar(vptr, 1195803.9 / Math.Pow(tout, 3))
+        resultat = vctMultScalar(vptr, 1195803.9 / Math.Pow(sat_dist, 3))
 
         If Math.Abs(resultat.X) <= 1.0E-15 Then
             resultat.X = 0

@@ -27,7 +27,7 @@ Partial Public Class frmAttConf
 		'---REMOVE A SELECTED PANEL
 		Dim i As Short
 		Dim ind As Short
-		Dim tm As Object
+		Dim sp As Object
 		
 		If mass_lstPanels.SelectedIndex <> -1 Then
 			
@@ -43,15 +43,15 @@ Partial Public Class frmAttConf
 			
 			'---update panels list
 			For i = 1 To PanelsNumber
-				tm = SolarPanels.Item(i)
-				If tm.PanelType = "Type3" Then
-					tm.PanelName = CStr(i) & "_" & tm.PanelType & " [" & tm.PanelFace & " : " & tm.paneldir & "]"
+				sp = SolarPanels.Item(i)
+				If sp.PanelType = "Type3" Then
+					sp.PanelName = CStr(i) & "_" & sp.PanelType & " [" & sp.PanelFace & " : " & sp.paneldir & "]"
 				Else
-					tm.PanelName = CStr(i) & "_" & tm.PanelType & " [" & tm.PanelFace & "]"
+					sp.PanelName = CStr(i) & "_" & sp.PanelType & " [" & sp.PanelFace & "]"
 				End If
 				
-				mass_lstPanels.Items.Add((tm.PanelName))
-				tm = Nothing
+				mass_lstPanels.Items.Add((sp.PanelName))
+				sp = Nothing
 				
 			Next 
 			

@@ -671,7 +671,7 @@ Friend Class frmMain
     End Sub
     Public Sub gl_initialize()
 
-        Dim font_name As String
+        Dim texture_path As String
 
         ' Creates the rendering context of the current device.
         m_intptrHdc = User.GetDC(frmDisplay.picMapView.Handle)
@@ -692,34 +692,34 @@ Friend Class frmMain
         Gl.glEnable(Gl.GL_LINE_SMOOTH)
 
         ' Load "earthtexture"
-        font_name = My.Application.Info.DirectoryPath & "\Data\Maps\earth_natural_2048.jpg"
-        LoadTextureFromFile(font_name, earthtexture)
+        texture_path = My.Application.Info.DirectoryPath & "\Data\Maps\earth_natural_2048.jpg"
+        LoadTextureFromFile(texture_path, earthtexture)
 
         ' Load the solartexture
-        font_name = My.Application.Info.DirectoryPath & "\Data\Textures\soleil.bmp"
+        texture_path = My.Application.Info.DirectoryPath & "\Data\Textures\soleil.bmp"
 
-        LoadTextureFromFile(font_name, tx_soleil)
+        LoadTextureFromFile(texture_path, tx_soleil)
 
         ' Load "satjour texture"
-        font_name = My.Application.Info.DirectoryPath & "\Data\Textures\sat_jour.bmp"
-        LoadTextureFromFile(font_name, sat_jour)
+        texture_path = My.Application.Info.DirectoryPath & "\Data\Textures\sat_jour.bmp"
+        LoadTextureFromFile(texture_path, sat_jour)
 
         ' Load "satnuit" texture
-        font_name = My.Application.Info.DirectoryPath & "\Data\Textures\sat_nuit.bmp"
-        LoadTextureFromFile(font_name, sat_nuit)
+        texture_path = My.Application.Info.DirectoryPath & "\Data\Textures\sat_nuit.bmp"
+        LoadTextureFromFile(texture_path, sat_nuit)
 
         Gl.glClearColor(0.0#, 0.0#, 0.2#, 0.0#)
 
-        font_name = My.Application.Info.DirectoryPath & "\Data\Textures\lune.bmp"
-        LoadTextureFromFile(font_name, tx_lune)
-        font_name = My.Application.Info.DirectoryPath & "\Data\Textures\moon.jpg"
-        LoadTextureFromFile(font_name, tx_moon)
-        font_name = My.Application.Info.DirectoryPath & "\Data\Textures\halo.jpg"
-        LoadTextureFromFile(font_name, tx_halo)
+        texture_path = My.Application.Info.DirectoryPath & "\Data\Textures\lune.bmp"
+        LoadTextureFromFile(texture_path, tx_lune)
+        texture_path = My.Application.Info.DirectoryPath & "\Data\Textures\moon.jpg"
+        LoadTextureFromFile(texture_path, tx_moon)
+        texture_path = My.Application.Info.DirectoryPath & "\Data\Textures\halo.jpg"
+        LoadTextureFromFile(texture_path, tx_halo)
 
         ' Load Sun's texture
-        font_name = My.Application.Info.DirectoryPath & "\Data\Textures\soleil_3D.jpg"
-        LoadTextureFromFile(font_name, tx_soleil3D)
+        texture_path = My.Application.Info.DirectoryPath & "\Data\Textures\soleil_3D.jpg"
+        LoadTextureFromFile(texture_path, tx_soleil3D)
 
         ' Create Sphere List
         Gl.glNewList(1, Gl.GL_COMPILE)

@@ -388,7 +388,7 @@ Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.Event
     '-----pour eviter que VB sorte de la fonction
     On Error GoTo ErrorHandler
     Dim strligne As String = ""
-    Dim dateJulienne As udtDate
+    Dim epochDate As udtDate
 
 
     ' affiche la boîte de dialogue et récupère le nom de fichier.
@@ -418,10 +418,10 @@ Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.Event
     SatOrbit0.dec1 = read_line()
     SatOrbit0.dec2 = read_line()
 
-    convert_Julian_Gregorian(SatOrbit0.epoch, dateJulienne)
+    convert_Julian_Gregorian(SatOrbit0.epoch, epochDate)
     ' Builds day/month/year hour:minute:second with two digits per field and four for the year.
     ' The result has a leading and a trailing space, for example " 05/03/...".
-    frmMain.txt_date_debut.Value = Format$(dateJulienne.day, " 00/") & Format$(dateJulienne.month, "00/") & Format$(dateJulienne.year, "0000 ") & Format$(dateJulienne.hour, "00:") & Format$(dateJulienne.minute, "00:") & Format$(dateJulienne.second, "00 ")
+    frmMain.txt_date_debut.Value = Format$(epochDate.day, " 00/") & Format$(epochDate.month, "00/") & Format$(epochDate.year, "0000 ") & Format$(epochDate.hour, "00:") & Format$(epochDate.minute, "00:") & Format$(epochDate.second, "00 ")
     ' Both the simulation start and the current simulation time are reset to the loaded epoch.
     dblSimulationStart = SatOrbit0.epoch
     dblSimulationTime = SatOrbit0.epoch

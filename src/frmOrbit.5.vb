@@ -11,15 +11,15 @@ Partial Friend Class frmOrbit
 #Region "TEXTBOX_ENTRY"
 	Private Sub txtNoradEpoch_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtNoradEpoch.Leave
         Dim TempYear As Short
-        Dim InList As String
+        Dim epochText As String
         Dim date0 As udtDate
 
-        InList = Trim(txtNoradEpoch.Text)
+        epochText = Trim(txtNoradEpoch.Text)
 
-        If IsNumeric(InList) Then
+        If IsNumeric(epochText) Then
             ' The first two characters are a two-digit year and the rest is the day of year with
             ' fraction. For example "01123.5" is year 2001, day 123.5.
-            TempYear = CShort(Microsoft.VisualBasic.Left(InList, 2))
+            TempYear = CShort(Microsoft.VisualBasic.Left(epochText, 2))
             ' Convert into century 20
             If TempYear > 50 Then
                 TempYear = 1900 + TempYear
@@ -35,7 +35,7 @@ Partial Friend Class frmOrbit
                 SatOrbit0.epoch = SatOrbit0.epoch + (365 * ((TempYear - 1900) Mod 4)) + 1
             End If
             ' Add the static term
-            SatOrbit0.epoch = SatOrbit0.epoch + CDbl(Microsoft.VisualBasic.Right(InList, Len(InList) - 2)) + 2433282.5#
+            SatOrbit0.epoch = SatOrbit0.epoch + CDbl(Microsoft.VisualBasic.Right(epochText, Len(epochText) - 2)) + 2433282.5#
         Else
             MsgBox("Please enter a number !")
             convert_Julian_Gregorian(SatOrbit0.epoch, date0)
