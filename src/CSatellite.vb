@@ -266,8 +266,6 @@ Friend Class CSatellite
         Dim primSatVect As vector
         Dim secSatVect As vector
         Dim value As Double
-        Dim direction As String
-        Dim id As Short
         Dim unNormedValue1 As vector
         Dim unNormedValue2 As vector
         Dim res1 As vector

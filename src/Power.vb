@@ -277,7 +277,6 @@ Module power
 
     End Function
     Sub power_manager(ByVal TimeStep As Double)
-        Dim powercharge As Double
         Dim pdc As Double
         Dim ipp As Double
         Dim temperature_derating As Double
@@ -291,9 +290,6 @@ Module power
         Else
             eclispe = 0
         End If
-
-        'make a battery charge update
-        powercharge = (1.0 - batch) * 100.0
 
         pbat_diss_charge = 0.0
         pbat_diss = 0.0

@@ -260,7 +260,6 @@ Module basCouples
         Dim vect_r As vector
         Dim sc As Double
         Dim rho, T_exo, Cste As Double
-        Dim i As Integer
         Dim W_Eci As vector
         Dim neg_atm_vel As vector
         Dim Alt As Double

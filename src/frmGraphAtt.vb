@@ -213,10 +213,6 @@ Partial Public Class frmGraphAtt
             ' same date, once the Sun and orbit have been updated.
             calcul_couples(julienne)
 
-            Call convert_Julian_Gregorian(julienne, a_date)
-            strStep = Format(a_date.day, "00") & "/" & Format(a_date.month, "00") & "/" & Format(a_date.year, "0000") & " "
-            strStep = strStep & Format(a_date.hour, "00") & ":" & Format(a_date.minute, "00") & ":" & Format(a_date.second, "00") & " "
-
             For i = 0 To m - 1
 
                 ' These cases must match the strings built in cmdAdd_Click ("T_" & torque & " " &

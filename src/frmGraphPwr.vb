@@ -185,7 +185,7 @@ Public Class frmGraphPwr
         Dim PanelIndex As Integer
         Dim Qtt As Integer
         Dim solarpanel As CSolarPanel
-        Dim StrParamName, StrJDFinish, StrStep As String
+        Dim StrParamName, StrStep As String
         ' Eight slots, matching the eight axis checkboxes and the limit in cmdAdd_Click.
         Dim ParamsToShow(7) As String
         Dim ParamsAxis(7) As Boolean 'Choose between the first axis and the second one
@@ -302,9 +302,6 @@ Public Class frmGraphPwr
             compute_power(TimeCounter, timestep)
 
             'Get  and store the results
-            convert_Julian_Gregorian(TimeCounter, MyDate)
-            StrJDFinish = Format(MyDate.day, "00") & "/" & Format(MyDate.month, "00") & "/" & Format(MyDate.year, "0000") & " "
-            StrJDFinish = StrJDFinish & Format(MyDate.hour, "00") & ":" & Format(MyDate.minute, "00") & ":" & Format(MyDate.second, "00") & " "
             For i = 0 To Qtt - 1
                 StrParamName = ParamsToShow(i)
                 Select Case StrParamName

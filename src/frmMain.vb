@@ -648,7 +648,6 @@ Friend Class frmMain
     Public Sub readStars(ByVal sPath As String)
 
         Dim i As Integer
-        Dim j As Integer
         Dim fs As System.IO.StreamReader
         sPath = sPath.Replace("\", IO.Path.DirectorySeparatorChar)
         fs = New System.IO.StreamReader(sPath)
@@ -665,7 +664,6 @@ Friend Class frmMain
                 currentstar.initStarFromLine(currentline)
                 stars(i) = currentstar
                 i = i + 1
-                j = j + 1
             End While
         End If
     End Sub

@@ -13,8 +13,6 @@ Partial Friend Class frmOrbit
         Dim alb As New ArrayList
         Dim ir_x As New ArrayList
         Dim ir As New ArrayList
-        Dim sunf As New ArrayList
-        Dim calt As New ArrayList
         Dim xm As Double
         Dim tmp As Double
 

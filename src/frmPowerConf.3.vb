@@ -267,7 +267,6 @@ Partial Public Class frmPowerConf
         cel_txt_ns.Text = power.cell_ns
         cel_txt_tetad.Text = power.cell_tetad
         cel_txt_tetam.Text = power.cell_tetam
-        Dim s_cel As Double = power.th_idat
         'trace de la courbe
         cel_opt_puiss.Checked = False
         cel_opt_cour.Checked = True

@@ -24,7 +24,7 @@ Partial Public Class frmPowerConf
 		Dim vy2 As New ArrayList()
 		Dim vx3 As New ArrayList()
 		Dim vy3 As New ArrayList()
-		Dim i, n As Integer
+		Dim i As Integer
 		Dim p0_, p1_, p2_, p100_ As Single
 		Dim p_ As Double
 
@@ -32,7 +32,6 @@ Partial Public Class frmPowerConf
 
 			' Definition du courant optimisé
 			curr(0) = 0.2 : curr(1) = 0.5 : curr(2) = 1 : curr(3) = 2
-			n = 0
 			For k = 0 To 3
 				' Each parameter is a base value plus a log10(current) coefficient, so at 1 C the
 				' log term is zero. Breakpoints are percentages turned into fractions, e.g. 20 + 5
@@ -85,7 +84,6 @@ Partial Public Class frmPowerConf
 						End Select
 					Next
 				End With
-				n = n + 1
 			Next
 
 			With bat_decharge_graph
@@ -286,7 +284,6 @@ Partial Public Class frmPowerConf
 			'' definition du courant optimise = constant quelque soit la temperature
 			curr(0) = 0.2 : curr(1) = 0.5 : curr(2) = 1
 
-			n = 0
 			For k = 0 To 2 'Generate chart depend of the current
 				temp_charge = (power_bat.ch1(0) + power_bat.ch1(2) * Math.Log10(curr(k))) / 100
 				temp_milieu = (power_bat.ch2(0) + power_bat.ch2(2) * Math.Log10(curr(k))) / 100
@@ -328,7 +325,6 @@ Partial Public Class frmPowerConf
 							vy2.Add(p_)
 					End Select
 				Next
-				n = n + 2
 			Next
 
 			With bat_charge_graph
@@ -359,7 +355,7 @@ Partial Public Class frmPowerConf
 
 			For k = 0 To 3
 				n = -25 + k * 25
-				' n is reused here as the temperature: -25, 0, 25 and 50°C for k = 0 to 3.
+				' n is the temperature here: -25, 0, 25 and 50°C for k = 0 to 3.
 				temp_charge = (power_bat.ch1(0) + power_bat.ch1(1) * (n - 25)) / 100
 				temp_milieu = (power_bat.ch2(0) + power_bat.ch2(1) * (n - 25)) / 100
 				new_temps = (power_bat.och(0) + power_bat.och(1) * (n - 25)) / 100

@@ -223,8 +223,7 @@ erreur:
         Exit Function
 
 erreur:
-        Dim resp As String
-        resp = MsgBox("Incompatibilité entre les paramètres de charge des batteries !!", MsgBoxStyle.Critical)
+        MsgBox("Incompatibilité entre les paramètres de charge des batteries !!", MsgBoxStyle.Critical)
         frmPowerConf.tabPower.SelectedIndex = 2
         frmPowerConf.Show()
         frmPowerConf.tabPower.SelectedIndex = 2
