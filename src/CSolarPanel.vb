@@ -32,7 +32,6 @@ Friend Class CSolarPanel
     ''' or direction matching no case leaves the normal zero and the result NaN.
     ''' </summary>
     Friend Function EarthIncidence(ByRef time As Double) As Single
-        Dim EarthIncidenceVec As vector
         Dim panel_normal As vector
         Dim inertialZ_body As vector
 
@@ -83,14 +82,9 @@ Friend Class CSolarPanel
         inertialZ_body = Satellite.getSatCOSCoords(time, inertialZ_body)
 
 
-        EarthIncidenceVec.X = inertialZ_body.X
-        EarthIncidenceVec.Y = inertialZ_body.Y
-        EarthIncidenceVec.Z = inertialZ_body.Z
-
-
         'vector_cos vers pan_normal vector
 
-        EarthIncidence = CSng(Math.Acos(Math.Max(-1, Math.Min(1, vctDot(EarthIncidenceVec, panel_normal) / vctNorme(EarthIncidenceVec) / vctNorme(panel_normal)))))
+        EarthIncidence = CSng(Math.Acos(Math.Max(-1, Math.Min(1, vctDot(inertialZ_body, panel_normal) / vctNorme(inertialZ_body) / vctNorme(panel_normal)))))
         printOnConsoleIfBebugMode("EarthIncidence for EarthIncidence is:" & EarthIncidence.ToString)
     End Function
 
@@ -99,13 +93,9 @@ Friend Class CSolarPanel
     ''' PanelRollAngle as a side effect for Type1 panels.
     ''' </summary>
     Friend Function SunIncidence(ByRef time As Double) As Single
-        Dim SunIncidenceVector As vector
         Dim SunIncidenceVec As vector
         Dim panel_normal As vector
-        SunIncidenceVector = Satellite.getSatCOSCoords(time, SunPos)
-        SunIncidenceVec.X = SunIncidenceVector.X
-        SunIncidenceVec.Y = SunIncidenceVector.Y
-        SunIncidenceVec.Z = SunIncidenceVector.Z
+        SunIncidenceVec = Satellite.getSatCOSCoords(time, SunPos)
         If PanelType = "Type1" Then
             Select Case PanelFace
                 ' Type1 normal is the Sun vector with its component along the face's axis removed,

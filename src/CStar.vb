@@ -45,7 +45,7 @@ Public Class CStar
                         starDecd, starDecm, starDecs, starFinLigne)
 
             'initialisation par conversion des variables lues a partir de din80
-            Dec = CSng(Abs(CSng(starDecd))) + CSng(starDecm) / 60 + CSng(starDecs) / 3600
+            Dec = Abs(CSng(starDecd)) + CSng(starDecm) / 60 + CSng(starDecs) / 3600
             Dec = Dec * PI / 180
             If starDecd.Trim().StartsWith("-") Then Dec = -Dec
 

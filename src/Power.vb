@@ -121,7 +121,7 @@ Module power
         rapport_effectif_earth = flux_effective_ratio(SolarPanel.EarthIncidence(Time))
 
         If rapport_effectif_earth > 0 Then
-            flux_incident_earth = CDbl(flux_albedo * rapport_effectif_earth)
+            flux_incident_earth = flux_albedo * rapport_effectif_earth
         Else
             flux_incident_earth = 0.0
         End If
@@ -180,7 +180,7 @@ Module power
         solair = Math.Acos(cos_sun_earth_sat)
         solair = Math.Cos(0.9 * solair)
         If solair < 0 Then solair = 0.0
-        solair = CDbl(Math.Sqrt(solair ^ 3))
+        solair = Math.Sqrt(solair ^ 3)
         convert_Julian_Gregorian(j_current, date1)
         ' Month 1..12 selects index 0..11 of Albedo_month and IR_month.
         albedo = Albedo_month(date1.month - 1)
@@ -423,15 +423,9 @@ Module power
         Dim eps(1) As Double
         Dim front_surface_coeff As Single
         Dim t As Integer
-        Dim u_vector_face As vector
 
-        'computation of tesatgravity vector
-
-        Dim satgravity As vector = Satellite.getSatCOSCoords(Time, SunPos)
-
-        satpossun.X = satgravity.X
-        satpossun.Y = satgravity.Y
-        satpossun.Z = satgravity.Z
+        ' Sun position in satellite axes
+        satpossun = Satellite.getSatCOSCoords(Time, SunPos)
 
         'position of the face respectively X,-X,Y,-Y,Z,-Z
         vbody(0).X = 1
@@ -463,9 +457,9 @@ Module power
             Select Case t
                 Case 0 To 3
                     ' Faces ±X and ±Y use width × height; faces ±Z use satBodyWidth squared.
-                    surf(t) = CSng(Satellite.satBodyWidth * Satellite.satBodyHeight)
+                    surf(t) = Satellite.satBodyWidth * Satellite.satBodyHeight
                 Case 4 To 5
-                    surf(t) = CSng(Satellite.satBodyWidth * Satellite.satBodyWidth)
+                    surf(t) = Satellite.satBodyWidth * Satellite.satBodyWidth
             End Select
 
             ' vbody entries are unit normals, so this is the angle between the body-frame sun
@@ -479,10 +473,7 @@ Module power
             vconv.X = 0
             vconv.Y = 0
             vconv.Z = -1
-            u_vector_face = Satellite.getSatCOSCoords(Time, vconv)
-            satearth.X = u_vector_face.X
-            satearth.Y = u_vector_face.Y
-            satearth.Z = u_vector_face.Z
+            satearth = Satellite.getSatCOSCoords(Time, vconv)
 
             earthsatantang(t) = CSng(Math.Acos(Math.Max(-1, Math.Min(1, vctDot(satearth, vbody(t)) / vctNorme(satearth) / vctNorme(vbody(t))))))
             ' facteur_vue expects degrees. Albedo is absorbed with BodyAlf, Earth IR with BodyEps.
@@ -504,51 +495,51 @@ Module power
                 Select Case paneltmp.PanelFace
                     Case "+ X"
                         front_surface_coeff = Math.Max(1.0! - paneltmp.PanelSurf / surf(0), 0.0!)
-                        solphir(0) = CSng(solphir(0) * front_surface_coeff)
-                        albfir(0) = CSng(albfir(0) * front_surface_coeff)
-                        irfir(0) = CSng(irfir(0) * front_surface_coeff)
+                        solphir(0) = solphir(0) * front_surface_coeff
+                        albfir(0) = albfir(0) * front_surface_coeff
+                        irfir(0) = irfir(0) * front_surface_coeff
                         irfir(0) = CSng(irfir(0) + paneltmp.PanelSurf * paneltmp.PanelBackEps * C_Stefan * (paneltmp.PanelTemp + 273.15) ^ 4)
-                        condfir(0) = CSng(paneltmp.PanelConduction * (paneltmp.PanelTemp - BodyTemp) * paneltmp.PanelSurf)
+                        condfir(0) = paneltmp.PanelConduction * (paneltmp.PanelTemp - BodyTemp) * paneltmp.PanelSurf
 
                     Case "- X"
                         front_surface_coeff = Math.Max(1.0! - paneltmp.PanelSurf / surf(1), 0.0!)
-                        solphir(1) = CSng(solphir(1) * front_surface_coeff)
-                        albfir(1) = CSng(albfir(1) * front_surface_coeff)
-                        irfir(1) = CSng(irfir(1) * front_surface_coeff)
+                        solphir(1) = solphir(1) * front_surface_coeff
+                        albfir(1) = albfir(1) * front_surface_coeff
+                        irfir(1) = irfir(1) * front_surface_coeff
                         irfir(1) = CSng(irfir(1) + paneltmp.PanelSurf * paneltmp.PanelBackEps * C_Stefan * (paneltmp.PanelTemp + 273.15) ^ 4)
-                        condfir(1) = CSng(paneltmp.PanelConduction * (paneltmp.PanelTemp - BodyTemp) * paneltmp.PanelSurf)
+                        condfir(1) = paneltmp.PanelConduction * (paneltmp.PanelTemp - BodyTemp) * paneltmp.PanelSurf
 
                     Case "+ Y"
                         front_surface_coeff = Math.Max(1.0! - paneltmp.PanelSurf / surf(2), 0.0!)
-                        solphir(2) = CSng(solphir(2) * front_surface_coeff)
-                        albfir(2) = CSng(albfir(2) * front_surface_coeff)
-                        irfir(2) = CSng(irfir(2) * front_surface_coeff)
+                        solphir(2) = solphir(2) * front_surface_coeff
+                        albfir(2) = albfir(2) * front_surface_coeff
+                        irfir(2) = irfir(2) * front_surface_coeff
                         irfir(2) = CSng(irfir(2) + paneltmp.PanelSurf * paneltmp.PanelBackEps * C_Stefan * (paneltmp.PanelTemp + 273.15) ^ 4)
-                        condfir(2) = CSng(paneltmp.PanelConduction * (paneltmp.PanelTemp - BodyTemp) * paneltmp.PanelSurf)
+                        condfir(2) = paneltmp.PanelConduction * (paneltmp.PanelTemp - BodyTemp) * paneltmp.PanelSurf
 
                     Case "- Y"
                         front_surface_coeff = Math.Max(1.0! - paneltmp.PanelSurf / surf(3), 0.0!)
-                        solphir(3) = CSng(solphir(3) * front_surface_coeff)
-                        albfir(3) = CSng(albfir(3) * front_surface_coeff)
-                        irfir(3) = CSng(irfir(3) * front_surface_coeff)
+                        solphir(3) = solphir(3) * front_surface_coeff
+                        albfir(3) = albfir(3) * front_surface_coeff
+                        irfir(3) = irfir(3) * front_surface_coeff
                         irfir(3) = CSng(irfir(3) + paneltmp.PanelSurf * paneltmp.PanelBackEps * C_Stefan * (paneltmp.PanelTemp + 273.15) ^ 4)
-                        condfir(3) = CSng(paneltmp.PanelConduction * (paneltmp.PanelTemp - BodyTemp) * paneltmp.PanelSurf)
+                        condfir(3) = paneltmp.PanelConduction * (paneltmp.PanelTemp - BodyTemp) * paneltmp.PanelSurf
 
                     Case "+ Z"
                         front_surface_coeff = Math.Max(1.0! - paneltmp.PanelSurf / surf(4), 0.0!)
-                        solphir(4) = CSng(solphir(4) * front_surface_coeff)
-                        albfir(4) = CSng(albfir(4) * front_surface_coeff)
-                        irfir(4) = CSng(irfir(4) * front_surface_coeff)
+                        solphir(4) = solphir(4) * front_surface_coeff
+                        albfir(4) = albfir(4) * front_surface_coeff
+                        irfir(4) = irfir(4) * front_surface_coeff
                         irfir(4) = CSng(irfir(4) + paneltmp.PanelSurf * paneltmp.PanelBackEps * C_Stefan * (paneltmp.PanelTemp + 273.15) ^ 4)
-                        condfir(4) = CSng(paneltmp.PanelConduction * (paneltmp.PanelTemp - BodyTemp) * paneltmp.PanelSurf)
+                        condfir(4) = paneltmp.PanelConduction * (paneltmp.PanelTemp - BodyTemp) * paneltmp.PanelSurf
 
                     Case "- Z"
                         front_surface_coeff = Math.Max(1.0! - paneltmp.PanelSurf / surf(5), 0.0!)
-                        solphir(5) = CSng(solphir(5) * front_surface_coeff)
-                        albfir(5) = CSng(albfir(5) * front_surface_coeff)
-                        irfir(5) = CSng(irfir(5) * front_surface_coeff)
+                        solphir(5) = solphir(5) * front_surface_coeff
+                        albfir(5) = albfir(5) * front_surface_coeff
+                        irfir(5) = irfir(5) * front_surface_coeff
                         irfir(5) = CSng(irfir(5) + paneltmp.PanelSurf * paneltmp.PanelBackEps * C_Stefan * (paneltmp.PanelTemp + 273.15) ^ 4)
-                        condfir(5) = CSng(paneltmp.PanelConduction * (paneltmp.PanelTemp - BodyTemp) * paneltmp.PanelSurf)
+                        condfir(5) = paneltmp.PanelConduction * (paneltmp.PanelTemp - BodyTemp) * paneltmp.PanelSurf
 
                 End Select
             End If
@@ -745,7 +736,7 @@ Module power
         printOnConsoleIfBebugMode(" facteur_vue(tetaearth * 180 / pi) is:" + facteur_vue(CSng(tetaearth * 180 / Math.PI)).ToString)
         tetaearth = Math.Abs(panel.EarthIncidence(Time) - angle)
         printOnConsoleIfBebugMode(" tetaearth is:" + tetaearth.ToString)
-        flux_ir = CDbl(power.flux_ir * facteur_vue(CSng(tetaearth * 180 / Math.PI)))
+        flux_ir = power.flux_ir * facteur_vue(CSng(tetaearth * 180 / Math.PI))
         printOnConsoleIfBebugMode(" flux_incident_ir is:" + flux_ir.ToString)
         Return flux_ir
 

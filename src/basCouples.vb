@@ -444,7 +444,7 @@ Module basCouples
         Dim coeff1, coeff2, surface As Double
         Dim prod_scal As Double
         Dim i As Integer
-        Dim resultat, vect_dfn, vects, U_sat, vect_ds,
+        Dim resultat, vect_dfn, vects, vect_ds,
         vect_norm1, vect_norm2, vect_norm3, vect_r As vector
 
         resultat.X = 0 : resultat.Y = 0 : resultat.Z = 0
@@ -457,11 +457,8 @@ Module basCouples
 
         If Not blnEclipse Then
             'Sun vector in satellite coordinate
-            U_sat = Satellite.getSatCOSCoords(time, vect_dfn)
             ' vects now holds the Sun direction in satellite axes.
-            vects.X = U_sat.X
-            vects.Y = U_sat.Y
-            vects.Z = U_sat.Z
+            vects = Satellite.getSatCOSCoords(time, vect_dfn)
 
             For i = 0 To 5
 

@@ -54,7 +54,7 @@ Module basGraphics
         End If
 
         'Set the pixel format of the device context to the format we just found
-        nPixelFormat = Gdi.SetPixelFormat(gr.GetHdc, nPixelFormat, pfd)
+        Gdi.SetPixelFormat(gr.GetHdc, nPixelFormat, pfd)
         gr.ReleaseHdc()
 
         'Enable Depth testing
@@ -148,7 +148,7 @@ Module basGraphics
         Gl.glBindTexture(Gl.GL_TEXTURE_2D, 0)
         ' Colour is packed &HBBGGRR with red in the low byte, so &H0080FF gives (1, 0.502, 0). It
         ' must be set before glRasterPos3d, which latches the current colour.
-        Gl.glColor3f((color And Int(&HFF)) / 255, ((color \ &H100) And Int(&HFF)) / 255, ((color \ &H10000) And Int(&HFF)) / 255)
+        Gl.glColor3f((color And &HFF) / 255, ((color \ &H100) And &HFF) / 255, ((color \ &H10000) And &HFF) / 255)
         Gl.glRasterPos3d(X, Y, Z)
         Gl.glListBase(fontListBase)
 
@@ -163,7 +163,7 @@ Module basGraphics
     End Sub
 
     Sub gl_Color3f(ByRef color As Integer)
-        Gl.glColor3f((color And Int(&HFF)) / 255, ((color \ &H100) And Int(&HFF)) / 255, ((color \ &H10000) And Int(&HFF)) / 255)
+        Gl.glColor3f((color And &HFF) / 255, ((color \ &H100) And &HFF) / 255, ((color \ &H10000) And &HFF) / 255)
     End Sub
 
     ''' <summary>

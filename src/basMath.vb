@@ -1,7 +1,5 @@
 Module basMath
 
-    Private m_ As Double
-
     'Distance between Vector ends (||vec1 - vec2||)
     Function vctDist(ByRef a As vector, ByRef b As vector) As Double
         Return vctNorme(vctSub(a, b))
@@ -55,10 +53,10 @@ Module basMath
     ''' A zero vector gives NaN in every component, since each division is 0/0.
     ''' </summary>
     Function vctToNorm(ByRef vec As vector) As vector
-        m_ = vctNorme(vec)
-        vctToNorm.X = vec.X / m_
-        vctToNorm.Y = vec.Y / m_
-        vctToNorm.Z = vec.Z / m_
+        Dim norm As Double = vctNorme(vec)
+        vctToNorm.X = vec.X / norm
+        vctToNorm.Y = vec.Y / norm
+        vctToNorm.Z = vec.Z / norm
     End Function
 
     Function vctAngle(ByRef vec1 As vector, ByRef vec2 As vector) As Double
