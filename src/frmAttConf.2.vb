@@ -126,7 +126,6 @@ Partial Public Class frmAttConf
 		
 		'---DISPLAY PANEL CHARACTERISTICS WHEN SELECTING A PANEL IN THE LIST
 		Dim sp As CSolarPanel
-		Dim tmp2 As String
 		If mass_lstPanels.SelectedIndex >= 0 Then
 			sp = SolarPanels.Item(mass_lstPanels.SelectedIndex + 1)
 		Else
@@ -135,8 +134,7 @@ Partial Public Class frmAttConf
 		' Type1 is checked first so that a type matching no case below is shown as Type1.
 		mass_optPanelType_0.Checked = True
 		
-		tmp2 = sp.PanelType
-		Select Case tmp2
+		Select Case sp.PanelType
 			Case "Type1"
 				mass_optPanelType_0.Checked = True
 				mass_optPanelType_1.Checked = False

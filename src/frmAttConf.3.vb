@@ -130,7 +130,6 @@ Partial Public Class frmAttConf
 
     Private Sub mass_txtBoomDist_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mass_txtBoomDist.Leave
         Dim val_dist As Double
-        Dim MyForce As String
         If IsNumeric(mass_txtBoomDist.Text) Then
             val_dist = CDbl(mass_txtBoomDist.Text)
             ' The distance is clamped before the sign is applied. The limits therefore bound its
@@ -138,9 +137,8 @@ Partial Public Class frmAttConf
             val_dist = value_limiter(val_dist, BoomDist_min, BoomDist_max)
             mass_txtBoomDist.Text = Format(val_dist, "#0.000")
 
-            MyForce = mass_cmbBoomFace.Text
             ' Face text other than the six listed cases leaves GravityDist as it was.
-            Select Case MyForce
+            Select Case mass_cmbBoomFace.Text
 
                 ' The boom offset lies along a single body axis, signed by the chosen face, so "-
                 ' Y" with 2.5 gives (0, -2.5, 0). The other two components are zeroed so that a
@@ -185,8 +183,7 @@ Partial Public Class frmAttConf
     Private Sub mass_cmbBoomFace_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mass_cmbBoomFace.SelectedIndexChanged
         Dim val As Double
         val = CDbl(mass_txtBoomDist.Text)
-        Dim MyForce = mass_cmbBoomFace.Text
-        Select Case MyForce
+        Select Case mass_cmbBoomFace.Text
 
             ' This uses the same axis and sign rule as the distance box, rebuilt from the current
             ' distance text whenever the face selection changes.

@@ -334,7 +334,6 @@ Partial Public Class frmAttConf
         Dim index As Integer
 
         Dim NEvent As New CEvent
-        Dim answer As String
 
         ' The error handler only covers the dialog and the deletion of an existing file.
         On Error GoTo filesave_Error
@@ -406,7 +405,7 @@ Partial Public Class frmAttConf
         End If
         Exit Sub
 filesave_Error:
-        answer = MsgBox("Writing error" + Chr(13) + " Saving data is not possible !!", MsgBoxStyle.Critical)
+        MsgBox("Writing error" + Chr(13) + " Saving data is not possible !!", MsgBoxStyle.Critical)
 
     End Sub
 

@@ -105,9 +105,8 @@ Partial Public Class frmGraphAtt
             Exit Sub
         End If
 
-        Dim strName As String = dlgGraphSave.FileName
         ' Always writes a bitmap, whatever extension the user typed.
-        Graph.SaveImage(strName, ChartImageFormat.Bmp)
+        Graph.SaveImage(dlgGraphSave.FileName, ChartImageFormat.Bmp)
     End Sub
 
     Private Sub optParPan_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optParPan.CheckedChanged

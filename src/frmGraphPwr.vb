@@ -153,11 +153,7 @@ Public Class frmGraphPwr
         If dlgGraphSave.ShowDialog() = DialogResult.Cancel Then
             Exit Sub
         Else
-            Dim chemin As String
-
-            chemin = dlgGraphSave.FileName
-
-            Graph.SaveImage(chemin, System.Windows.Forms.DataVisualization.Charting.ChartImageFormat.Bmp)
+            Graph.SaveImage(dlgGraphSave.FileName, System.Windows.Forms.DataVisualization.Charting.ChartImageFormat.Bmp)
 
         End If
     End Sub
@@ -271,9 +267,7 @@ Public Class frmGraphPwr
         ' Number of steps in the period, e.g. one day at 10 s is 8640 steps and asks the user; one
         ' hour at 1 s is 3600 steps and does not.
         If (JulianFinish - JulianStart) / timestep > 6000 Then
-            Dim resultat As DialogResult
-            resultat = MessageBox.Show("You have selected a long analysis which may need much time to compute. Do you want to continue ?", "Long analysis...", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-            If resultat = DialogResult.No Then
+            If MessageBox.Show("You have selected a long analysis which may need much time to compute. Do you want to continue ?", "Long analysis...", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                 Exit Sub
             End If
         End If

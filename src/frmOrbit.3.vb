@@ -376,8 +376,7 @@ Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.Event
     Exit Sub
 
 ErrorHandler:
-    Dim Message As String
-    Message = MsgBox("Writing error" & vbCr & _
+    MsgBox("Writing error" & vbCr & _
               "Saving data is not possible !!", vbCritical)
 End Sub
 
@@ -467,8 +466,7 @@ Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.Event
 ReadError:
     FileClose(1)
 ErrorHandler:
-    Dim Message As String
-    Message = MsgBox("Reading error" & vbCr & _
+    MsgBox("Reading error" & vbCr & _
               "Satellite orbit data doesn't exist !!", vbCritical)
     End Sub
 

@@ -9,7 +9,6 @@ Partial Friend Class frmOrbit
         Dim strFileName As String
 
         Dim s As String
-        Dim strName As String
 
         Dim iIndice As Integer
 
@@ -50,8 +49,7 @@ Partial Friend Class frmOrbit
             ' 69-character element lines, each ending in CR LF. Stopping at length minus 166 only
             ' reads blocks that are complete up to the last element line.
             For iIndice = 1 To Len(data_norad) - 166 Step 168
-                strName = Mid(data_norad, iIndice, 24)
-                lstSatellites.Items.Add(strName)
+                lstSatellites.Items.Add(Mid(data_norad, iIndice, 24))
             Next
 
             ' Selecting the first entry raises lstSatellites_SelectedIndexChanged, which fills
@@ -144,10 +142,7 @@ Partial Friend Class frmOrbit
     End Sub
 
     Private Sub txtNORAD_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNORAD.Leave
-        Dim strNorad As String
-
-        strNorad = Trim(txtNORAD.Text)
-        norad_to_Orbit(strNorad, SatOrbit0)
+        norad_to_Orbit(Trim(txtNORAD.Text), SatOrbit0)
 
         cmbSemiMajor.SelectedIndex = 4
         cmbEccentricity.SelectedIndex = 0
@@ -229,7 +224,6 @@ Partial Friend Class frmOrbit
 
     Private Sub txtE_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtE.Leave
 
-        Dim cmbEcc_Text As String
         Dim e As Double
 
         If IsNumeric(txtE.Text) = True Then
@@ -237,8 +231,7 @@ Partial Friend Class frmOrbit
             ' An exactly circular orbit is never stored: zero becomes 1e-7.
             If e = 0 Then e = 0.0000001
 
-            cmbEcc_Text = cmbEccentricity.Text
-            Select Case cmbEcc_Text
+            Select Case cmbEccentricity.Text
 
                 Case "Eccentricity"
                     e = value_limiter2(e, 0, 0.9)
@@ -294,12 +287,10 @@ Partial Friend Class frmOrbit
     Private Sub txtRAAN_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtRAAN.Leave
 
         Dim x As Double
-        Dim cmbRaan_Text As String
 
         If IsNumeric(txtRAAN.Text) = True Then
             x = txtRAAN.Text
-            cmbRaan_Text = cmbRAAN.Text
-            Select Case cmbRaan_Text
+            Select Case cmbRAAN.Text
                 Case "RAAN"
                     ' Angles accept -180 to 360 so that both signed and unsigned forms can be
                     ' entered. The value is stored as entered, without wrapping.
@@ -345,15 +336,13 @@ Partial Friend Class frmOrbit
         Dim E0 As Double
         Dim mu_local As Double
         Dim nu_local As Double
-        Dim cmbAnom_Text As String
 
         ' Whatever anomaly is entered, SatOrbit0 only ever stores the mean anomaly, in degrees.
         ' The field keeps showing the value in the chosen kind.
         If IsNumeric(txtMu.Text) Then
             x = txtMu.Text()
-            cmbAnom_Text = cmbAnomaly.Text
 
-            Select Case cmbAnom_Text
+            Select Case cmbAnomaly.Text
                 Case "Mean Anomaly"
 
                     x = value_limiter2(x, -180, 360)

@@ -269,9 +269,8 @@ Partial Friend Class frmOrbit
         End If
     End Sub
     Private Sub ComboBoxAxisChanges(ByRef cmbDepend As System.Windows.Forms.ComboBox, ByRef cmbChange As System.Windows.Forms.ComboBox)
-        Dim i, j, valDown As Integer
+        Dim i, j As Integer
         Dim k As Short
-        valDown = 0
         For k = 0 To UBound(axis)
             If cmbDepend.Text = axis(k) Then
                 ' Entries k and k+3 of axis count as the same axis, so j is folded into 0-2. Both
@@ -286,7 +285,7 @@ Partial Friend Class frmOrbit
         ' that handler does nothing, and the calling handler sets it back to True afterwards.
         indexChange = False  'permet de ne pas boucler infiniment !!
         cmbChange.Items.Clear()
-        For k = valDown To UBound(axis)
+        For k = 0 To UBound(axis)
             If (Not j = k) And (Not j + 3 = k) Then cmbChange.Items.Add(axis(k))
         Next
         ' The other combo keeps its current choice if it is still allowed, otherwise it falls back
@@ -296,9 +295,8 @@ Partial Friend Class frmOrbit
         Else indexChange = True : cmbChange.SelectedIndex = 0
     End Sub
     Private Sub ComboBoxOrientChanges(ByRef cmbDepend As System.Windows.Forms.ComboBox, ByRef cmbChange As System.Windows.Forms.ComboBox)
-        Dim i, j, valDown As Integer
+        Dim i, j As Integer
         Dim k As Short
-        valDown = 0
         For k = 0 To UBound(orientation)
             If cmbDepend.Text = orientation(k) Then j = k
             If cmbChange.Text = orientation(k) Then i = k
@@ -306,7 +304,7 @@ Partial Friend Class frmOrbit
 
         indexChange = False  'permet de ne pas boucler infiniment !!
         cmbChange.Items.Clear()
-        For k = valDown To UBound(orientation)
+        For k = 0 To UBound(orientation)
             ' Only the single entry chosen in the other combo is removed, with no folding as there
             ' is for axes.
             If Not j = k Then cmbChange.Items.Add(orientation(k))

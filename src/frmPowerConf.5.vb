@@ -206,7 +206,7 @@ Partial Public Class frmPowerConf
 			t_min = Int(power_bat.tbatmin)
 			t_max = Int(power_bat.tbat99)
 		End If
-		t = Int(t_max - t_min)
+		t = t_max - t_min
 
 		' There is one point per degree from t_min + 1 to t_max, e.g. -10 and 40 give 50 points
 		' from -9 to 40. Equal bounds give no points.
