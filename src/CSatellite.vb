@@ -2,8 +2,9 @@ Option Strict On
 Option Explicit On
 
 ''' <summary>
-''' Results are cached per simulation time: getters pass their time to checkForChanges, and every
-''' property setter calls clearResults, so the next query recomputes.
+''' Axes are cached per simulation time: getX, getY and getZ pass their time to checkForChanges, and
+''' every property setter calls clearResults, so the next query recomputes. Positions are computed
+''' on every call.
 ''' </summary>
 Friend Class CSatellite
     ' This class exposes the structure and functions of a given satellite

@@ -17,12 +17,12 @@ Module power
     Public cell_vmp As Single ' maximum power voltage in V
     Public cell_disc As Single ' current temperature coefficient in A/K
     Public cell_dimp As Single ' current temperature coefficient in A/K
-    Public cell_dvoc As Single ' current temperature coefficient in V/K
-    Public cell_dvmp As Single ' current temperature coefficient in V/K
-    Public cell_radisc As Single ' current temperature coefficient in A/K after radiation
-    Public cell_radimp As Single ' current temperature coefficient in A/K after radiation
-    Public cell_radvoc As Single ' current temperature coefficient in V/K after radiation
-    Public cell_radvmp As Single ' current temperature coefficient in V/K after radiation
+    Public cell_dvoc As Single ' voltage temperature coefficient in V/K
+    Public cell_dvmp As Single ' voltage temperature coefficient in V/K
+    Public cell_radisc As Single ' Isc/Isc0 after radiation (end of life)
+    Public cell_radimp As Single ' Imp/Imp0 after radiation (end of life)
+    Public cell_radvoc As Single ' Voc/Voc0 after radiation (end of life)
+    Public cell_radvmp As Single ' Vmp/Vmp0 after radiation (end of life)
     Public cell_ns As Single 'number of cells in serie
     Public th_idat As Long ' date at which power mow in degrade mode (after eclipse) 
     Public cell_tetad As Single ' switch off angle
@@ -313,7 +313,7 @@ Module power
                 bati = bat_courant_entretien
                 bat_charge_time = 0L
             Else
-                'pdc is the amount of prower per panel for the daylight
+                ' pdc is the surplus bus power per battery cell (bat_ns × bat_np cells)
                 pdc = (panels_power * rendgs / 100.0 - pdem(eclispe)) / bat_ns / bat_np
                 ' Charge added over the step in ampere-hours, reduced by kcharge. Example: 2 A
                 ' over a 1 minute step (TimeStep = 1/1440 day), with cnom 10 Ah and kcharge 1.1,
@@ -615,7 +615,7 @@ Module power
 
                 alf(1) = .PanelBackAlf
                 eps(1) = .PanelBackEps
-                ' Angle + π evaluates the back face with the same incidence.
+                ' π gives the back face: cos(θ + π) = −cos θ for the Sun, |θ − π| for the Earth terms.
                 fs(1) = flux_incident_solar(paneltmp2, Math.PI, Time) + flux_incident_albedo(paneltmp2, Math.PI, Time)
                 firtot(1) = flux_incident_ir(paneltmp2, Math.PI, Time)
 

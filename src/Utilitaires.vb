@@ -90,7 +90,7 @@ Module Utilitaires
         Return value
     End Function
 
-    ' Used for the eccentricity in frmOrbit
+    ' Used for the solar flux and Earth IR fields of frmOrbit's environment page
     Public Function value_down2(ByVal value As Double, ByVal min As Double, ByVal equal As Boolean) As Double
         ' When equal is True, min itself is accepted. When equal is False, the bound is strict and
         ' anything at or below min is moved just above it.
@@ -130,7 +130,7 @@ Module Utilitaires
         Return value
     End Function
 
-    ' Used for the eccentricity in frmOrbit
+    ' Used for the albedo variation of frmOrbit's environment page
     Public Function value_up2(ByVal value As Double, ByVal max As Double, ByVal equal As Boolean) As Double
         ' When equal is True, max itself is accepted. When equal is False, anything at or above
         ' max becomes max - 0.0001; for example, max 1 and value 1 give 0.9999.
@@ -278,7 +278,7 @@ Module Utilitaires
                 .PanelSpecHeat = read_line
                 .PanelConduction = read_line
 
-                ' Calculating the area of each panel (used by TT&C subsystem)
+                ' Panel area, used by the thermal model (Power.vb)
                 .PanelSurf = .PanelWidth * .PanelLength
 
             End With

@@ -90,10 +90,9 @@ Module basDeclaration
     'Step for satellite simulation, curently 5 seconds
     Public dblTimeStep As Double = 5.787037037037037E-05
 
-    ''' <summary>
-    ''' dblTimeStep above equals 5/86400, so simulation times are in days, and couple_magnetique
-    ''' divides by 365.25 on that basis.
-    ''' </summary>
+    ' dblTimeStep above equals 5/86400, so simulation times are in days, and couple_magnetique
+    ' divides by 365.25 on that basis.
+
     Public blnIsNewPrj As Boolean = False
 
     Public Openfile As String

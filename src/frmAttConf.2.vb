@@ -227,9 +227,7 @@ Partial Public Class frmAttConf
 	Private Sub frmMountPanels_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
 		'---UPDATE FORM COMPLETLY BEFORE LOADING IT
-		'UPGRADE_ISSUE: Le caractère & dans les éléments GDI+ n'est pas traité. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="E86DD7CC-276B-4AD9-B068-9B9CF934F2D3"'
 		
-		'UPGRADE_WARNING: Couldn't resolve default property of object Application.Info.DirectoryPath. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 		Dim image As New System.Drawing.Bitmap((My.Application.Info.DirectoryPath & "\Data\Textures\Pan1.bmp").Replace("\", IO.Path.DirectorySeparatorChar))
 		' Red pixels in the panel picture become transparent.
 		image.MakeTransparent(System.Drawing.Color.Red)
@@ -292,7 +290,6 @@ Partial Public Class frmAttConf
 		Dim bh As Double
 		
 		If IsNumeric(mass_txtBodyHeigth.Text) Then
-			'leave with a Console Input
 			bh = CDbl(mass_txtBodyHeigth.Text)
 			' Height is limited by BodyHeigth_min and BodyHeigth_max. It is stored before the CG
 			' test because the Gz check reads satBodyHeight for its bounds.
@@ -302,7 +299,6 @@ Partial Public Class frmAttConf
 			
 			'---testing body inertial frame coordinates
 			
-			'UPGRADE_WARNING: Couldn't resolve default property of object BodyCG.Z. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			If System.Math.Abs(BodyCG.Z) > bh / 2 Then
 				' The CG Z must stay within ± half the height. For example, a height of 2.0 allows
 				' -1.0 to 1.0, so a CG Z of 1.3 is re-limited by rerunning the Gz check on the Gz
@@ -328,7 +324,6 @@ Partial Public Class frmAttConf
 		Dim bw As Double
 		
 		If IsNumeric(mass_txtBodyWidth.Text) Then
-			'leave with a Console Input
 			bw = CDbl(mass_txtBodyWidth.Text)
 			bw = value_limiter(bw, BodyWidth_min, BodyWidth_max)
 			mass_txtBodyWidth.Text = Format(bw, "#0.000")
@@ -338,8 +333,6 @@ Partial Public Class frmAttConf
 			
 			'---testing body inertial frame coordinates
 			
-			'UPGRADE_WARNING: Couldn't resolve default property of object BodyCG.Y. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-			'UPGRADE_WARNING: Couldn't resolve default property of object BodyCG.X. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			If (System.Math.Abs(BodyCG.X) > bw / 2) Or (System.Math.Abs(BodyCG.Y) > bw / 2) Then
 				' Both X and Y are bounded by half the width, so either one falling outside reruns
 				' both checks.
@@ -363,7 +356,6 @@ Partial Public Class frmAttConf
 		Dim length As Double
 		
 		If IsNumeric(mass_txtPanelLength.Text) Then
-			'leave with a Console Input
 			length = CDbl(mass_txtPanelLength.Text)
 			length = value_limiter(length, PanelLength_min, PanelLength_max)
 			mass_txtPanelLength.Text = Format(length, "#0.000")
@@ -384,7 +376,6 @@ Partial Public Class frmAttConf
 		Dim width As Double
 		
 		If IsNumeric(mass_txtPanelWidth.Text) Then
-			'leave with a Console Input
 			width = CDbl(mass_txtPanelWidth.Text)
 			width = value_limiter(width, PanelWidth_min, PanelWidth_max)
 			mass_txtPanelWidth.Text = Format(width, "#0.000")
@@ -493,69 +484,58 @@ Partial Public Class frmAttConf
 		Dim cgx As Double
 		
 		If IsNumeric(mass_txtGx.Text) Then
-			'leave with a Console Input
 			cgx = CDbl(mass_txtGx.Text)
 			' CG X is limited to ± half the body width. For example, a width of 1.2 allows -0.6 to
 			' 0.6.
 			cgx = value_limiter(cgx, -Satellite.satBodyWidth / 2, Satellite.satBodyWidth / 2)
 			mass_txtGx.Text = Format(cgx, "#0.000")
 			
-			'UPGRADE_WARNING: Couldn't resolve default property of object BodyCG.X. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			BodyCG.X = cgx
 			
 		Else
 			MsgBox("Please enter a number !")
-			'UPGRADE_WARNING: Couldn't resolve default property of object BodyCG.X. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			mass_txtGx.Text = Format(BodyCG.X, "#0.000")
 			mass_txtGx.Focus()
 		End If
 		update_attitude_data()
 		blnIsNewPrj = True
 	End Sub
-	'UPGRADE_WARNING: Gestionnaire d'événements mass_txtGy.Leave a changé pour s'exécuter lors du clic sur un objet connexe. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
 	Private Sub mass_txtGy_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mass_txtGy.Leave
 		
 		'---satellite CG ordinate coordinate value checking
 		Dim cgy As Double
 		
 		If IsNumeric(mass_txtGy.Text) Then
-			'leave with a Console Input
 			cgy = CDbl(mass_txtGy.Text)
 			' CG Y uses the same ± half-width range as X.
 			cgy = value_limiter(cgy, -Satellite.satBodyWidth / 2, Satellite.satBodyWidth / 2)
 			mass_txtGy.Text = Format(cgy, "#0.000")
 			
-			'UPGRADE_WARNING: Couldn't resolve default property of object BodyCG.Y. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			BodyCG.Y = cgy
 			
 		Else
 			MsgBox("Please enter a number !")
-			'UPGRADE_WARNING: Couldn't resolve default property of object BodyCG.Y. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			mass_txtGy.Text = Format(BodyCG.Y, "#0.000")
 			mass_txtGy.Focus()
 		End If
 		update_attitude_data()
 		blnIsNewPrj = True
 	End Sub
-	'UPGRADE_WARNING: Gestionnaire d'événements mass_txtGz.Leave a changé pour s'exécuter lors du clic sur un objet connexe. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
 	Private Sub mass_txtGz_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mass_txtGz.Leave
 		
 		'---satellite cg heigth coordinate coordinate value checking
 		Dim cgz As Double
 		
 		If IsNumeric(mass_txtGz.Text) Then
-			'leave with a Console Input
 			cgz = CDbl(mass_txtGz.Text)
 			' CG Z is limited to ± half the body height.
 			cgz = value_limiter(cgz, -Satellite.satBodyHeight / 2, Satellite.satBodyHeight / 2)
 			mass_txtGz.Text = Format(cgz, "#0.000")
 			
-			'UPGRADE_WARNING: Couldn't resolve default property of object BodyCG.Z. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			BodyCG.Z = cgz
 			
 		Else
 			MsgBox("Please enter a number !")
-			'UPGRADE_WARNING: Couldn't resolve default property of object BodyCG.Z. Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			mass_txtGz.Text = Format(BodyCG.Z, "#0.000")
 			mass_txtGz.Focus()
 		End If
@@ -569,18 +549,15 @@ Partial Public Class frmAttConf
 		Dim ixx As Double
 		
 		If IsNumeric(mass_txtIxx.Text) Then
-			'leave with a Console Input
 			ixx = CDbl(mass_txtIxx.Text)
 			' Only Ixx, element (0, 0) of BodyInertia, is edited here, within BodyInertia_min and
 			' BodyInertia_max.
 			ixx = value_limiter(ixx, BodyInertia_min, BodyInertia_max)
 			mass_txtIxx.Text = Format(ixx, "#0.000")
 			
-			'UPGRADE_WARNING: Couldn't resolve default property of object BodyInertia(). Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			BodyInertia(0, 0) = ixx
 		Else
 			MsgBox("Please enter a number !")
-			'UPGRADE_WARNING: Couldn't resolve default property of object BodyInertia(). Cliquez ici pour en savoir plus : 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			mass_txtIxx.Text = Format(BodyInertia(0, 0), "#0.000")
 			mass_txtIxx.Focus()
 		End If

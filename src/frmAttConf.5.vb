@@ -138,7 +138,7 @@ Partial Public Class frmAttConf
             ' For a time of 120 this gives "Event_120s".
             .EventName = "Event_" + CStr(.EventTime) + "s"
 
-            ' Save the current Global AttCo3D data in Event data
+            ' Copy the current JR, om, jet and dipsat_active into the event
             For index = 0 To 2
                 ' The event stores a snapshot of the current global configuration, not the values
                 ' it had before.
@@ -251,7 +251,7 @@ Partial Public Class frmAttConf
             .EventDescription = gest_txtDescription.Text
             .EventName = "Event_" + CStr(.EventTime) + "s"
 
-            ' Save the current Global AttCo3D data in Event data
+            ' Copy the current JR, om, jet and dipsat_active into the event
             For i = 0 To 2
                 .EventJR(i) = JR(i)
                 .Eventom(i) = om(i)
@@ -317,10 +317,10 @@ Partial Public Class frmAttConf
         gest_txtTime.Text = NEvent.EventTime
         gest_txtDescription.Text = NEvent.EventDescription
 
-        ' Copy NEvent data in AttCo3D_config structure
+        ' Copy the event's values into the global JR, om, jet and dipsat_active
         NEvent.loadEvent()
 
-        ' Update gest_tabAttConfiguration
+        ' Refresh the form's fields from the globals
         update_attitude_conf()
 
         ' Truncate and display values

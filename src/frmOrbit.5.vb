@@ -184,7 +184,7 @@ Partial Friend Class frmOrbit
         Dim tmp_i As Double
 
         If IsNumeric(txtSSAltitude.Text) = True Then
-            ' Above this cap the input is rejected. At 5970 km the cosine is about -0.904, still
+            ' Above this cap the input is rejected. At 5970 km the cosine is about -0.999, just
             ' inside the domain of Acos.
             If CDbl(txtSSAltitude.Text) > 5970 Then
                 MsgBox("5970 km is the maximum possible altitude for a circular sun-synchronous orbit", MsgBoxStyle.OkOnly, "Entry error")

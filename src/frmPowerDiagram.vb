@@ -79,7 +79,6 @@ Public Class frmPowerDiagram
 
     Private Sub update_panel_bat()
 
-        'pbat different de 0 par définition du niveau de batterie 
         If power.pbat > 0 Then
             lab_state.Text = "Discharge..."
             If power.batch <= 0 Then
