@@ -54,7 +54,7 @@ Public Class OrbitTests
                    Assert.Equal(7178.137, SatOrbit0.SemiMajor_Axis, 6)
                    Assert.Equal(98.6, SatOrbit0.Inclination, 1)
                    Enter(f.txtSSInclination, "100")
-                   Assert.Equal(Format(SatOrbit0.SemiMajor_Axis - 6378.137, "#0.000"), f.txtSSAltitude.Text)
+                   Assert.Equal(Format(SatOrbit0.SemiMajor_Axis - RE, "#0.000"), f.txtSSAltitude.Text)
                    Assert.True(SatOrbit0.SemiMajor_Axis > 7178.137)
 
                    ' A .orb opened under the Molniya preset gets the preset's epoch (26 August 2000);
