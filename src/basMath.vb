@@ -150,8 +150,6 @@ Module basMath
             progress = 100
         Else
             progress = CShort(Math.Min(100, Math.Max(0, Int(X / Y * 100 + 0.5))))
-            If progress > 100 Then progress = 100
-            If progress < 0 Then progress = 0
         End If
     End Function
 

@@ -416,8 +416,8 @@ filesave_Error:
         Dim str As String = ""
         Dim NEvent As New CEvent
 
-        ' Only the dialog and FileOpen run under Resume Next. Reading errors go to fileopen_Error,
-        ' which closes the file.
+        ' Only the dialog runs under Resume Next. An error opening or reading the file goes to
+        ' fileopen_Error, which closes it.
         On Error Resume Next
 
         If (dlgScenarioOpen.ShowDialog() = Windows.Forms.DialogResult.Cancel) Then
@@ -426,15 +426,10 @@ filesave_Error:
             filename = dlgScenarioOpen.FileName
 
             ' File number 1 is shared by save and open; each closes it before returning normally.
-            Err.Clear()
+            On Error GoTo fileopen_Error
             FileOpen(1, filename, OpenMode.Input)
-            If Err.Number <> 0 Then
-                MsgBox("Reading error" + Chr(13) + " Loading data is not possible !!", MsgBoxStyle.Critical)
-                Exit Sub
-            End If
             gest_txtName.Text = filename
 
-            On Error GoTo fileopen_Error
             ' Skips the five comment header lines written by gest_cmdSave_Click.
             str = read_line()
             str = read_line()
