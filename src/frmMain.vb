@@ -650,12 +650,12 @@ Friend Class frmMain
         Dim i As Integer
         Dim fs As System.IO.StreamReader
         sPath = sPath.Replace("\", IO.Path.DirectorySeparatorChar)
-        fs = New System.IO.StreamReader(sPath)
         Dim currentline As String
         i = 0
         Dim currentstar As CStar
 
         If System.IO.File.Exists(sPath) Then
+            fs = New System.IO.StreamReader(sPath)
 
             While Not (fs.EndOfStream)
 

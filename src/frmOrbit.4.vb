@@ -67,6 +67,7 @@ Partial Friend Class frmOrbit
         Dim k As Short
         Dim nom_fichiers As String
         Dim adresse As String = My.Settings.NoradAddress
+        Dim failed As String = ""
 
         ProgressBar1.Value = 0
         ProgressBar1.Maximum = UBound(listFiles)
@@ -77,9 +78,14 @@ Partial Friend Class frmOrbit
             If listFiles(k) <> Nothing Then
                 nom_fichiers = listFiles(k)
                 url = adresse & nom_fichiers
-                ' DownloadData is synchronous, so the form blocks until each file arrives. A
-                ' failed download throws out of the loop, and files already written stay replaced.
-                databuffer = webClient1.DownloadData(url)
+                ' DownloadData is synchronous, so the form blocks until each file arrives. A file
+                ' that fails to download keeps its old copy, and the next files are still fetched.
+                Try
+                    databuffer = webClient1.DownloadData(url)
+                Catch ex As System.Net.WebException
+                    failed = failed & " " & nom_fichiers
+                    Continue For
+                End Try
                 data_norad = System.Text.Encoding.ASCII.GetString(databuffer)
                 fin_transfert = False
                 FileOpen(1, My.Application.Info.DirectoryPath & "\Data\Norad\" & nom_fichiers, OpenMode.Output)
@@ -90,7 +96,7 @@ Partial Friend Class frmOrbit
         Next k
 
         ProgressBar1.Visible = False
-        etat_connex.Text = "Completed !"
+        If failed = "" Then etat_connex.Text = "Completed !" Else etat_connex.Text = "Failed:" & failed
 
         ' Reloads the list from the newly written file of the family currently selected.
         cmbType_Sat_SelectedIndexChanged(cmbType_Sat, New System.EventArgs())

@@ -289,6 +289,8 @@ erreur:
         wbat = charge_voltage(cibat, t, ch) * cibat
         ' The second secant point is 10 % above the starting current.
         cibat1 = cibat * 1.1
+        ' The loop first tests the starting current's own power, so any other request, zero included, iterates.
+        wbat1 = wbat
 
         ' Y a-t-il convergence ??? Erreur infrieur l'epsilon donn ? 
         Do While Abs(wbat1 - pow) > 0.00001
@@ -327,6 +329,8 @@ erreur:
         ' Puissance pour l'ancien courant 
         wbat = discharge_voltage(cibat, t, ch) * cibat
         cibat1 = cibat * 1.1
+        ' The loop first tests the starting current's own power, so any other request, zero included, iterates.
+        wbat1 = wbat
 
         ' Y a-t-il convergence ??? Erreur infrieure l'epsilon donn ? 
         Do While Abs(wbat1 - pow) > 0.00001

@@ -162,8 +162,18 @@ Public Class OrbitTests
                        Assert.Equal({"AMC-4", "INTELSAT 902", "ITALSAT 2", "XM-3"}, f.lstSatellites.Items.Cast(Of String).Select(Function(s) s.Trim()))
                        Assert.StartsWith("""MOLNIYA 1-83", IO.File.ReadAllText(Path.Combine(norad, "molniya.txt")))
                    End Sub)
-        Finally
+            ' With the server gone, every file fails and is kept, and the update says so
             server.Kill()
+            server.WaitForExit()
+            UI.Run(Sub()
+                       Dim f = Forms.frmOrbit
+                       Raise(f.cmdUpdateNORAD, "OnClick")
+                       Assert.Equal("Failed: stations.txt science.txt resource.txt geo.txt molniya.txt gps-ops.txt", f.etat_connex.Text)
+                       Assert.False(f.ProgressBar1.Visible)
+                       Assert.StartsWith("""MOLNIYA 1-83", IO.File.ReadAllText(Path.Combine(norad, "molniya.txt")))
+                   End Sub)
+        Finally
+            If Not server.HasExited Then server.Kill()
             Simusat.My.Settings("NoradAddress") = setting
             For Each f In shipped
                 IO.File.WriteAllBytes(f.Key, f.Value)

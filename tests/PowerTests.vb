@@ -116,6 +116,8 @@ Public Class PowerTests
                    f.bat_ch_opt_temp.Checked = True
                    Assert.Equal(4, f.bat_charge_graph.Series.Count)
                    Assert.True(f.bat_decharge_graph.Series(0).Points.Count > 0)
+                   ' No power asked of the battery: its current falls to about zero
+                   Assert.Equal(0, current_discharge_ctpower(0.5, 0, 0.1, 20), 4)
                End Sub)
     End Sub
 
@@ -174,6 +176,15 @@ Public Class PowerTests
                    Dim full = Enumerable.Range(1, g.RowCount - 1).Where(Function(r) CDbl(g.Item(2, r - 1).Value) = 100 AndAlso g.Item(0, r).Style.BackColor <> Color.LightGray).ToList()
                    Assert.NotEmpty(full)
                    Assert.All(full, Sub(r) Assert.Equal(0.0, CDbl(g.Item(4, r).Value)))
+
+                   ' Nothing used in eclipse: the battery neither charges nor gives power there.
+                   chini = 60
+                   Forms.frmMain.cmdGestPwr.PerformClick()
+                   Enter(Forms.frmPowerConf.gst_txt_pdem_1, "0")
+                   g = PowerReport(120)
+                   Dim dark = Enumerable.Range(0, g.RowCount).Where(Function(r) g.Item(0, r).Style.BackColor = Color.LightGray).ToList()
+                   Assert.NotEmpty(dark)
+                   Assert.All(dark, Sub(r) Assert.Equal(0.0, CDbl(g.Item(4, r).Value), 3))
                End Sub)
     End Sub
 

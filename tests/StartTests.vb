@@ -8,6 +8,10 @@ Public Class StartTests
                    Assert.Equal(600 / 86400, dblTimeStep, 9)
                    Assert.Equal(8000.0, SatOrbit0.SemiMajor_Axis)
                    Assert.Equal("nadir", Satellite.primaryDir)
+                   ' Started from another folder, the star file is not found: the stars are skipped
+                   Dim star = stars(0)
+                   Forms.frmMain.readStars("Data\Stars\none.txt")
+                   Assert.Same(star, stars(0))
                End Sub)
     End Sub
 
